@@ -1,0 +1,64 @@
+Partial Friend Module AppState
+#Region ""
+    Public MaxValue As Double = 10000000
+    Public Title As String
+#End Region
+
+    Public IsDirty As Boolean
+    Public DecimalPlaces As Integer = 8
+    Public PixelsPerMeter As Double = 290
+    Public DefaultFontSize As Integer = 16
+    ''' <summary>
+    ''' View is a structure, so copying AppState.View into a local and changing the copy leaves the
+    ''' shared state untouched.
+    ''' </summary>
+    Public View As ViewState = New ViewState
+    Public ElementCount As Integer
+    ''' <summary>
+    ''' Bounds are inclusive, so Curve holds 101 by 3 values.
+    ''' </summary>
+    Public Curve(100, 2) As Double
+    Public BaseModel As New ZalroVio.ModelAndAnalysis.ModelStructure
+    Public ResultModel As New ZalroVio.ModelAndAnalysis.ModelStructure
+    ''' <summary>
+    ''' Eight entries, indices 0 to 7.
+    ''' </summary>
+    Public LoadValues(7) As Double
+
+    Public FilePath As String
+
+    Public StartTicks As Long
+    Public EndTicks As Long
+    Public DrawBitmap As System.Drawing.Bitmap
+    Public DrawSurface As System.Drawing.Graphics
+    Public NodeCount As Integer
+    Public Models As ZalroVio.ModelAndAnalysis.ModelStructure()
+    Public PrintSurface As System.Drawing.Graphics
+    Public DisplaySettings As DisplayOptions
+    Public ExportSettings As ExportOptions
+
+    ''' <summary>
+    ''' Scale is pixels per model unit and the offsets are pixels. A Scale of zero makes the inverse
+    ''' conversions divide by zero.
+    ''' </summary>
+    Structure ScaleTransform
+        Public Scale As Double
+        Public OriginX As Integer
+        Public OriginY As Integer
+    End Structure
+
+
+    Structure BeamResults
+        Public Reaction As Double
+        Public ShearForce As Double
+        Public BendingMoment As Double
+        Public Deflection As Double
+        Public Rotation As Double
+    End Structure
+
+
+    Structure ViewState
+        Public Transform As ScaleTransform
+        Public Results As BeamResults
+    End Structure
+End Module

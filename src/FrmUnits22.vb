@@ -1,0 +1,434 @@
+''' <summary>
+''' Dialog with a fixed reference grid of unit systems and a converter. The converter's unit lists
+''' come from the UnitCatalog.UnitTables arrays filled in BuildUnitConvertor.
+''' </summary>
+Public Class FrmUnits22
+
+    'Reset view
+    Private Sub FillUnitTable()
+
+        ' Setting RowCount to 0 drops all rows first, so calling this again rebuilds the grid
+        ' instead of appending a second set.
+        UnitGrid.RowCount = 0
+        UnitGrid.TopLeftHeaderCell.Value = "Kraftsystem N°"
+
+        ' Each row passes 11 values, one per grid column in designer order; the last one lands in
+        ' GravityColumn.
+        UnitGrid.Rows.Add("000", _
+                          "q", _
+                          "c", _
+                          "I", _
+                          "w", _
+                          "a", _
+                          "E", _
+                          "Fx", _
+                          "Fy", _
+                          "y", _
+                          "")
+        ' Header cells are set by fixed index. Each index must equal the number of rows added
+        ' before it, so inserting or reordering an Add shifts every later header.
+        UnitGrid.Rows(0).HeaderCell.Value = "LF1"
+        UnitGrid.Rows.Add("000", _
+                          "q", _
+                          "c", _
+                          "I", _
+                          "w", _
+                          "a", _
+                          "E", _
+                          "Fx", _
+                          "Fy", _
+                          "y", _
+                          "")
+        UnitGrid.Rows(1).HeaderCell.Value = "LF2"
+        UnitGrid.Rows.Add("000", "kN/m", "m" & ChrW(&H2070), "m" & ChrW(&HB2), "kN/m" & ChrW(&HB3), "m/s" & ChrW(&HB2), "kN/m" & ChrW(&HB2), "kN", "kN", "m", 9.80665)
+        UnitGrid.Rows(2).HeaderCell.Value = "N°" & ChrW(&H2070)
+        UnitGrid.Rows.Add("000", "lb/ft", "ft" & ChrW(&H2070), "ft" & ChrW(&HB2), "lb/ft" & ChrW(&HB3), "ft/s" & ChrW(&HB2), "PSI", "lb", "lb", "ft", 9.80665)
+        UnitGrid.Rows(3).HeaderCell.Value = "Süd. Standard"
+        UnitGrid.Rows.Add("000", "kN/mm", "mm" & ChrW(&H2070), "mm" & ChrW(&HB2), "kN/mm" & ChrW(&HB3), "mm/s" & ChrW(&HB2), "kN/mm" & ChrW(&HB2), "kN", "kN", "mm", 9806.65)
+        UnitGrid.Rows(4).HeaderCell.Value = "FEM o. EC"
+        UnitGrid.Rows.Add("000", "kg", "N", "Nm", "N/m" & ChrW(&HB3), "cm/s" & ChrW(&HB2), "cm/s" & ChrW(&HB2), "kp", "kp", "m", 980.665)
+        UnitGrid.Rows(5).HeaderCell.Value = "GET o. ST"
+        UnitGrid.Rows.Add("000", "rd/s" & ChrW(&HB2), "rd", "Nm", "N/m" & ChrW(&HB3), "cm/s" & ChrW(&HB2), "kp/cm" & ChrW(&HB2), "kp", "kp", "m", 32.17404855643044)
+        UnitGrid.Rows(6).HeaderCell.Value = "Rogers"
+        UnitGrid.Rows.Add("000", "rd/s" & ChrW(&HB2), "rd", "m" & ChrW(&HB2), "m/s" & ChrW(&HB3), "in/s" & ChrW(&HB2), "kp/cm" & ChrW(&HB2), "kp*s" & ChrW(&HB2) & "/m", "kp*s" & ChrW(&HB2) & "/m", "in", 386.08858267716533)
+        UnitGrid.Rows(7).HeaderCell.Value = "IA"
+
+        UnitGrid.Rows.Add("000", _
+                          "kg/m", _
+                          "m" & ChrW(&H2070), _
+                          "kg" & ChrW(&HB7) & "m" & ChrW(&HB2), _
+                          "N/m" & ChrW(&HB3), _
+                          "m/s" & ChrW(&HB2), _
+                          "N/m" & ChrW(&HB2), _
+                          "N", _
+                          "N", _
+                          "m", _
+                          9806.65)
+        UnitGrid.Rows(8).HeaderCell.Value = "ÖNORM"
+
+        UnitGrid.Rows.Add("000", _
+                          "kg*s" & ChrW(&HB2) & "/m", _
+                          "m" & ChrW(&H2070), _
+                          "kp*s" & ChrW(&HB2) & "/m" & ChrW(&H2070), _
+                          "N*s/m" & ChrW(&HB3), _
+                          "m/s" & ChrW(&HB2), _
+                          "N*s/m" & ChrW(&HB2), _
+                          "N", _
+                          "N", _
+                          "m", _
+                          32.17404855643044)
+        UnitGrid.Rows(9).HeaderCell.Value = "Sacks"
+
+        UnitGrid.Rows.Add("000", _
+                          "rd/s" & ChrW(&HB2), _
+                          "rd", _
+                          "kp*m" & ChrW(&HB2), _
+                          "N/rd", _
+                          "in/s" & ChrW(&HB2), _
+                          "N/rd" & ChrW(&HB2), _
+                          "kN", _
+                          "kN", _
+                          "m", _
+                          386.08858267716533)
+        UnitGrid.Rows(10).HeaderCell.Value = "Finis. Eleme."
+
+        ' Bold styling is index-based. Rows 0 and 2 to 7 get columns 0 to 2 bold; rows 1 and 8 to
+        ' 10 get columns 1, 2 and 4. The bounds assume exactly 11 rows, so a new row needs a
+        ' matching case here.
+        Dim i, j As Integer
+        For i = 0 To 10
+            Select Case i
+                Case 0, 2 To 7
+                    For j = 0 To 2
+                        ' The new Font is built from the inherited one, so only the weight changes
+                        ' and size and family follow the grid's style.
+                        Dim nfont As Font = New Font(UnitGrid.Rows(i).Cells(j).InheritedStyle.Font, FontStyle.Bold)
+                        UnitGrid.Rows(i).Cells(j).Style.Font = nfont
+                    Next
+                Case 1, 8 To 10
+                    For j = 1 To 4
+                        If j <> 3 Then
+
+                            Dim nfont As Font = New Font(UnitGrid.Rows(i).Cells(j).InheritedStyle.Font, FontStyle.Bold)
+                            UnitGrid.Rows(i).Cells(j).Style.Font = nfont
+                        End If
+                    Next
+
+            End Select
+        Next
+    End Sub
+    'Exit the form
+    Private Sub FrmUnits22_FormClosing(ByVal sender As System.Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+        StatusNotifier.Notify()
+        Me.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Fills the six tables used by Convert and the radio handlers. In every table entry 0 has
+    ''' factor 1, and the other factors are measured against it. Each call replaces the arrays, so
+    ''' earlier entries are discarded.
+    ''' </summary>
+    Public Sub BuildUnitConvertor()
+
+        ' New UnitEntry(5) has upper bound 5, giving six entries; every index assigned below must
+        ' stay within that bound.
+        UnitCatalog.UnitTables.FLUnits = New UnitCatalog.UnitEntry(5) {}
+        UnitCatalog.UnitTables.FLUnits(0).UnitName = "Newton [N]"
+        UnitCatalog.UnitTables.FLUnits(0).ConversationFactor = 1
+        UnitCatalog.UnitTables.FLUnits(0).UnitComment = ""
+        UnitCatalog.UnitTables.FLUnits(1).UnitName = "KiloNewton [kN]"
+        UnitCatalog.UnitTables.FLUnits(1).ConversationFactor = 100
+        UnitCatalog.UnitTables.FLUnits(2).UnitName = "Megatonf [Mt] (*)"
+        UnitCatalog.UnitTables.FLUnits(2).ConversationFactor = 1000
+        UnitCatalog.UnitTables.FLUnits(3).UnitName = "Tonnef [Tn] (*)"
+        UnitCatalog.UnitTables.FLUnits(3).ConversationFactor = 39.37007874015748
+        UnitCatalog.UnitTables.FLUnits(4).UnitName = "KiloPond [KP] (*)"
+        UnitCatalog.UnitTables.FLUnits(4).ConversationFactor = 3.2808398950131235
+        UnitCatalog.UnitTables.FLUnits(5).UnitName = "Milipond [MiP] (*)"
+        UnitCatalog.UnitTables.FLUnits(5).ConversationFactor = 0.001
+
+        UnitCatalog.UnitTables.LoadUnits = New UnitCatalog.UnitEntry(5) {}
+        UnitCatalog.UnitTables.LoadUnits(0).UnitName = "N/m"
+        UnitCatalog.UnitTables.LoadUnits(0).ConversationFactor = 1
+        UnitCatalog.UnitTables.LoadUnits(1).UnitName = "N/cm"
+        UnitCatalog.UnitTables.LoadUnits(1).ConversationFactor = 10000
+        UnitCatalog.UnitTables.LoadUnits(2).UnitName = "N/mm"
+        UnitCatalog.UnitTables.LoadUnits(2).ConversationFactor = 1000000
+        UnitCatalog.UnitTables.LoadUnits(3).UnitName = "N/in"
+        UnitCatalog.UnitTables.LoadUnits(3).ConversationFactor = 1550.0031000062002
+        UnitCatalog.UnitTables.LoadUnits(4).UnitName = "N/ft"
+        UnitCatalog.UnitTables.LoadUnits(4).ConversationFactor = 10.763910416709724
+        UnitCatalog.UnitTables.LoadUnits(5).UnitName = "N/km"
+        UnitCatalog.UnitTables.LoadUnits(5).ConversationFactor = 0.000001
+
+        UnitCatalog.UnitTables.PressUnits = New UnitCatalog.UnitEntry(5) {}
+        UnitCatalog.UnitTables.PressUnits(0).UnitName = "N/m"
+        UnitCatalog.UnitTables.PressUnits(0).ConversationFactor = 1
+        UnitCatalog.UnitTables.PressUnits(1).UnitName = "N/cm"
+        UnitCatalog.UnitTables.PressUnits(1).ConversationFactor = 1000000
+        UnitCatalog.UnitTables.PressUnits(2).UnitName = "N/mm"
+        UnitCatalog.UnitTables.PressUnits(2).ConversationFactor = 1000000000
+        UnitCatalog.UnitTables.PressUnits(3).UnitName = "N/in"
+        UnitCatalog.UnitTables.PressUnits(3).ConversationFactor = 61023.74409473229
+        UnitCatalog.UnitTables.PressUnits(4).UnitName = "N/ft"
+        UnitCatalog.UnitTables.PressUnits(4).ConversationFactor = 35.31466672148859
+        UnitCatalog.UnitTables.PressUnits(5).UnitName = "N/km"
+        UnitCatalog.UnitTables.PressUnits(5).ConversationFactor = 0.000000001
+
+        ' Names within one table must stay distinct, because Convert matches by text. Index 4
+        ' differs from index 14 only by an appended character.
+        UnitCatalog.UnitTables.MomentUnits = New UnitCatalog.UnitEntry(18) {}
+        UnitCatalog.UnitTables.MomentUnits(0).UnitName = "N*m"
+        UnitCatalog.UnitTables.MomentUnits(0).ConversationFactor = 1
+        UnitCatalog.UnitTables.MomentUnits(0).UnitComment = "Nm"
+        UnitCatalog.UnitTables.MomentUnits(1).UnitName = "N*cm"
+        UnitCatalog.UnitTables.MomentUnits(1).ConversationFactor = 1000
+        UnitCatalog.UnitTables.MomentUnits(2).UnitName = "N*mm"
+        UnitCatalog.UnitTables.MomentUnits(2).ConversationFactor = 0.001
+        UnitCatalog.UnitTables.MomentUnits(3).UnitName = "kp*m" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(3).ConversationFactor = 0.10197162129779283
+        UnitCatalog.UnitTables.MomentUnits(4).UnitName = "kp*cm" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(4).ConversationFactor = 0.0010197162129779282
+        UnitCatalog.UnitTables.MomentUnits(5).UnitName = "kp*mm" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(5).ConversationFactor = 0.00010197162129779283
+        UnitCatalog.UnitTables.MomentUnits(6).UnitName = "kN*cm" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(6).ConversationFactor = 0.06852176585679175
+        UnitCatalog.UnitTables.MomentUnits(7).UnitName = "kN*ft" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(7).ConversationFactor = 0.005710147154732646
+        UnitCatalog.UnitTables.MomentUnits(8).UnitName = "lb*ft" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(8).ConversationFactor = 2.2046226218487757
+        UnitCatalog.UnitTables.MomentUnits(9).UnitName = "lb*in" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(9).ConversationFactor = 1000000
+        UnitCatalog.UnitTables.MomentUnits(10).UnitName = "lb*in/rd"
+        UnitCatalog.UnitTables.MomentUnits(10).ConversationFactor = 1000000000
+        UnitCatalog.UnitTables.MomentUnits(11).UnitName = "N*in"
+        UnitCatalog.UnitTables.MomentUnits(11).ConversationFactor = 100000
+        UnitCatalog.UnitTables.MomentUnits(12).UnitName = "N*cm (*)"
+        UnitCatalog.UnitTables.MomentUnits(12).ConversationFactor = 10000
+        UnitCatalog.UnitTables.MomentUnits(13).UnitName = "N*mm (*)"
+        UnitCatalog.UnitTables.MomentUnits(13).ConversationFactor = 5000
+        UnitCatalog.UnitTables.MomentUnits(14).UnitName = "kp*cm"
+        UnitCatalog.UnitTables.MomentUnits(14).ConversationFactor = 15432.35835294143
+        UnitCatalog.UnitTables.MomentUnits(15).UnitName = "kp*in"
+        UnitCatalog.UnitTables.MomentUnits(15).ConversationFactor = 32.15074656862798
+        UnitCatalog.UnitTables.MomentUnits(16).UnitName = "kN*mm"
+        UnitCatalog.UnitTables.MomentUnits(16).ConversationFactor = 0.001102311310924388
+        UnitCatalog.UnitTables.MomentUnits(17).UnitName = "m*Tn"
+        UnitCatalog.UnitTables.MomentUnits(17).ConversationFactor = 0.0009842065276110606
+        UnitCatalog.UnitTables.MomentUnits(18).UnitName = "m*Tons"
+        UnitCatalog.UnitTables.MomentUnits(18).ConversationFactor = 35.273368606701936
+
+
+        UnitCatalog.UnitTables.AccUnits = New UnitCatalog.UnitEntry(5) {}
+        UnitCatalog.UnitTables.AccUnits(0).UnitName = "m/s" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AccUnits(0).ConversationFactor = 1
+        UnitCatalog.UnitTables.AccUnits(1).UnitName = ChrW(177) & "g"
+        UnitCatalog.UnitTables.AccUnits(1).ConversationFactor = 9.80665
+        UnitCatalog.UnitTables.AccUnits(2).UnitName = "km/s" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AccUnits(2).ConversationFactor = 980.665
+        UnitCatalog.UnitTables.AccUnits(3).UnitName = "cm/s" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AccUnits(3).ConversationFactor = 9806.65
+        UnitCatalog.UnitTables.AccUnits(4).UnitName = "ft/s" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AccUnits(4).ConversationFactor = 32.17404855643044
+        UnitCatalog.UnitTables.AccUnits(5).UnitName = "in/s" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AccUnits(5).ConversationFactor = 386.08858267716533
+
+        UnitCatalog.UnitTables.AngleUnits = New UnitCatalog.UnitEntry(8) {}
+        UnitCatalog.UnitTables.AngleUnits(0).UnitName = "Rad"
+        UnitCatalog.UnitTables.AngleUnits(0).ConversationFactor = 1
+        UnitCatalog.UnitTables.AngleUnits(1).UnitName = "Min"
+        UnitCatalog.UnitTables.AngleUnits(1).ConversationFactor = 0.016666666666666666
+        UnitCatalog.UnitTables.AngleUnits(2).UnitName = "Sec"
+        UnitCatalog.UnitTables.AngleUnits(2).ConversationFactor = 0.0002777777777777778
+        UnitCatalog.UnitTables.AngleUnits(3).UnitName = "'"
+        UnitCatalog.UnitTables.AngleUnits(3).ConversationFactor = 0.000011574074074074073
+        UnitCatalog.UnitTables.AngleUnits(4).UnitName = "''"
+        UnitCatalog.UnitTables.AngleUnits(4).ConversationFactor = 0.0000016534391534391533
+        UnitCatalog.UnitTables.AngleUnits(5).UnitName = "Grad"
+        UnitCatalog.UnitTables.AngleUnits(5).ConversationFactor = 0.00000003168808781402895
+        UnitCatalog.UnitTables.AngleUnits(6).UnitName = "Deg" & ChrW(&HB3)
+        UnitCatalog.UnitTables.AngleUnits(6).ConversationFactor = 1000
+        UnitCatalog.UnitTables.AngleUnits(7).UnitName = "Deg" & ChrW(&HB3) & " (*)"
+        UnitCatalog.UnitTables.AngleUnits(7).ConversationFactor = 1000000
+        UnitCatalog.UnitTables.AngleUnits(8).UnitName = "Deg" & ChrW(&HB3) & " (**)"
+        UnitCatalog.UnitTables.AngleUnits(8).ConversationFactor = 1000000000
+
+    End Sub
+
+
+    Private Sub FrmUnits22_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Me.FillUnitTable()
+        ' The tables must exist before any radio handler fills the combos, so they are built here
+        ' on Load.
+        BuildUnitConvertor()
+
+    End Sub
+
+    ''' <summary>
+    ''' OkButton is also the form's CancelButton, so pressing Esc lands here too.
+    ''' </summary>
+    Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
+        Me.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' The result is value × factor(target) ÷ factor(source). Example with AccUnits: 2 from index 0
+    ''' (factor 1) to index 1 (factor 9.80665) gives 2 × 9.80665 ÷ 1 = 19.6133. The checked radio
+    ''' picks the table; with none checked, ResultBox is left as it was.
+    ''' </summary>
+    Public Sub Convert()
+        ' J and K start at 0. A combo text that matches no name, such as the empty text while a
+        ' list is being refilled, falls back to entry 0, whose factor is 1.
+        Dim I, J, K As Integer
+        If MassRadio.Checked Then
+            For I = 0 To UnitCatalog.UnitTables.MomentUnits.Length - 1
+                ' Both combos are DropDownList, so their Text is either empty or one of the names
+                ' added by the radio handlers. If two names in a table were equal, the last one
+                ' would win.
+                If SourceUnitCombo.Text = UnitCatalog.UnitTables.MomentUnits(I).UnitName Then J = I
+                If TargetUnitCombo.Text = UnitCatalog.UnitTables.MomentUnits(I).UnitName Then K = I
+            Next
+            ' Val reads only leading numeric characters, always with "." as the decimal separator
+            ' whatever the culture. Text that does not start with a number gives 0 rather than an
+            ' error. The Double result is turned into text with the current culture.
+            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.MomentUnits(K).ConversationFactor / UnitCatalog.UnitTables.MomentUnits(J).ConversationFactor
+        ElseIf LengthRadio.Checked Then
+            For I = 0 To UnitCatalog.UnitTables.FLUnits.Length - 1
+                If SourceUnitCombo.Text = UnitCatalog.UnitTables.FLUnits(I).UnitName Then J = I
+                If TargetUnitCombo.Text = UnitCatalog.UnitTables.FLUnits(I).UnitName Then K = I
+            Next
+            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.FLUnits(K).ConversationFactor / UnitCatalog.UnitTables.FLUnits(J).ConversationFactor
+            ' Only this branch writes SourceNotesBox; in the other categories it keeps whatever
+            ' text it had before.
+            SourceNotesBox.Text = UnitCatalog.UnitTables.FLUnits(J).UnitComment
+        ElseIf AreaRadio.Checked Then
+            For I = 0 To UnitCatalog.UnitTables.LoadUnits.Length - 1
+                If SourceUnitCombo.Text = UnitCatalog.UnitTables.LoadUnits(I).UnitName Then J = I
+                If TargetUnitCombo.Text = UnitCatalog.UnitTables.LoadUnits(I).UnitName Then K = I
+            Next
+            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.LoadUnits(K).ConversationFactor / UnitCatalog.UnitTables.LoadUnits(J).ConversationFactor
+        ElseIf VolumeRadio.Checked Then
+            For I = 0 To UnitCatalog.UnitTables.PressUnits.Length - 1
+                If SourceUnitCombo.Text = UnitCatalog.UnitTables.PressUnits(I).UnitName Then J = I
+                If TargetUnitCombo.Text = UnitCatalog.UnitTables.PressUnits(I).UnitName Then K = I
+            Next
+            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.PressUnits(K).ConversationFactor / UnitCatalog.UnitTables.PressUnits(J).ConversationFactor
+        ElseIf AccelerationRadio.Checked Then
+            For I = 0 To UnitCatalog.UnitTables.AccUnits.Length - 1
+                If SourceUnitCombo.Text = UnitCatalog.UnitTables.AccUnits(I).UnitName Then J = I
+                If TargetUnitCombo.Text = UnitCatalog.UnitTables.AccUnits(I).UnitName Then K = I
+            Next
+            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.AccUnits(K).ConversationFactor / UnitCatalog.UnitTables.AccUnits(J).ConversationFactor
+        ElseIf TimeRadio.Checked Then
+            For I = 0 To UnitCatalog.UnitTables.AngleUnits.Length - 1
+                If SourceUnitCombo.Text = UnitCatalog.UnitTables.AngleUnits(I).UnitName Then J = I
+                If TargetUnitCombo.Text = UnitCatalog.UnitTables.AngleUnits(I).UnitName Then K = I
+            Next
+            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.AngleUnits(K).ConversationFactor / UnitCatalog.UnitTables.AngleUnits(J).ConversationFactor
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' In this class Convert runs only on combo selection changes. Typing in ValueBox does not
+    ''' refresh ResultBox until a unit is picked again.
+    ''' </summary>
+    Private Sub TargetUnitCombo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TargetUnitCombo.SelectedIndexChanged
+        Convert()
+    End Sub
+
+    Private Sub SourceUnitCombo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SourceUnitCombo.SelectedIndexChanged
+        Convert()
+    End Sub
+
+    ''' <summary>
+    ''' Checked is not tested here, so this runs both when LengthRadio is checked and when it is
+    ''' cleared, rebuilding both lists each time.
+    ''' </summary>
+    Private Sub LengthRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LengthRadio.CheckedChanged
+        SourceUnitCombo.Items.Clear()
+        TargetUnitCombo.Items.Clear()
+        For I = 0 To UnitCatalog.UnitTables.FLUnits.Length - 1
+            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.FLUnits(I).UnitName)
+            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.FLUnits(I).UnitName)
+        Next
+        ' Setting SelectedIndex raises SelectedIndexChanged and so runs Convert. While only the
+        ' source is set, the target text is still empty and K falls back to 0. Index 0 needs a
+        ' non-empty table.
+        SourceUnitCombo.SelectedIndex = 0
+        TargetUnitCombo.SelectedIndex = 0
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern as LengthRadio_CheckedChanged, filled from MomentUnits; it runs on both check
+    ''' and uncheck.
+    ''' </summary>
+    Private Sub MassRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MassRadio.CheckedChanged
+        SourceUnitCombo.Items.Clear()
+        TargetUnitCombo.Items.Clear()
+        For I = 0 To UnitCatalog.UnitTables.MomentUnits.Length - 1
+            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.MomentUnits(I).UnitName)
+            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.MomentUnits(I).UnitName)
+        Next
+        SourceUnitCombo.SelectedIndex = 0
+        TargetUnitCombo.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern, filled from LoadUnits. PressUnits uses the same names, but the two tables are
+    ''' never mixed in one lookup.
+    ''' </summary>
+    Private Sub AreaRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AreaRadio.CheckedChanged
+        SourceUnitCombo.Items.Clear()
+        TargetUnitCombo.Items.Clear()
+        For I = 0 To UnitCatalog.UnitTables.LoadUnits.Length - 1
+            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.LoadUnits(I).UnitName)
+            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.LoadUnits(I).UnitName)
+        Next
+        SourceUnitCombo.SelectedIndex = 0
+        TargetUnitCombo.SelectedIndex = 0
+    End Sub
+
+    Private Sub VolumeRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VolumeRadio.CheckedChanged
+        SourceUnitCombo.Items.Clear()
+        TargetUnitCombo.Items.Clear()
+        For I = 0 To UnitCatalog.UnitTables.PressUnits.Length - 1
+            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.PressUnits(I).UnitName)
+            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.PressUnits(I).UnitName)
+        Next
+        SourceUnitCombo.SelectedIndex = 0
+        TargetUnitCombo.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern, filled from AccUnits.
+    ''' </summary>
+    Private Sub AccelerationRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AccelerationRadio.CheckedChanged
+        SourceUnitCombo.Items.Clear()
+        TargetUnitCombo.Items.Clear()
+        For I = 0 To UnitCatalog.UnitTables.AccUnits.Length - 1
+            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.AccUnits(I).UnitName)
+            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.AccUnits(I).UnitName)
+        Next
+        SourceUnitCombo.SelectedIndex = 0
+        TargetUnitCombo.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern, filled from AngleUnits.
+    ''' </summary>
+    Private Sub TimeRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimeRadio.CheckedChanged
+        SourceUnitCombo.Items.Clear()
+        TargetUnitCombo.Items.Clear()
+        For I = 0 To UnitCatalog.UnitTables.AngleUnits.Length - 1
+            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.AngleUnits(I).UnitName)
+            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.AngleUnits(I).UnitName)
+        Next
+        SourceUnitCombo.SelectedIndex = 0
+        TargetUnitCombo.SelectedIndex = 0
+    End Sub
+
+    Private Sub RadioGroup_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioGroup.Enter
+
+    End Sub
+End Class
