@@ -54,8 +54,54 @@ Partial Friend Module AppState
         Public BendingMoment As Double
         Public Deflection As Double
         Public Rotation As Double
+        Public SymbolSize As Double
+        Public AxialScale As Double
+        Public ShearScale As Double
+        Public MomentScale As Double
+        Public DeformationScale As Double
     End Structure
 
+
+    ''' <summary>
+    ''' What the canvas shows. The first six values are the drawings in their order; the other
+    ''' names are the ones callers use for the same drawings.
+    ''' </summary>
+    Enum ExportOptions
+        Model = 0
+        AxialForce = 1
+        ShearForce = 2
+        BendingMoment = 3
+        DeformedShape = 4
+        Reactions = 5
+        WholeModel = Model
+        Elements = Model
+        Geometry = Model
+        None = Model
+        NO = Model
+        asModellingMode = Model
+        dSelect = Model
+        AxialForces = AxialForce
+        DeformedStructure = DeformedShape
+        StructureDeformed = DeformedShape
+        dDrawNetwork = DeformedShape
+        EquilibriumCalculations = Reactions
+        Ruler = Reactions
+        dModeFive = Reactions
+    End Enum
+
+    ''' <summary>
+    ''' What the mouse does on the canvas: draw (the start mode), idle, pan, zoom or zoom window.
+    ''' </summary>
+    Enum DisplayOptions
+        Draw = 0
+        ModelMode = Draw
+        ZoomNO = Draw
+        IdleMode = 1
+        [Default] = IdleMode
+        Pan = 2
+        Zoom = 3
+        ZoomWindow = 4
+    End Enum
 
     Structure ViewState
         Public Transform As ScaleTransform

@@ -50,10 +50,12 @@ Module BeamModelIO
                     Dim SaveVersion As String = Work_String(1)
                 Else
                     MsgBox(ProjectVersionHistory(66), MsgBoxStyle.Critical, Nothing)
-                    Call StatusNotifier.AddToMessageLog(My.Forms.MainForm.StatusLabel, ProjectVersionHistory(66), StatusNotifier.NotificationKind.Error, 4)
+                    Call StatusNotifier.AddToMessageLog(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(66), StatusNotifier.NotificationKind.Error, 4)
                     Return False
                 End If
 
+                ' The file is read into InputModel, so results of the model it held are stale.
+                InputModel.Analyzed = False
                 ' VerXuc is a string compared against numbers. A value that matches neither case
                 ' reads no model data, yet the method still sets FilePath and returns True.
                 Select Case VerXuc
@@ -215,7 +217,7 @@ Module BeamModelIO
                         ' Only the version 1 path resets export settings and redraws the model.
                         ' Version 2 imports leave the display to the caller.
                         AppState.ExportSettings = AppState.ExportOptions.None
-                        ModelRenderer.AnimateTransition(My.Forms.MainForm.ModelPictureBox, AppState.View, False, True, AppState.ExportSettings)
+                        ModelRenderer.AnimateTransition(My.Forms.frmMain.ModelPictureBox, AppState.View, False, True, AppState.ExportSettings)
 
                     Case 2
 
@@ -375,32 +377,32 @@ Module BeamModelIO
                         ' five result scales.
                         InputCalculationSetting.Transform.Scale = Val(key)
                         key = txtStream.ReadLine
-                        InputCalculationSetting.Transform.OffsetX = Val(key)
+                        InputCalculationSetting.Transform.OriginX = Val(key)
                         key = txtStream.ReadLine
-                        InputCalculationSetting.Transform.OffsetY = Val(key)
+                        InputCalculationSetting.Transform.OriginY = Val(key)
                         key = txtStream.ReadLine
-                        InputCalculationSetting.Results.DisplacementScale = Val(key)
+                        InputCalculationSetting.Results.DeformationScale = Val(key)
                         key = txtStream.ReadLine
-                        InputCalculationSetting.Results.AxialForceScale = Val(key)
+                        InputCalculationSetting.Results.AxialScale = Val(key)
                         key = txtStream.ReadLine
-                        InputCalculationSetting.Results.ShearForceScale = Val(key)
+                        InputCalculationSetting.Results.ShearScale = Val(key)
                         key = txtStream.ReadLine
-                        InputCalculationSetting.Results.BendingMomentScale = Val(key)
+                        InputCalculationSetting.Results.MomentScale = Val(key)
                         key = txtStream.ReadLine
-                        InputCalculationSetting.Results.ReactionScale = Val(key)
+                        InputCalculationSetting.Results.SymbolSize = Val(key)
                 End Select
 EOF:
                 txtStream.Close()
             End Using
             AppState.FilePath = file
-            If PrintOutput = True Then Call StatusNotifier.AddToMessageLog(My.Forms.MainForm.StatusLabel, ProjectVersionHistory(63) & Path.GetFileName(AppState.FilePath) & ProjectVersionHistory(29), StatusNotifier.NotificationKind.Success, 4)
+            If PrintOutput = True Then Call StatusNotifier.AddToMessageLog(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(63) & Path.GetFileName(AppState.FilePath) & ProjectVersionHistory(29), StatusNotifier.NotificationKind.Success, 4)
             ' The saved-state snapshot is taken from ModelAndAnalysis.Model and AppState.View, not
             ' from the InputModel and InputCalculationSetting arguments.
             RefreshModelCache()
             ImportModelFile = True
         Catch ex As Exception
             MsgBox(ProjectVersionHistory(78) & ex.Message, MsgBoxStyle.Critical, Nothing)
-            Call StatusNotifier.AddToMessageLog(My.Forms.MainForm.StatusLabel, ProjectVersionHistory(78) & ex.Message, StatusNotifier.NotificationKind.Error, 4)
+            Call StatusNotifier.AddToMessageLog(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(78) & ex.Message, StatusNotifier.NotificationKind.Error, 4)
             ImportModelFile = False
         End Try
     End Function
@@ -527,13 +529,13 @@ EOF:
                 ' The display block must keep this order to match the importer and
                 ' RefreshModelCache.
                 projectFile.WriteLine(CStr(AppState.View.Transform.Scale))
-                projectFile.WriteLine(CStr(AppState.View.Transform.OffsetX))
-                projectFile.WriteLine(CStr(AppState.View.Transform.OffsetY))
-                projectFile.WriteLine(CStr(AppState.View.Results.DisplacementScale))
-                projectFile.WriteLine(CStr(AppState.View.Results.AxialForceScale))
-                projectFile.WriteLine(CStr(AppState.View.Results.ShearForceScale))
-                projectFile.WriteLine(CStr(AppState.View.Results.BendingMomentScale))
-                projectFile.WriteLine(CStr(AppState.View.Results.ReactionScale))
+                projectFile.WriteLine(CStr(AppState.View.Transform.OriginX))
+                projectFile.WriteLine(CStr(AppState.View.Transform.OriginY))
+                projectFile.WriteLine(CStr(AppState.View.Results.DeformationScale))
+                projectFile.WriteLine(CStr(AppState.View.Results.AxialScale))
+                projectFile.WriteLine(CStr(AppState.View.Results.ShearScale))
+                projectFile.WriteLine(CStr(AppState.View.Results.MomentScale))
+                projectFile.WriteLine(CStr(AppState.View.Results.SymbolSize))
 
                 projectFile.Close()
                 ' The snapshot is refreshed only after the file is closed without error, so a
@@ -542,14 +544,14 @@ EOF:
 
                 AppState.FilePath = file
 
-                Call StatusNotifier.AddToMessageLog(My.Forms.MainForm.StatusLabel, ProjectVersionHistory(63) & Path.GetFileName(AppState.FilePath) & ProjectVersionHistory(73), StatusNotifier.NotificationKind.Success, 4)
+                Call StatusNotifier.AddToMessageLog(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(63) & Path.GetFileName(AppState.FilePath) & ProjectVersionHistory(73), StatusNotifier.NotificationKind.Success, 4)
 
                 ExportModelFile = True
             End Using
 
         Catch ex As Exception
             MsgBox(ProjectVersionHistory(82) & ex.Message, MsgBoxStyle.Critical, Nothing)
-            Call StatusNotifier.AddToMessageLog(My.Forms.MainForm.StatusLabel, ProjectVersionHistory(82) & ex.Message, StatusNotifier.NotificationKind.Error, 4)
+            Call StatusNotifier.AddToMessageLog(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(82) & ex.Message, StatusNotifier.NotificationKind.Error, 4)
             ExportModelFile = False
         End Try
     End Function
@@ -560,13 +562,13 @@ EOF:
     Public Sub RefreshModelCache()
         AppState.BaseModel = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(ModelAndAnalysis.Model)
         AppState.LoadValues(0) = AppState.View.Transform.Scale
-        AppState.LoadValues(1) = AppState.View.Transform.OffsetX
-        AppState.LoadValues(2) = AppState.View.Transform.OffsetY
-        AppState.LoadValues(3) = AppState.View.Results.DisplacementScale
-        AppState.LoadValues(4) = AppState.View.Results.AxialForceScale
-        AppState.LoadValues(5) = AppState.View.Results.ShearForceScale
-        AppState.LoadValues(6) = AppState.View.Results.BendingMomentScale
-        AppState.LoadValues(7) = AppState.View.Results.ReactionScale
+        AppState.LoadValues(1) = AppState.View.Transform.OriginX
+        AppState.LoadValues(2) = AppState.View.Transform.OriginY
+        AppState.LoadValues(3) = AppState.View.Results.DeformationScale
+        AppState.LoadValues(4) = AppState.View.Results.AxialScale
+        AppState.LoadValues(5) = AppState.View.Results.ShearScale
+        AppState.LoadValues(6) = AppState.View.Results.MomentScale
+        AppState.LoadValues(7) = AppState.View.Results.SymbolSize
     End Sub
     Private Sub ReleaseComObject(ByVal obj As Object)
         Try
@@ -586,27 +588,26 @@ EOF:
         If ModelAndAnalysis.Model.GetNodeCount() = 0 AndAlso ModelAndAnalysis.Model.NumELEMENTS = 0 AndAlso ModelAndAnalysis.Model.NumMATERIALS = 0 AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 Then
             Return False
         Else
-            If ModelAndAnalysis.Model IsNot AppState.BaseModel Then Return True
+            If ModelAndAnalysis.Model <> AppState.BaseModel Then Return True
             ' Values are compared exactly, so any change to a scale or offset, however small,
             ' counts as unsaved.
             If AppState.LoadValues(0) <> AppState.View.Transform.Scale Then Return True
-            If AppState.LoadValues(1) <> AppState.View.Transform.OffsetX Then Return True
-            If AppState.LoadValues(2) <> AppState.View.Transform.OffsetY Then Return True
-            If AppState.LoadValues(3) <> AppState.View.Results.DisplacementScale Then Return True
-            If AppState.LoadValues(4) <> AppState.View.Results.AxialForceScale Then Return True
-            If AppState.LoadValues(5) <> AppState.View.Results.ShearForceScale Then Return True
-            If AppState.LoadValues(6) <> AppState.View.Results.BendingMomentScale Then Return True
-            If AppState.LoadValues(7) <> AppState.View.Results.ReactionScale Then Return True
+            If AppState.LoadValues(1) <> AppState.View.Transform.OriginX Then Return True
+            If AppState.LoadValues(2) <> AppState.View.Transform.OriginY Then Return True
+            If AppState.LoadValues(3) <> AppState.View.Results.DeformationScale Then Return True
+            If AppState.LoadValues(4) <> AppState.View.Results.AxialScale Then Return True
+            If AppState.LoadValues(5) <> AppState.View.Results.ShearScale Then Return True
+            If AppState.LoadValues(6) <> AppState.View.Results.MomentScale Then Return True
+            If AppState.LoadValues(7) <> AppState.View.Results.SymbolSize Then Return True
             Return False
         End If
     End Function
 
     Public Function IsVersionNewer(ByVal InstalledVersion As Version, ByVal OnlineVersion As Version) As Boolean
-        Dim OnlineVersionString As String = OnlineVersion.ToString
-        Dim OnlineVersionArray As String() = Utilities.SplitNonEmpty(OnlineVersionString)
-        ' Both version strings must split into at least four parts, otherwise indexing below
-        ' throws to the caller.
-        Dim InstalledVersionArray As String() = Utilities.SplitNonEmpty(InstalledVersion.ToString)
+        Dim OnlineVersionArray As Integer() = {OnlineVersion.Major, OnlineVersion.Minor, OnlineVersion.Build, OnlineVersion.Revision}
+        ' The four parts (major, minor, build, revision) are compared in turn; True when the
+        ' first argument is the higher version.
+        Dim InstalledVersionArray As Integer() = {InstalledVersion.Major, InstalledVersion.Minor, InstalledVersion.Build, InstalledVersion.Revision}
         Dim IsOnline As Boolean = False
 
         If Val(InstalledVersionArray(0)) > Val(OnlineVersionArray(0)) Then

@@ -76,7 +76,7 @@ Friend Module ComplexNumbers
             Dim x As Double = a.Imaginary 'Im(a)
             Dim p As Double = b.Real 'Re(b)
             Dim q As Double = b.Imaginary 'Im(b)
-            Dim ab As Double = a.abs()
+            Dim ab As Double = a.Argument()
             Dim max_f As Double = Math.Pow(Math.Pow(y, 2) + Math.Pow(x, 2), p / 2) * Math.Exp(-q * ab)
             Dim f_a As Double = p * ab + (1 / 2) * q * Math.Log(Math.Pow(y, 2) + Math.Pow(x, 2))
             Dim ff As ComplexNumber
@@ -94,6 +94,17 @@ Friend Module ComplexNumbers
         Public Shared Operator <>(ByVal a As ComplexNumber, ByVal b As ComplexNumber) As Boolean
             If a.Real.Equals(b.Real) And a.Imaginary.Equals(b.Imaginary) Then Return False Else Return True
         End Operator
+
+        ''' <summary>
+        ''' Angle from the positive real axis, in radians (-pi to pi).
+        ''' </summary>
+        Public Function Argument() As Double
+            Return Math.Atan2(Imaginary, Real)
+        End Function
+
+        Public Function Modulus() As Double
+            Return Math.Sqrt(Real * Real + Imaginary * Imaginary)
+        End Function
 
         Public Overrides Function ToString() As String
             Dim a As Double = Me.Real

@@ -72,8 +72,8 @@ Partial Class FrmImportDXF
         Me.BrowseButton.Name = "btnClear"
         Me.BrowseButton.Size = New System.Drawing.Size(79, 27)
         Me.BrowseButton.TabIndex = 22
-        Me.BrowseButton.Text = "Clear"
-        Me.ToolTip.SetToolTip(Me.BrowseButton, "Click here to clear result of operations.")
+        Me.BrowseButton.Text = "Import..."
+        Me.ToolTip.SetToolTip(Me.BrowseButton, "Choose a DXF file and import it.")
         Me.BrowseButton.UseVisualStyleBackColor = True
         '
         'LogTextBox
@@ -165,7 +165,7 @@ Partial Class FrmImportDXF
         Me.BlockCheckBox.Size = New System.Drawing.Size(279, 17)
         Me.BlockCheckBox.TabIndex = 29
         Me.BlockCheckBox.Tag = ""
-        Me.BlockCheckBox.Text = "Scale to fit  (Images are scaled to fit into the window)"
+        Me.BlockCheckBox.Text = "2D only  (Lines with a Z coordinate other than 0 are skipped)"
         Me.ToolTip.SetToolTip(Me.BlockCheckBox, resources.GetString("chkScale.ToolTip"))
         Me.BlockCheckBox.UseVisualStyleBackColor = True
         '
@@ -193,7 +193,7 @@ Partial Class FrmImportDXF
         Me.HelpButton.Name = "btnOpenFile"
         Me.HelpButton.Size = New System.Drawing.Size(22, 22)
         Me.HelpButton.TabIndex = 102
-        Me.ToolTip.SetToolTip(Me.HelpButton, "Open File")
+        Me.ToolTip.SetToolTip(Me.HelpButton, "Help")
         Me.HelpButton.UseVisualStyleBackColor = True
         '
         'HelpProvider

@@ -22,9 +22,9 @@ Public Class FrmImportDXF
                     ' The model is cleared before the file is opened, so a read error leaves it
                     ' empty or partly built. Both counts are set to 0, so the node searches below
                     ' never index the arrays set to Nothing.
-                    If BlockCheckBox.Checked = True Then
+                    If LineCheckBox.Checked = True Then
                         'New Model
-                        ModelAndAnalysis.Model.NumNODES = 0
+                        ModelAndAnalysis.Model.SetNodeCount(0)
                         ModelAndAnalysis.Model.NumELEMENTS = 0
                         ModelAndAnalysis.Model.Node = Nothing
                         ModelAndAnalysis.Model.Element = Nothing
@@ -40,8 +40,8 @@ Public Class FrmImportDXF
                         Dim tmpX, tmpY, tmpZ, tmpXlast, tmpYlast, tmpZlast As Double
                         Dim i As Integer
                         ' The file is read as pairs of lines: a group code, then its value. The
-                        ' loop stops when ENDSEC appears in either line of a pair.
-                        Do While strline <> "ENDSEC" AndAlso stritem <> "ENDSEC"
+                        ' loop reads through all sections and stops at EOF or the end of the file.
+                        Do While strline IsNot Nothing AndAlso stritem <> "EOF"
                             strline = objReader.ReadLine()
                             stritem = objReader.ReadLine()
 
@@ -52,7 +52,7 @@ Public Class FrmImportDXF
                                 ' Codes 10, 20 and 30 are the start point and 11, 21 and 31 the
                                 ' end point. Reading stops at code 31, so any later values of the
                                 ' same entity are left to the outer loop.
-                                Do Until CDbl(strline) = 31
+                                Do Until strline Is Nothing OrElse CDbl(strline) = 31
                                     strline = objReader.ReadLine()
                                     stritem = objReader.ReadLine()
 
@@ -76,9 +76,9 @@ Public Class FrmImportDXF
                                 ' With SkipZeroCheckBox checked, a line is kept only when its
                                 ' start and end Z are both 0. With it unchecked, every line is
                                 ' kept and Z is dropped.
-                                If SkipZeroCheckBox.Checked = True AndAlso tmpZ = 0 AndAlso tmpZlast = 0 Then
+                                If BlockCheckBox.Checked = True AndAlso tmpZ = 0 AndAlso tmpZlast = 0 Then
                                     'Must be 2 dimensional
-                                ElseIf SkipZeroCheckBox.Checked Then
+                                ElseIf BlockCheckBox.Checked Then
                                     Continue Do
                                 End If
 
@@ -89,14 +89,14 @@ Public Class FrmImportDXF
                                 ' Node numbers are 1-based over the zero-based Node array, so a
                                 ' match at Node(0) gives 1, and 0 means no match. Points match
                                 ' only on exact equality of both X and Y.
-                                For i = 1 To ModelAndAnalysis.Model.NumNODES
+                                For i = 1 To ModelAndAnalysis.Model.GetNodeCount()
                                     If ModelAndAnalysis.Model.Node(i - 1).X = tmpX AndAlso ModelAndAnalysis.Model.Node(i - 1).Y = tmpY Then
                                         HasNode1 = i
                                         Exit For
                                     End If
                                 Next
                                 HasNode2 = 0
-                                For i = 1 To ModelAndAnalysis.Model.NumNODES
+                                For i = 1 To ModelAndAnalysis.Model.GetNodeCount()
                                     If ModelAndAnalysis.Model.Node(i - 1).X = tmpXlast AndAlso ModelAndAnalysis.Model.Node(i - 1).Y = tmpYlast Then
                                         HasNode2 = i
                                         Exit For
@@ -106,28 +106,29 @@ Public Class FrmImportDXF
                                 ' node_add. An end that is already in the model is reused, so
                                 ' lines that share a point share a node.
                                 If HasNode1 = 0 AndAlso HasNode2 = 0 Then
-                                    ModelAndAnalysis.Model.node_add(tmpX, tmpY)
-                                    HasNode1 = ModelAndAnalysis.Model.NumNODES
-                                    ModelAndAnalysis.Model.node_add(tmpXlast, tmpYlast)
-                                    HasNode2 = ModelAndAnalysis.Model.NumNODES
+                                    ModelAndAnalysis.Model.AddNode(tmpX, tmpY)
+                                    HasNode1 = ModelAndAnalysis.Model.GetNodeCount()
+                                    ModelAndAnalysis.Model.AddNode(tmpXlast, tmpYlast)
+                                    HasNode2 = ModelAndAnalysis.Model.GetNodeCount()
                                 ElseIf HasNode1 <> 0 AndAlso HasNode2 = 0 Then
-                                    ModelAndAnalysis.Model.node_add(tmpXlast, tmpYlast)
-                                    HasNode2 = ModelAndAnalysis.Model.NumNODES
+                                    ModelAndAnalysis.Model.AddNode(tmpXlast, tmpYlast)
+                                    HasNode2 = ModelAndAnalysis.Model.GetNodeCount()
                                 ElseIf HasNode1 = 0 AndAlso HasNode2 <> 0 Then
-                                    ModelAndAnalysis.Model.node_add(tmpX, tmpY)
-                                    HasNode1 = ModelAndAnalysis.Model.NumNODES
+                                    ModelAndAnalysis.Model.AddNode(tmpX, tmpY)
+                                    HasNode1 = ModelAndAnalysis.Model.GetNodeCount()
                                 ElseIf HasNode1 <> 0 AndAlso HasNode2 <> 0 Then
                                     'Do nothing
                                 End If
 
                                 'Add new element
-                                ModelAndAnalysis.Model.element_add(1, 1, HasNode1, HasNode2, False, False)
+                                ModelAndAnalysis.Model.AddElement(1, 1, HasNode1, HasNode2, False, False)
 
-                            ElseIf LineCheckBox.Checked = True AndAlso CDbl(strline) = 0 AndAlso stritem = "LIGHTWEIGHT_POLYLINE" Then
-                                ' Reading stops at the first code 30. Each such entity therefore
-                                ' gives at most one point, taken from the last 10 and 20 before
-                                ' it, and adds no element.
-                                Do Until CDbl(strline) = 30
+                            ElseIf SkipZeroCheckBox.Checked = True AndAlso CDbl(strline) = 0 AndAlso stritem = "LWPOLYLINE" Then
+                                ' Reading stops at the first code 20. Each such entity therefore
+                                ' gives at most one point, its first vertex, and adds no element.
+                                ' Its Z is the elevation (code 38), 0 when not given.
+                                tmpZ = 0
+                                Do Until strline Is Nothing OrElse CDbl(strline) = 20
                                     strline = objReader.ReadLine()
                                     stritem = objReader.ReadLine()
 
@@ -136,20 +137,20 @@ Public Class FrmImportDXF
                                             tmpX = Val(stritem)
                                         Case 20
                                             tmpY = Val(stritem)
-                                        Case 30
+                                        Case 38
                                             tmpZ = Val(stritem)
                                     End Select
                                 Loop
-                                If SkipZeroCheckBox.Checked = True AndAlso tmpZ = 0 Then
+                                If BlockCheckBox.Checked = True AndAlso tmpZ = 0 Then
                                     'Must be 2 dimensional
-                                ElseIf SkipZeroCheckBox.Checked Then
+                                ElseIf BlockCheckBox.Checked Then
                                     Continue Do
                                 End If
 
                                 'All Coordinates is taken from DXF file is reading from file
                                 Dim HasNode As Integer
                                 HasNode = 0
-                                For i = 1 To ModelAndAnalysis.Model.NumNODES
+                                For i = 1 To ModelAndAnalysis.Model.GetNodeCount()
                                     If ModelAndAnalysis.Model.Node(i - 1).X = tmpX AndAlso ModelAndAnalysis.Model.Node(i - 1).Y = tmpY Then
                                         HasNode = i
                                         Exit For
@@ -158,7 +159,7 @@ Public Class FrmImportDXF
 
                                 ' A point equal to an existing node is not added again.
                                 If HasNode = 0 Then
-                                    ModelAndAnalysis.Model.node_add(tmpX, tmpY)
+                                    ModelAndAnalysis.Model.AddNode(tmpX, tmpY)
                                 End If
 
                             End If
@@ -171,13 +172,13 @@ Public Class FrmImportDXF
                         ModelRenderer.RenderPicture(MyInstances.GetForms().MainForm.ModelPictureBox, AppState.View, AppState.ExportSettings)
                         objReader.Close()
 
-                        ' ReDim (100, 2) gives 101 rows of 3 values. Row 0 holds the view's X,
-                        ' Scale and Y, in that order.
+                        ' ReDim (100, 2) gives 101 rows of 3 values. Row 0 holds the view's
+                        ' Scale, X and Y, in that order (the order UndoView reads).
                         AppState.ElementCount = 0
                         ReDim AppState.Curve(100, 2)
-                        AppState.Curve(AppState.ElementCount, 0) = AppState.View.Transform.X
-                        AppState.Curve(AppState.ElementCount, 1) = AppState.View.Transform.Scale
-                        AppState.Curve(AppState.ElementCount, 2) = AppState.View.Transform.Y
+                        AppState.Curve(AppState.ElementCount, 0) = AppState.View.Transform.Scale
+                        AppState.Curve(AppState.ElementCount, 1) = AppState.View.Transform.OriginX
+                        AppState.Curve(AppState.ElementCount, 2) = AppState.View.Transform.OriginY
                         ' The dialog closes only after a complete import. On an error it stays
                         ' open after the message.
                         Me.Dispose()

@@ -52,9 +52,9 @@ Partial Public Class FrmResults
         If MyDgv.GetCellCount(DataGridViewElementStates.Selected) > 0 Then
             Try
                 Clipboard.SetDataObject(MyDgv.GetClipboardContent())
-                modMain_StatusStrip_Texts(Me.StatusStrip1, "Selected Data Copied to Clipboard !", StatusNotifier.NotificationKind.InfoMsg, 4)
+                StatusNotifier.ShowNotification(Me.LblOutput, "Selected Data Copied to Clipboard !", StatusNotifier.NotificationKind.InfoMsg, 4)
             Catch ex As System.Runtime.InteropServices.ExternalException
-                modMain_StatusStrip_Texts(Me.StatusStrip1, "The Clipboard could not be accessed. " + ex.Message, StatusNotifier.NotificationKind.ErrorMsg, 4)
+                StatusNotifier.ShowNotification(Me.LblOutput, "The Clipboard could not be accessed. " + ex.Message, StatusNotifier.NotificationKind.ErrorMsg, 4)
             End Try
         End If
     End Sub
@@ -80,24 +80,24 @@ Partial Public Class FrmResults
 
         ' Both panels share one position, and only one of them is made visible below, so they swap
         ' in place.
-        _panelResults.Top = _panelDiagram.Top
-        _panelResults.Left = _panelDiagram.Left
+        PnlCrossSectionPic.Top = PnlSection.Top
+        PnlCrossSectionPic.Left = PnlSection.Left
 
         ' Each radio pair is set to opposite values, so exactly one button of each pair is
         ' checked.
-        _radioSiUnits.Checked = Settings.Results_ElementLocalForcesAsDiagrams
-        _radioFootPound.Checked = Not Settings.Results_ElementLocalForcesAsDiagrams
-        RadioButton_Results_AnalysisReportUseColors.Checked = Settings.Results_AnalysisReportUseColors
-        RadioButton_Results_AnalysisReportDontUseColors.Checked = Not Settings.Results_AnalysisReportUseColors
+        RadSectionPropsActive.Checked = Settings.Results_ElementLocalForcesAsDiagrams
+        RadSectionPropsCold.Checked = Not Settings.Results_ElementLocalForcesAsDiagrams
+        RadResultLoadCombinationInternalForces.Checked = Settings.Results_AnalysisReportUseColors
+        RadResultLoadCasesInternalForces.Checked = Not Settings.Results_AnalysisReportUseColors
 
         ' The diagram panel is shown when local forces are drawn as diagrams, and the results
         ' panel otherwise.
         If Settings.Results_ElementLocalForcesAsDiagrams Then
-            _panelResults.Visible = False
-            _panelDiagram.Visible = True
+            PnlCrossSectionPic.Visible = False
+            PnlSection.Visible = True
         Else
-            _panelResults.Visible = True
-            _panelDiagram.Visible = False
+            PnlCrossSectionPic.Visible = True
+            PnlSection.Visible = False
         End If
 
         Dim intPic As Integer
@@ -105,16 +105,17 @@ Partial Public Class FrmResults
         ' Subtracting 1 gives the zero-based ImageList index, so counterclockwise shear gives 4
         ' and Images(3).
         If Settings.DrawNVM_AxialPositiveInTension Then intPic = 1 Else intPic = 2
-        ImageComboBox_AxialPositiveAlignment.Image = _imageListIcons.Images(intPic - 1)
+        PicSectionPropsActive.Image = ImageList1.Images(intPic - 1)
         If Settings.DrawNVM_ShearPositiveClockwise Then intPic = 3 Else intPic = 4
-        ImageComboBox_ShearPositiveAlignment.Image = _imageListIcons.Images(intPic - 1)
+        PicSectionPropsCold.Image = ImageList1.Images(intPic - 1)
         If Settings.DrawNVM_MomentPositiveBottomFiberTension Then intPic = 5 Else intPic = 6
-        Imagecombo_MomentPositiveAlignment.Image = _imageListIcons.Images(intPic - 1)
+        PicSectionPropsFire.Image = ImageList1.Images(intPic - 1)
 
         JustLoadedForm = False
+        PopulateAllFormElementsAndDraw()
 #End Region
 
-        If ModelAndAnalysis.Model.NumNodes > 10 Then
+        If ModelAndAnalysis.Model.GetNodeCount() > 10 Then
             My.Forms.FrmMain.Dispose()
         End If
     End Sub
@@ -126,30 +127,30 @@ Partial Public Class FrmResults
 
         ' Clearing first makes row N-1 the row of node N, which the header and colouring below
         ' rely on.
-        DataGridView1.Rows.Clear()
+        DgvMaterial.Rows.Clear()
 
         ' Nodes are numbered from 1 while matrix rows and grid rows start at 0, hence N-1.
-        For N = 1 To CInt(ModelAndAnalysis.Model.NumNodes)
-            DX = FormattedNumber(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(N - 1, 0), Settings.Decimals_Displacement)
-            DY = FormattedNumber(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(N - 1, 1), Settings.Decimals_Displacement)
-            RZ = FormattedNumber(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(N - 1, 2), Settings.Decimals_Rotation)
-            DataGridView1.Rows.Add(DX, DY, RZ, N)
-            DataGridView1.Rows(N - 1).HeaderCell.Value = CStr(N)
+        For N = 1 To CInt(ModelAndAnalysis.Model.GetNodeCount())
+            DX = NumberFormatter.FormatValue(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(N - 1, 0), Settings.Decimals_Displacement)
+            DY = NumberFormatter.FormatValue(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(N - 1, 1), Settings.Decimals_Displacement)
+            RZ = NumberFormatter.FormatValue(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(N - 1, 2), Settings.Decimals_Rotation)
+            DgvMaterial.Rows.Add(DX, DY, RZ)
+            DgvMaterial.Rows(N - 1).HeaderCell.Value = CStr(N)
 
             ' Spring colours are set before constraint colours, so a degree of freedom that is
             ' both sprung and restrained ends up in the constrained colour.
-            If ModelAndAnalysis.Model.Spring(N - 1).DXStif <> 0 Then DataGridView1.Item(0, N - 1).Style.BackColor = Settings.App_ColorSpringDOF
-            If ModelAndAnalysis.Model.Spring(N - 1).DYStif <> 0 Then DataGridView1.Item(1, N - 1).Style.BackColor = Settings.App_ColorSpringDOF
-            If ModelAndAnalysis.Model.Spring(N - 1).RZStif <> 0 Then DataGridView1.Item(2, N - 1).Style.BackColor = Settings.App_ColorSpringDOF
+            If ModelAndAnalysis.Model.Spring(N - 1).DXStif <> 0 Then DgvMaterial.Item(0, N - 1).Style.BackColor = Settings.App_ColorSpringDOF
+            If ModelAndAnalysis.Model.Spring(N - 1).DYStif <> 0 Then DgvMaterial.Item(1, N - 1).Style.BackColor = Settings.App_ColorSpringDOF
+            If ModelAndAnalysis.Model.Spring(N - 1).RZStif <> 0 Then DgvMaterial.Item(2, N - 1).Style.BackColor = Settings.App_ColorSpringDOF
 
-            If ModelAndAnalysis.Model.Constraint(N - 1).DXCon = True Then DataGridView1.Item(0, N - 1).Style.BackColor = Settings.App_ColorConstrainedDOF
-            If ModelAndAnalysis.Model.Constraint(N - 1).DYCon = True Then DataGridView1.Item(1, N - 1).Style.BackColor = Settings.App_ColorConstrainedDOF
-            If ModelAndAnalysis.Model.Constraint(N - 1).RZCon = True Then DataGridView1.Item(2, N - 1).Style.BackColor = Settings.App_ColorConstrainedDOF
+            If ModelAndAnalysis.Model.Constraint(N - 1).DXCon = True Then DgvMaterial.Item(0, N - 1).Style.BackColor = Settings.App_ColorConstrainedDOF
+            If ModelAndAnalysis.Model.Constraint(N - 1).DYCon = True Then DgvMaterial.Item(1, N - 1).Style.BackColor = Settings.App_ColorConstrainedDOF
+            If ModelAndAnalysis.Model.Constraint(N - 1).RZCon = True Then DgvMaterial.Item(2, N - 1).Style.BackColor = Settings.App_ColorConstrainedDOF
 
         Next
 
-        DataGridView1.TopLeftHeaderCell.Value = CStr("NODE")
-        If DataGridView1.RowCount > 10 Then DataGridView1.RowCount = 0
+        DgvMaterial.TopLeftHeaderCell.Value = CStr("NODE")
+        If DgvMaterial.RowCount > 10 Then DgvMaterial.RowCount = 0
 
     End Sub
     ''' <summary>
@@ -190,12 +191,12 @@ Partial Public Class FrmResults
             End If
         End If
 
-        sNumbers(0) = FormattedNumber(P_xI, Settings.Decimals_Force)
-        sNumbers(1) = FormattedNumber(V_yI, Settings.Decimals_Force)
-        sNumbers(2) = FormattedNumber(M_zI, Settings.Decimals_Moment)
-        sNumbers(3) = FormattedNumber(P_xJ, Settings.Decimals_Force)
-        sNumbers(4) = FormattedNumber(V_yJ, Settings.Decimals_Force)
-        sNumbers(5) = FormattedNumber(M_zJ, Settings.Decimals_Moment)
+        sNumbers(0) = NumberFormatter.FormatValue(P_xI, Settings.Decimals_Force)
+        sNumbers(1) = NumberFormatter.FormatValue(V_yI, Settings.Decimals_Force)
+        sNumbers(2) = NumberFormatter.FormatValue(M_zI, Settings.Decimals_Moment)
+        sNumbers(3) = NumberFormatter.FormatValue(P_xJ, Settings.Decimals_Force)
+        sNumbers(4) = NumberFormatter.FormatValue(V_yJ, Settings.Decimals_Force)
+        sNumbers(5) = NumberFormatter.FormatValue(M_zJ, Settings.Decimals_Moment)
 
         Return sNumbers
     End Function
@@ -207,7 +208,7 @@ Partial Public Class FrmResults
         Dim VyCUR As String, MzCUR As String, VyOUT As String, MzOUT As String
         Dim NVMi() As String
 
-        DataGridView_Table1.Rows.Clear()
+        DgvSectionPropsActive.Rows.Clear()
 
         For E = 1 To CInt(ModelAndAnalysis.Model.NumELEMENTS)
             Dim CURNode As Integer = CInt(ModelAndAnalysis.Model.Element(E - 1).NodeI)
@@ -220,19 +221,19 @@ Partial Public Class FrmResults
             NVMOUT = NVMi(3)
             VyOUT = NVMi(4)
             MzOUT = NVMi(5)
-            DataGridView_Table1.Rows.Add(CURNode.ToString, NVMCUR, VyCUR, MzCUR)
-            DataGridView_Table1.Rows.Add(OUTNode.ToString, NVMOUT, VyOUT, MzOUT)
-            DataGridView_Table1.Rows(2 * E - 2).HeaderCell.Value = E.ToString + "-CUR"
-            DataGridView_Table1.Rows(2 * E - 1).HeaderCell.Value = E.ToString + "-CUR"
+            DgvSectionPropsActive.Rows.Add(CURNode.ToString, NVMCUR, VyCUR, MzCUR)
+            DgvSectionPropsActive.Rows.Add(OUTNode.ToString, NVMOUT, VyOUT, MzOUT)
+            DgvSectionPropsActive.Rows(2 * E - 2).HeaderCell.Value = E.ToString + "-CUR"
+            DgvSectionPropsActive.Rows(2 * E - 1).HeaderCell.Value = E.ToString + "-OUT"
 
             ' Column 3 is the moment column because column 0 holds the node number. A hinge
             ' colours only the moment cell of the hinged end.
-            If ModelAndAnalysis.Model.Element(E - 1).HingeI = True Then DataGridView_Table1.Item(3, 2 * E - 2).Style.BackColor = Settings.App_ColorHingeDOF
-            If ModelAndAnalysis.Model.Element(E - 1).HingeJ = True Then DataGridView_Table1.Item(3, 2 * E - 1).Style.BackColor = Settings.App_ColorHingeDOF
+            If ModelAndAnalysis.Model.Element(E - 1).HingeI = True Then DgvSectionPropsActive.Item(3, 2 * E - 2).Style.BackColor = Settings.App_ColorHingeDOF
+            If ModelAndAnalysis.Model.Element(E - 1).HingeJ = True Then DgvSectionPropsActive.Item(3, 2 * E - 1).Style.BackColor = Settings.App_ColorHingeDOF
 
         Next
-        DataGridView_Table1.TopLeftHeaderCell.Value = CStr("NODE")
-        If ModelAndAnalysis.Model.NumNodes > 10 Then Stop
+        DgvSectionPropsActive.TopLeftHeaderCell.Value = CStr("NODE")
+        If ModelAndAnalysis.Model.GetNodeCount() > 10 Then Stop
     End Sub
     ''' <summary>
     ''' Reports the constraint and spring reactions.
@@ -241,24 +242,24 @@ Partial Public Class FrmResults
         Dim tmpCount As Integer = 0
         Dim DX As String, DY As String, RZ As String
 
-        DataGridView6.Rows.Clear()
+        DgvResultsSupports.Rows.Clear()
 
-        For N = 1 To CInt(ModelAndAnalysis.Model.NumNodes)
+        For N = 1 To CInt(ModelAndAnalysis.Model.GetNodeCount())
             ' A reaction is shown only for a restrained degree of freedom or one with non-zero
             ' spring stiffness. Otherwise the cell stays empty, which the row test below relies
             ' on.
             If ModelAndAnalysis.Model.Constraint(N - 1).DXCon OrElse ModelAndAnalysis.Model.Spring(N - 1).DXStif <> 0 Then
-                DX = FormattedNumber(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(N - 1, 0), Settings.Decimals_Force)
+                DX = NumberFormatter.FormatValue(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(N - 1, 0), Settings.Decimals_Force)
             Else
                 DX = ""
             End If
             If ModelAndAnalysis.Model.Constraint(N - 1).DYCon OrElse ModelAndAnalysis.Model.Spring(N - 1).DYStif <> 0 Then
-                DY = FormattedNumber(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(N - 1, 1), Settings.Decimals_Force)
+                DY = NumberFormatter.FormatValue(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(N - 1, 1), Settings.Decimals_Force)
             Else
                 DY = ""
             End If
             If ModelAndAnalysis.Model.Constraint(N - 1).RZCon OrElse ModelAndAnalysis.Model.Spring(N - 1).RZStif <> 0 Then
-                RZ = FormattedNumber(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(N - 1, 2), Settings.Decimals_Moment)
+                RZ = NumberFormatter.FormatValue(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(N - 1, 2), Settings.Decimals_Moment)
             Else
                 RZ = ""
             End If
@@ -269,23 +270,23 @@ Partial Public Class FrmResults
             ' "4".
             If DX <> "" OrElse DY <> "" OrElse RZ <> "" Then
                 tmpCount = tmpCount + 1
-                DataGridView6.Rows.Add(DX, DY, RZ)
-                DataGridView6.Rows(tmpCount - 1).HeaderCell.Value = CStr(N)
+                DgvResultsSupports.Rows.Add(DX, DY, RZ)
+                DgvResultsSupports.Rows(tmpCount - 1).HeaderCell.Value = CStr(N)
             End If
 
             ' As in the displacement table, spring colours come first so the constrained colour
             ' wins on overlap.
-            If ModelAndAnalysis.Model.Spring(N - 1).DXStif <> 0 Then DataGridView6.Item(0, tmpCount - 1).Style.BackColor = Settings.App_ColorSpringDOF
-            If ModelAndAnalysis.Model.Spring(N - 1).DYStif <> 0 Then DataGridView6.Item(1, tmpCount - 1).Style.BackColor = Settings.App_ColorSpringDOF
-            If ModelAndAnalysis.Model.Spring(N - 1).RZStif <> 0 Then DataGridView6.Item(2, tmpCount - 1).Style.BackColor = Settings.App_ColorSpringDOF
+            If ModelAndAnalysis.Model.Spring(N - 1).DXStif <> 0 Then DgvResultsSupports.Item(0, tmpCount - 1).Style.BackColor = Settings.App_ColorSpringDOF
+            If ModelAndAnalysis.Model.Spring(N - 1).DYStif <> 0 Then DgvResultsSupports.Item(1, tmpCount - 1).Style.BackColor = Settings.App_ColorSpringDOF
+            If ModelAndAnalysis.Model.Spring(N - 1).RZStif <> 0 Then DgvResultsSupports.Item(2, tmpCount - 1).Style.BackColor = Settings.App_ColorSpringDOF
 
-            If ModelAndAnalysis.Model.Constraint(N - 1).DXCon = True Then DataGridView6.Item(0, tmpCount - 1).Style.BackColor = Settings.App_ColorConstrainedDOF
-            If ModelAndAnalysis.Model.Constraint(N - 1).DYCon = True Then DataGridView6.Item(1, tmpCount - 1).Style.BackColor = Settings.App_ColorConstrainedDOF
-            If ModelAndAnalysis.Model.Constraint(N - 1).RZCon = True Then DataGridView6.Item(2, tmpCount - 1).Style.BackColor = Settings.App_ColorConstrainedDOF
+            If ModelAndAnalysis.Model.Constraint(N - 1).DXCon = True Then DgvResultsSupports.Item(0, tmpCount - 1).Style.BackColor = Settings.App_ColorConstrainedDOF
+            If ModelAndAnalysis.Model.Constraint(N - 1).DYCon = True Then DgvResultsSupports.Item(1, tmpCount - 1).Style.BackColor = Settings.App_ColorConstrainedDOF
+            If ModelAndAnalysis.Model.Constraint(N - 1).RZCon = True Then DgvResultsSupports.Item(2, tmpCount - 1).Style.BackColor = Settings.App_ColorConstrainedDOF
         Next
 
-        DataGridView6.TopLeftHeaderCell.Value = "NODE"
-        If DataGridView6.RowCount > 10 Then DataGridView6.RowCount = 0
+        DgvResultsSupports.TopLeftHeaderCell.Value = "NODE"
+        If DgvResultsSupports.RowCount > 10 Then DgvResultsSupports.RowCount = 0
 
     End Sub
 

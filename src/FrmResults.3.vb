@@ -29,7 +29,7 @@ Partial Public Class FrmResults
         ' second loop.
         For i As Integer = 1 To ModelAndAnalysis.Model.NumELEMENTS
             Dim EachNod(5) As String
-            EachNod = GetDecForces(i)
+            EachNod = ReportElementLocalForces(i)
             NN = EachNod(0)
             NN2 = EachNod(1)
             Nibase = EachNod(2)
@@ -60,7 +60,7 @@ Partial Public Class FrmResults
             Dim EachNodelast(5) As String
 
             linestrja = IndElement.ToString + ")"
-            EachNodelast = GetDecForces(IndElement)
+            EachNodelast = ReportElementLocalForces(IndElement)
             NN = EachNodelast(0)
             NN2 = EachNodelast(1)
             Nibase = EachNodelast(2)
@@ -96,7 +96,7 @@ Partial Public Class FrmResults
         Next IndElement
 
         ' To force an extra blank line at the end.
-        MyRichTextBox.AppendText(vbNullString)
+        MyRichTextBox.AppendText(vbNewLine)
 
         ' These notes describe the sign convention of the local diagrams as set in the Results
         ' tab. They are written only when diagrams are turned on.
@@ -137,9 +137,9 @@ Partial Public Class FrmResults
         End If
 
         ' To force an extra blank line at the end.
-        MyRichTextBox.AppendText(vbNullString)
+        MyRichTextBox.AppendText(vbNewLine)
 
-        If ModelAndAnalysis.Model.NumNODES > 10 Then
+        If ModelAndAnalysis.Model.GetNodeCount() > 10 Then
             Me.Dispose()
         End If
     End Sub
@@ -165,7 +165,7 @@ Partial Public Class FrmResults
         ' Row i - 1 of the results matrix holds node i. Column 0 is X, column 1 is Y and
         ' column 2 is rotation, and rotation uses its own decimal setting. This pass only
         ' measures the widest value so the header can be padded before any row.
-        For i As Integer = 1 To ModelAndAnalysis.Model.NumNODES
+        For i As Integer = 1 To ModelAndAnalysis.Model.GetNodeCount()
             DxS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 0), ProjectSettingsModule.Settings.Decimals_Displacement)
             DyS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 1), ProjectSettingsModule.Settings.Decimals_Displacement)
             RzS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 2), ProjectSettingsModule.Settings.Decimals_Rotation)
@@ -177,7 +177,7 @@ Partial Public Class FrmResults
         padding = Math.Max(maxCharLen + 2, 16)
         ColorText.AppendFormattedText(MyRichTextBox, "Node#".PadLeft(padding) + "X".PadLeft(padding) + "Y".PadLeft(padding) + "Rotation".PadLeft(padding), fntCourNewBUL10, fgcolor, fbcolor, HorizontalAlignment.Left, True)
 
-        For i As Integer = 1 To ModelAndAnalysis.Model.NumNODES
+        For i As Integer = 1 To ModelAndAnalysis.Model.GetNodeCount()
 
             Dim LineStr As String
 
@@ -232,7 +232,7 @@ Partial Public Class FrmResults
 
         Next i
 
-        MyRichTextBox.AppendText(vbNullString)
+        MyRichTextBox.AppendText(vbNewLine)
 
         ColorText.AppendFormattedText(MyRichTextBox, "Decimals shown for nodal displacements and rotations", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
         ColorText.AppendFormattedText(MyRichTextBox, "Displacement decimals are set to " & ProjectSettingsModule.Settings.Decimals_Displacement & ".", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
@@ -250,9 +250,9 @@ Partial Public Class FrmResults
             ColorText.AppendFormattedText(MyRichTextBox, "(spring)", fntItali, fgcolor, ColorToShow, HorizontalAlignment.Left, False)
         End If
 
-        MyRichTextBox.AppendText(vbNullString)
+        MyRichTextBox.AppendText(vbNewLine)
 
-        If ModelAndAnalysis.Model.NumNODES > 10 Then
+        If ModelAndAnalysis.Model.GetNodeCount() > 10 Then
             System.Diagnostics.Debugger.Break()
         End If
     End Sub
@@ -278,7 +278,7 @@ Partial Public Class FrmResults
         If JustLoadedForm = True Then Exit Sub
 
         Cursor.Current = Cursors.WaitCursor
-        StatusNotifier.ShowProgress(ProgressInfoLabel, "Creating report", StatusNotifier.NotificationKind.Information, 4)
+        StatusNotifier.ShowProgress(LblOutput, "Creating report", StatusNotifier.NotificationKind.Information, 4)
         ' Refresh repaints the form now so the wait cursor and the progress text show before
         ' the long build, which runs on the UI thread.
         Me.Refresh()
@@ -291,19 +291,19 @@ Partial Public Class FrmResults
         ColorText.AppendFormattedText(RichTextBox1, System.DateTime.Now.ToLongTimeString + vbNullString, fntRegular, fgcolor, fbcolor, HorizontalAlignment.Left, False)
 
         ' Sections appear in this order, and a section whose box is unchecked is left out.
-        If chkbox3.Checked = True Then AddNodeDisplacementsToRichTextBox(RichTextBox1)
-        If chkbox5.Checked = True Then AddElementEndForcesToRichTextBox(RichTextBox1)
-        If chkbox7.Checked = True Then AddConstraintSpringReactionsToRichTextBox(RichTextBox1)
+        If ChkPlotBarAxial.Checked = True Then AddNodeDisplacementsToRichTextBox(RichTextBox1)
+        If ChkPlotBarFaceShear.Checked = True Then AddElementEndForcesToRichTextBox(RichTextBox1)
+        If ChkPlotBarFaceMoment.Checked = True Then AddConstraintSpringReactionsToRichTextBox(RichTextBox1)
 
         ' To force an extra blank line at the end.
-        RichTextBox1.AppendText(vbNullString)
-        RichTextBox1.AppendText(vbNullString)
-        RichTextBox1.AppendText(vbNullString)
+        RichTextBox1.AppendText(vbNewLine)
+        RichTextBox1.AppendText(vbNewLine)
+        RichTextBox1.AppendText(vbNewLine)
 
 #Region "Create Picture Boxes and add image to rich text"
         Dim MyDisplayDrawing As New PictureBox
         Dim setwid, setht As Integer
-        Dim relationsform = ModelAndAnalysis.Model.GetExtents()
+        Dim relationsform = ModelAndAnalysis.Model.GetBoundingBox()
         Dim minPoint = relationsform(0)
         Dim maxPoint = relationsform(1)
         Dim xmaxminusxmin As Double = maxPoint.X - minPoint.X
@@ -336,7 +336,7 @@ Partial Public Class FrmResults
                 MyDisplayDrawing.Height = setwid * myaspectnew
             Case 1 To (setwid / setht)
                 MyDisplayDrawing.Height = setwid
-                MyDisplayDrawing.Width = setwid * myaspectnew
+                MyDisplayDrawing.Width = setwid / myaspectnew
         End Select
 
         Dim MyViewState As AppState.ViewState = Nothing
@@ -355,15 +355,15 @@ Partial Public Class FrmResults
             RichTextBox1.Paste()
 
             ' Add line-feeds to put a space between images
-            RichTextBox1.AppendText(vbNullString)
-            RichTextBox1.AppendText(vbNullString)
+            RichTextBox1.AppendText(vbNewLine)
+            RichTextBox1.AppendText(vbNewLine)
 
             ' Clear the clipboard from the last paste to ensure the memory is freed
             Clipboard.Clear()
         Next drawIndex
 
         ' Copy the contents of the built report into the displayed rich text box
-        RichTextBox2.Rtf = RichTextBox1.Rtf
+        RtbResults.Rtf = RichTextBox1.Rtf
         ' The off-screen box is disposed only after its Rtf has been copied into RichTextBox2.
         RichTextBox1.Dispose()
 
@@ -371,9 +371,9 @@ Partial Public Class FrmResults
 
         ' Restores the cursor and hides the progress text that were set before the build.
         Cursor.Current = Cursors.Default
-        ProgressInfoLabel.Visible = False
+        LblOutput.Visible = False
 
-        If ModelAndAnalysis.Model.NumNODES > 10 Then
+        If ModelAndAnalysis.Model.GetNodeCount() > 10 Then
             Me.Dispose()
         End If
 
@@ -383,24 +383,24 @@ Partial Public Class FrmResults
     ''' The grid is reloaded and then the header arrow is removed. SortedColumn is Nothing when
     ''' no column is sorted, so it is checked first.
     ''' </summary>
-    Private Sub ClearEndForcesSortGlyph(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearEndForcesSortGlyph(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSelectMat.Click
         ' Call to sub to reload data forcing a resort to new values.
-        ApplySortDispDataGridView()
+        ReportNodeDisplacements()
         ' Take off any existing glyphs
-        If Not dgvSortGridViewDisp.SortedColumn Is Nothing Then
-            dgvSortGridViewDisp.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
+        If Not DgvMaterial.SortedColumn Is Nothing Then
+            DgvMaterial.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
         End If
     End Sub
 
-    Private Sub PaintSelectedColumnBorders(ByVal sender As Object, ByVal b As DataGridViewCellPaintingEventArgs)
+    Private Sub PaintSelectedColumnBorders(ByVal sender As Object, ByVal b As DataGridViewCellPaintingEventArgs) Handles DgvInternalForcesGlobal.CellPainting
         ' This event draws a thicker right border on two columns.
-        If dgvSortGridViewLocForce.Columns(4).Index = b.ColumnIndex OrElse _
-            dgvSortGridViewLocForce.Columns(9).Index = b.ColumnIndex Then
+        If DgvInternalForcesGlobal.Columns(4).Index = b.ColumnIndex OrElse _
+            DgvInternalForcesGlobal.Columns(9).Index = b.ColumnIndex Then
             ' The cell's normal parts are painted first, and the thick border is then drawn on
             ' top. Only the right edge gets a width, 3 pixels, and the other edges get 0. This
             ' is done for columns 4 and 9.
             b.Paint(b.CellBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border Or DataGridViewPaintParts.ContentForeground Or DataGridViewPaintParts.ErrorIcon Or DataGridViewPaintParts.Focus Or DataGridViewPaintParts.SelectionBackground)
-            ControlPaint.DrawBorder(b.Graphics, b.CellBounds, dgvSortGridViewLocForce.GridColor, 0, ButtonBorderStyle.Solid, dgvSortGridViewLocForce.GridColor, 0, ButtonBorderStyle.Solid, dgvSortGridViewLocForce.GridColor, 3, ButtonBorderStyle.Solid, dgvSortGridViewLocForce.GridColor, 0, ButtonBorderStyle.Solid)
+            ControlPaint.DrawBorder(b.Graphics, b.CellBounds, DgvInternalForcesGlobal.GridColor, 0, ButtonBorderStyle.Solid, DgvInternalForcesGlobal.GridColor, 0, ButtonBorderStyle.Solid, DgvInternalForcesGlobal.GridColor, 3, ButtonBorderStyle.Solid, DgvInternalForcesGlobal.GridColor, 0, ButtonBorderStyle.Solid)
             ' Handled stops the grid painting the cell again over the thick border.
             b.Handled = True
         End If
@@ -409,34 +409,34 @@ Partial Public Class FrmResults
     ''' <summary>
     ''' Same pattern as the end forces grid, for the reactions grid.
     ''' </summary>
-    Private Sub ClearReactionsSortGlyph(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ClearReactionsSortGlyph(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSelectNodalDisp.Click
         ' Call to sub to reload data forcing a resort to new values.
-        ApplySortDataGridView()
+        ReportConstraintAndSpringReactions()
         ' Take off any existing glyphs
-        If Not dgvSortGridViewSprRctns.SortedColumn Is Nothing Then
-            dgvSortGridViewSprRctns.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
+        If Not DgvResultsSupports.SortedColumn Is Nothing Then
+            DgvResultsSupports.SortedColumn.HeaderCell.SortGlyphDirection = SortOrder.None
         End If
     End Sub
 
     ''' <summary>
     ''' Only the focused grid is copied. If none of these grids has focus, nothing is copied.
     ''' </summary>
-    Private Sub CopyFocusedGridSelection(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CopyFocusedGridSelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles CMS_ProjectCopyToClipBoard.Click
         ' Grab the focused DataGridview and copy the selection to the clipboard.
-        If dgvSortGridViewDisp.Focused Then
-            CopyDgvSelectionToClipboard(dgvSortGridViewDisp)
-        ElseIf dgvSortGridViewSpr.Focused Then
-            CopyDgvSelectionToClipboard(dgvSortGridViewSpr)
-        ElseIf dgvSortGridViewSprRctns.Focused Then
-            CopyDgvSelectionToClipboard(dgvSortGridViewSprRctns)
-        ElseIf dgvSortGridViewNodeAddit.Focused Then
-            CopyDgvSelectionToClipboard(dgvSortGridViewNodeAddit)
-        ElseIf dgvSortGridViewLocForce.Focused Then
-            CopyDgvSelectionToClipboard(dgvSortGridViewLocForce)
+        If DgvMaterial.Focused Then
+            CopyDgvSelectionToClipboard(DgvMaterial)
+        ElseIf DgvNodalDisp.Focused Then
+            CopyDgvSelectionToClipboard(DgvNodalDisp)
+        ElseIf DgvResultsSupports.Focused Then
+            CopyDgvSelectionToClipboard(DgvResultsSupports)
+        ElseIf DgvInternalForcesGlobal.Focused Then
+            CopyDgvSelectionToClipboard(DgvInternalForcesGlobal)
+        ElseIf DgvSectionPropsActive.Focused Then
+            CopyDgvSelectionToClipboard(DgvSectionPropsActive)
         End If
     End Sub
 
-    Private Sub HandleEnterKeyDown(ByVal sender As System.Object, ByVal e As KeyEventArgs)
+    Private Sub HandleEnterKeyDown(ByVal sender As System.Object, ByVal e As KeyEventArgs) Handles NumDecimalsDisplacement.KeyDown, NumDecimalsRotation.KeyDown, NumDecimalsForce.KeyDown, NumDecimalsMoment.KeyDown
         ' Only Enter is intercepted, and every other key passes through unchanged.
         If e.KeyCode = Keys.Enter Then
             'Gobble up the error bell 
@@ -446,7 +446,7 @@ Partial Public Class FrmResults
         End If
     End Sub
 
-    Private Sub ResetEmptyNumericInput(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetEmptyNumericInput(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumDecimalsDisplacement.Leave, NumDecimalsRotation.Leave, NumDecimalsForce.Leave, NumDecimalsMoment.Leave
         ' This handles numeric up down boxes so when you click in one and you then hit 
         ' enter to go to the next, this allows the 0 to not show as empty.
         ' An empty box would otherwise cause an exception when its value is used.
@@ -462,7 +462,7 @@ Partial Public Class FrmResults
         End If
     End Sub
 
-    Private Sub Handle_NumericUpDown_Form_buttons_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Handle_NumericUpDown_Form_buttons_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumDecimalsDisplacement.ValueChanged, NumDecimalsRotation.ValueChanged, NumDecimalsForce.ValueChanged, NumDecimalsMoment.ValueChanged
         If JustLoadedForm = True Then Exit Sub
 
         ' One handler to handle all my numericupdown value changed events.
@@ -473,31 +473,31 @@ Partial Public Class FrmResults
         ' The setting is stored first because the rebuilders below read the decimals from
         ' Settings.
         Select Case UpDownNumericControl.Name
-            Case numDecDispl.Name
-                ProjectSettingsModule.Settings.Decimals_Displacement = numDecDispl.Value
-            Case numDecRota.Name
-                ProjectSettingsModule.Settings.Decimals_Rotation = numDecRota.Value
-            Case numDecForc.Name
-                ProjectSettingsModule.Settings.Decimals_Force = numDecForc.Value
-            Case numDecMome.Name
-                ProjectSettingsModule.Settings.Decimals_Moment = numDecMome.Value
+            Case NumDecimalsDisplacement.Name
+                ProjectSettingsModule.Settings.Decimals_Displacement = NumDecimalsDisplacement.Value
+            Case NumDecimalsRotation.Name
+                ProjectSettingsModule.Settings.Decimals_Rotation = NumDecimalsRotation.Value
+            Case NumDecimalsForce.Name
+                ProjectSettingsModule.Settings.Decimals_Force = NumDecimalsForce.Value
+            Case NumDecimalsMoment.Name
+                ProjectSettingsModule.Settings.Decimals_Moment = NumDecimalsMoment.Value
         End Select
 
         ' Only the tab that is selected now is rebuilt here. Displacement and rotation
         ' decimals affect the displacement, report and additional tabs. Force and moment
         ' decimals affect the local forces, reactions, report and additional tabs.
         Select Case UpDownNumericControl.Name
-            Case numDecDispl.Name, numDecRota.Name
+            Case NumDecimalsDisplacement.Name, NumDecimalsRotation.Name
                 ' Either the displacement or rotation decimals were changed, we need to update the values shown
-                If tbGrids.SelectedTab Is tbDisplacement Then ApplySortDispDataGridView()
-                If tbGrids.SelectedTab Is tbRichTextBox1 Then BuildReport()
-                If tbGrids.SelectedTab Is tbAdditional Then ShowResultsTables()
-            Case numDecForc.Name, numDecMome.Name
+                If TabControlMain.SelectedTab Is TabPageMaterials Then ReportNodeDisplacements()
+                If TabControlMain.SelectedTab Is TabPageResultsDiagrams Then BuildReport()
+                If TabControlMain.SelectedTab Is TabPageInternalForces Then ShowResultsTables()
+            Case NumDecimalsForce.Name, NumDecimalsMoment.Name
                 ' Either the force or moment decimals were changed, we need to update the values shown
-                If tbGrids.SelectedTab Is tbLocalForces Then ApplySortLocForceDataGridView()
-                If tbGrids.SelectedTab Is tbSpRctns Then ApplySortDataGridView()
-                If tbGrids.SelectedTab Is tbRichTextBox1 Then BuildReport()
-                If tbGrids.SelectedTab Is tbAdditional Then ShowResultsTables()
+                If TabControlMain.SelectedTab Is TabPageProfile Then ReportAllElementLocalForces()
+                If TabControlMain.SelectedTab Is TabPageResultsNodalDisp Then ReportConstraintAndSpringReactions()
+                If TabControlMain.SelectedTab Is TabPageResultsDiagrams Then BuildReport()
+                If TabControlMain.SelectedTab Is TabPageInternalForces Then ShowResultsTables()
         End Select
         ' Refresh the drawing
         ModelRenderer.RenderPicture(MyInstances.GetForms().Form1.MyProjectDisplayCurrently, AppState.View, AppState.ExportSettings)
@@ -508,15 +508,15 @@ Partial Public Class FrmResults
     ''' is True.
     ''' </summary>
     Public Sub PopulateAllFormElementsAndDraw()
-        ApplySortDispDataGridView()
-        ApplySortLocForceDataGridView()
-        ApplySortDataGridView()
+        ReportNodeDisplacements()
+        ReportAllElementLocalForces()
+        ReportConstraintAndSpringReactions()
         BuildReport()
         ShowResultsTables()
 
         ' update the forms drawing
         ModelRenderer.RenderPicture(MyInstances.GetForms().Form1.MyProjectDisplayCurrently, AppState.View, AppState.ExportSettings)
-        If ModelAndAnalysis.Model.NumNODES > 10 Then
+        If ModelAndAnalysis.Model.GetNodeCount() > 10 Then
             System.Diagnostics.Debugger.Break()
         End If
     End Sub
@@ -525,7 +525,7 @@ Partial Public Class FrmResults
     ''' The file is written from RichTextBox2, so it holds the report as last built. With only a
     ''' path, RichTextBox.SaveFile writes rich text.
     ''' </summary>
-    Private Sub SaveReportToFile(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SaveReportToFile(ByVal sender As Object, ByVal e As EventArgs) Handles BtnPlotResults.Click
 
         Dim J_filename As String
         Dim SaveFileBox1 As New SaveFileDialog
@@ -544,11 +544,11 @@ Partial Public Class FrmResults
                 ' A failed save is reported in a message box and in the status label, and
                 ' nothing is written to the report.
                 Try
-                    RichTextBox2.SaveFile(SaveFileBox1.FileName)
-                    StatusNotifier.ShowProgress(ProgressInfoLabel, "Saved " + System.IO.Path.GetFileName(J_filename) + " successfully.", StatusNotifier.NotificationKind.Information, 4)
+                    RtbResults.SaveFile(SaveFileBox1.FileName)
+                    StatusNotifier.ShowProgress(LblOutput, "Saved " + System.IO.Path.GetFileName(J_filename) + " successfully.", StatusNotifier.NotificationKind.Information, 4)
                 Catch myerror As Exception
                     MsgBox("Cound not complete save." + myerror.Message, MsgBoxStyle.Critical)
-                    StatusNotifier.ShowProgress(ProgressInfoLabel, "Cound not complete save." + myerror.Message, StatusNotifier.NotificationKind.Critical, 4)
+                    StatusNotifier.ShowProgress(LblOutput, "Cound not complete save." + myerror.Message, StatusNotifier.NotificationKind.Critical, 4)
                 End Try
             End If ' SaveFileBox1.FileName.Length > 0
         End If
@@ -559,11 +559,11 @@ Partial Public Class FrmResults
     ''' The setting is stored before the rebuild because the report builders read it from
     ''' Settings.
     ''' </summary>
-    Private Sub OnUseColorsChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnUseColorsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RadResultLoadCombinationInternalForces.CheckedChanged
         If JustLoadedForm = True Then Exit Sub
 
         ' Store whether the report uses colors.
-        ProjectSettingsModule.Settings.Results_AnalysisReportUseColors = chkRichTextBox1_colors_ON_OFF.Checked
+        ProjectSettingsModule.Settings.Results_AnalysisReportUseColors = RadResultLoadCombinationInternalForces.Checked
 
         ' Rebuild the report
         BuildReport()
@@ -573,31 +573,31 @@ Partial Public Class FrmResults
         BuildReport()
     End Sub
 
-    Private Sub OnDisplacementTabSelected(ByVal sender As Object, ByVal e As EventArgs)
-        If tbGrids.SelectedTab Is tbDisplacement Then
+    Private Sub OnDisplacementTabSelected(ByVal sender As Object, ByVal e As EventArgs) Handles TabControlMain.SelectedIndexChanged
+        If TabControlMain.SelectedTab Is TabPageMaterials Then
         End If
     End Sub
 
-    Private Sub OnDisplacementsChanged(ByVal sender As Object, ByVal e As EventArgs)
-        ApplySortDispDataGridView()
+    Private Sub OnDisplacementsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TabPageMaterials.Enter
+        ReportNodeDisplacements()
     End Sub
 
-    Private Sub OnEndForcesChanged(ByVal sender As Object, ByVal e As EventArgs)
-        ApplySortLocForceDataGridView()
+    Private Sub OnEndForcesChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TabPageProfile.Enter
+        ReportAllElementLocalForces()
     End Sub
 
-    Private Sub OnReactionsChanged(ByVal sender As Object, ByVal e As EventArgs)
-        ApplySortDataGridView()
+    Private Sub OnReactionsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TabPageResultsNodalDisp.Enter
+        ReportConstraintAndSpringReactions()
     End Sub
 
-    Private Sub OnReportOptionChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnReportOptionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ChkPlotBarAxial.CheckedChanged, ChkPlotBarFaceShear.CheckedChanged, ChkPlotBarFaceMoment.CheckedChanged
         BuildReport()
     End Sub
 
     Private Sub OnNoopChanged(ByVal sender As Object, ByVal e As EventArgs)
     End Sub
 
-    Private Sub OnCopyRequested(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCopyRequested(ByVal sender As Object, ByVal e As EventArgs) Handles TabPageInternalForces.Enter
         ShowResultsTables()
     End Sub
 
@@ -605,41 +605,41 @@ Partial Public Class FrmResults
     ''' Exactly one of the two panels is visible afterwards. Only the shown panel is refreshed,
     ''' and the grid is reloaded either way.
     ''' </summary>
-    Private Sub OnElementForcesDiagramToggled(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnElementForcesDiagramToggled(ByVal sender As Object, ByVal e As EventArgs) Handles RadSectionPropsActive.CheckedChanged
         If JustLoadedForm = True Then Exit Sub
 
-        ProjectSettingsModule.Settings.Results_ElementLocalForcesAsDiagrams = chkElementForcesAsDiagrams.Checked
+        ProjectSettingsModule.Settings.Results_ElementLocalForcesAsDiagrams = RadSectionPropsActive.Checked
         If ProjectSettingsModule.Settings.Results_ElementLocalForcesAsDiagrams Then
-            pnlEndForcesValues.Visible = False
-            pnlEndForcesDiagrams.Visible = True
-            pnlEndForcesDiagrams.Refresh()
+            PnlCrossSectionPic.Visible = False
+            PnlSection.Visible = True
+            PnlSection.Refresh()
         Else
-            pnlEndForcesValues.Visible = True
-            pnlEndForcesValues.Refresh()
-            pnlEndForcesDiagrams.Visible = False
+            PnlCrossSectionPic.Visible = True
+            PnlCrossSectionPic.Refresh()
+            PnlSection.Visible = False
         End If
-        ApplySortLocForceDataGridView()
+        ReportAllElementLocalForces()
     End Sub
 
-    Private Sub ShowHelpOverview(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowHelpOverview(ByVal sender As Object, ByVal e As EventArgs) Handles BtnInternalForcesColor.Click
         ' Help topics open from the help file named in the settings, with the parent form as
         ' owner.
         Help.ShowHelp(Me.ParentForm, ProjectSettingsModule.Settings.App_HelpFile, HelpNavigator.Topic, "Results_Overview.htm")
     End Sub
 
-    Private Sub ShowHelpDisplacements(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowHelpDisplacements(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSelectMatColor.Click
         Help.ShowHelp(Me.ParentForm, ProjectSettingsModule.Settings.App_HelpFile, HelpNavigator.Topic, "Results_Displacements.htm")
     End Sub
 
-    Private Sub ShowHelpEndForces(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowHelpEndForces(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSelectProfileColor.Click
         Help.ShowHelp(Me.ParentForm, ProjectSettingsModule.Settings.App_HelpFile, HelpNavigator.Topic, "Results_EndForces.htm")
     End Sub
 
-    Private Sub ShowHelpReactions(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowHelpReactions(ByVal sender As Object, ByVal e As EventArgs) Handles BtnShowNodalDispResults.Click
         Help.ShowHelp(Me.ParentForm, ProjectSettingsModule.Settings.App_HelpFile, HelpNavigator.Topic, "Results_Reactions.htm")
     End Sub
 
-    Private Sub ShowHelpSettings(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowHelpSettings(ByVal sender As Object, ByVal e As EventArgs) Handles BtnResultsDiagramsColor.Click
         Help.ShowHelp(Me.ParentForm, ProjectSettingsModule.Settings.App_HelpFile, HelpNavigator.Topic, "Results_Settings.htm")
     End Sub
 

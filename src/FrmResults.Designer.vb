@@ -1250,7 +1250,6 @@ Partial Class FrmResults
         'NumDecimalsForce
         '
         Me.NumDecimalsForce.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.NumDecimalsForce.DataBindings.Add(New System.Windows.Forms.Binding(StringTable.hu(-1870143309), My.MySettings.Default, StringTable.hu(-1870146923), True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.NumDecimalsForce.Location = New System.Drawing.Point(601, 100)
         Me.NumDecimalsForce.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
         Me.NumDecimalsForce.Name = StringTable.hu(-1870185396)
@@ -1262,7 +1261,6 @@ Partial Class FrmResults
         'NumDecimalsRotation
         '
         Me.NumDecimalsRotation.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.NumDecimalsRotation.DataBindings.Add(New System.Windows.Forms.Binding(StringTable.hu(-1870143309), My.MySettings.Default, StringTable.hu(-1870146819), True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.NumDecimalsRotation.Location = New System.Drawing.Point(601, 71)
         Me.NumDecimalsRotation.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
         Me.NumDecimalsRotation.Name = StringTable.hu(-1870184965)
@@ -1274,7 +1272,6 @@ Partial Class FrmResults
         'NumDecimalsDisplacement
         '
         Me.NumDecimalsDisplacement.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.NumDecimalsDisplacement.DataBindings.Add(New System.Windows.Forms.Binding(StringTable.hu(-1870143309), My.MySettings.Default, StringTable.hu(-1870146855), True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.NumDecimalsDisplacement.Location = New System.Drawing.Point(601, 48)
         Me.NumDecimalsDisplacement.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
         Me.NumDecimalsDisplacement.Name = StringTable.hu(-1870185426)
@@ -1286,7 +1283,6 @@ Partial Class FrmResults
         'NumDecimalsMoment
         '
         Me.NumDecimalsMoment.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.NumDecimalsMoment.DataBindings.Add(New System.Windows.Forms.Binding(StringTable.hu(-1870143309), My.MySettings.Default, StringTable.hu(-1870146912), True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.NumDecimalsMoment.Location = New System.Drawing.Point(601, 123)
         Me.NumDecimalsMoment.Maximum = New Decimal(New Integer() {13, 0, 0, 0})
         Me.NumDecimalsMoment.Name = StringTable.hu(-1870185148)
@@ -1376,5 +1372,104 @@ Partial Class FrmResults
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents TabPageProfile As System.Windows.Forms.TabPage
+    Friend WithEvents BtnSelectProfileColor As System.Windows.Forms.Button
+    Friend WithEvents PnlCrossSectionPic As System.Windows.Forms.Panel
+    Friend WithEvents PicCrossSection As System.Windows.Forms.PictureBox
+    Friend WithEvents PnlSection As System.Windows.Forms.Panel
+    Friend WithEvents PicSectionPropsActive As System.Windows.Forms.PictureBox
+    Friend WithEvents PicSectionPropsCold As System.Windows.Forms.PictureBox
+    Friend WithEvents PicSectionPropsFire As System.Windows.Forms.PictureBox
+    Friend WithEvents RadSectionPropsActive As System.Windows.Forms.RadioButton
+    Friend WithEvents RadSectionPropsCold As System.Windows.Forms.RadioButton
+    Friend WithEvents LblSectionPropsFire As System.Windows.Forms.Label
+    Friend WithEvents LblSectionPropsActive As System.Windows.Forms.Label
+    Friend WithEvents LblProfileName As System.Windows.Forms.Label
+    Friend WithEvents DgvSectionPropsActive As System.Windows.Forms.DataGridView
+    Friend WithEvents ColSectionId As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColSectionActiveValue As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColSectionCold As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColSectionFire As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CMS_ProjectCopyToClipBoard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LblSectionPropsFireTemperature As System.Windows.Forms.Label
+    Friend WithEvents LblSectionPropsFireExposesSides As System.Windows.Forms.Label
+    Friend WithEvents LblSectionPropsExposedPerim As System.Windows.Forms.Label
+    Friend WithEvents TabPageMaterials As System.Windows.Forms.TabPage
+    Friend WithEvents BtnSelectMatColor As System.Windows.Forms.Button
+    Friend WithEvents LblMatProps As System.Windows.Forms.Label
+    Friend WithEvents LblMaterialName As System.Windows.Forms.Label
+    Friend WithEvents PicMaterialPic As System.Windows.Forms.PictureBox
+    Friend WithEvents LblMatPropsHT As System.Windows.Forms.Label
+    Friend WithEvents LblMatPropsTemp As System.Windows.Forms.Label
+    Friend WithEvents LblMatPropsSpring As System.Windows.Forms.Label
+    Friend WithEvents LblMatPropsRigid As System.Windows.Forms.Label
+    Friend WithEvents BtnSelectMat As System.Windows.Forms.Button
+    Friend WithEvents DgvMaterial As System.Windows.Forms.DataGridView
+    Friend WithEvents ColMaterialValue As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColMaterialUnit As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColMaterialDescr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LblOutput As System.Windows.Forms.Label
+    Friend WithEvents LblFEM_DOFfree As System.Windows.Forms.Label
+    Friend WithEvents LblFEM_Nodes As System.Windows.Forms.Label
+    Friend WithEvents TabControlMain As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageResultsNodalDisp As System.Windows.Forms.TabPage
+    Friend WithEvents BtnShowNodalDispResults As System.Windows.Forms.Button
+    Friend WithEvents LblNodalDispFy As System.Windows.Forms.Label
+    Friend WithEvents LblNodalDispFx As System.Windows.Forms.Label
+    Friend WithEvents PicNodalDisp As System.Windows.Forms.PictureBox
+    Friend WithEvents LblResultsNodalDispProperty As System.Windows.Forms.Label
+    Friend WithEvents LblNodalDispColorScale As System.Windows.Forms.Label
+    Friend WithEvents BtnSelectNodalDisp As System.Windows.Forms.Button
+    Friend WithEvents DgvResultsSupports As System.Windows.Forms.DataGridView
+    Friend WithEvents ColResultsSupportJointDispl As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColResultsSupportJointDisplRot As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColResultsSupportJointSelfStress As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LblNodalDispValue As System.Windows.Forms.Label
+    Friend WithEvents LblNodalDispVarDescript As System.Windows.Forms.Label
+    Friend WithEvents TabPageResultsDiagrams As System.Windows.Forms.TabPage
+    Friend WithEvents BtnResultsDiagramsColor As System.Windows.Forms.Button
+    Friend WithEvents ChkPlotBarFaceMoment As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkPlotBarFaceShear As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkPlotBarAxial As System.Windows.Forms.CheckBox
+    Friend WithEvents RadResultLoadCasesInternalForces As System.Windows.Forms.RadioButton
+    Friend WithEvents RadResultLoadCombinationInternalForces As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnPlotResults As System.Windows.Forms.Button
+    Friend WithEvents RtbResults As System.Windows.Forms.RichTextBox
+    Friend WithEvents TabPageInternalForces As System.Windows.Forms.TabPage
+    Friend WithEvents TabControlInternalForces As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageInternalForcesNodal As System.Windows.Forms.TabPage
+    Friend WithEvents BtnInternalForcesColor As System.Windows.Forms.Button
+    Friend WithEvents LblInternalForcesMatProps As System.Windows.Forms.Label
+    Friend WithEvents LblInternalForcesMaterialName As System.Windows.Forms.Label
+    Friend WithEvents PicInternalForces As System.Windows.Forms.PictureBox
+    Friend WithEvents DgvNodalDisp As System.Windows.Forms.DataGridView
+    Friend WithEvents ColNodalDispDof As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColNodalDispDofRot As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColNodalDispReaction As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TabPageInternalForcesBars As System.Windows.Forms.TabPage
+    Friend WithEvents DgvInternalForcesGlobal As System.Windows.Forms.DataGridView
+    Friend WithEvents ColInternalForces01 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColInternalForces02 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColInternalForces03 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColInternalForces04 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColInternalForces05 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColInternalForces06 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColInternalForces07 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColInternalForces08 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColInternalForces09 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColInternalForces10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColInternalForces11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColInternalForces12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents LblInternalForcesNoResults As System.Windows.Forms.Label
+    Friend WithEvents BtnCancel As System.Windows.Forms.Button
+    Friend WithEvents LblResultsLoadingConfiguration As System.Windows.Forms.Label
+    Friend WithEvents ToolTipMain As System.Windows.Forms.ToolTip
+    Friend WithEvents NumDecimalsForce As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumDecimalsRotation As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumDecimalsDisplacement As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumDecimalsMoment As System.Windows.Forms.NumericUpDown
+    Friend WithEvents HelpProviderMain As System.Windows.Forms.HelpProvider
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
 
 End Class

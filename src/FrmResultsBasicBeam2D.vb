@@ -39,7 +39,7 @@ Partial Public Class FrmResults
         ' global origin: a force (FX, FY) at (X, Y) gives -FX*Y + FY*X, and any applied MZ is
         ' added. For example, FY = 10 at X = 2, Y = 0 gives a moment of 20. Arrays are
         ' zero-based, so node K is read at K - 1.
-        For K = 1 To ModelAndAnalysis.Model.NumNODES
+        For K = 1 To ModelAndAnalysis.Model.GetNodeCount()
             SumFXj = SumFXj + ModelAndAnalysis.Model.NodalLoad(K - 1).FX
             SumFYj = SumFYj + ModelAndAnalysis.Model.NodalLoad(K - 1).FY
 
@@ -55,7 +55,7 @@ Partial Public Class FrmResults
             SumMZi = SumMZi + (-ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(K - 1, 0) * ModelAndAnalysis.Model.Node(K - 1).Y _
             + ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(K - 1, 1) * ModelAndAnalysis.Model.Node(K - 1).X + ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(K - 1, 2))
         Next
-        DataGridViewElementForces.Rows.Clear()
+        DgvInternalForcesGlobal.Rows.Clear()
 
         For I = 1 To ModelAndAnalysis.Model.NumELEMENTS
 
@@ -71,7 +71,7 @@ Partial Public Class FrmResults
 
             ' This call takes the one-based element number I, while the element arrays around
             ' it are read at I - 1.
-            Length = ModelAndAnalysis.Model.MyREALSGetLengthsOFELEMENTS(I)
+            Length = ModelAndAnalysis.Model.GetElementLength(I)
 
 
             __Density = ModelAndAnalysis.Model.Material(ModelAndAnalysis.Model.Element(I - 1).Material - 1).Density
@@ -186,7 +186,7 @@ Partial Public Class FrmResults
             SumInertiaM = SumInertiaM + __MIxOrigin + __MIyOrigin
 
 
-            DataGridViewElementForces.Rows.Add(NumberFormatter.FormatDecimals(__Fx_Wi, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
+            DgvInternalForcesGlobal.Rows.Add(NumberFormatter.FormatDecimals(__Fx_Wi, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
                 NumberFormatter.FormatDecimals(__Fx_Iow, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
                 NumberFormatter.FormatDecimals(__Fx_i, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
                 NumberFormatter.FormatDecimals(__Fx_j, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
@@ -202,19 +202,19 @@ Partial Public Class FrmResults
 
             '############################################################################
             Dim style As New DataGridViewCellStyle()
-            style.Font = New Font(DataGridViewElementForces.Font, FontStyle.Bold)
+            style.Font = New Font(DgvInternalForcesGlobal.Font, FontStyle.Bold)
 
             ' Bold marks the totals columns: Ftotalx (4), Ftotaly (9) and the two moment sums
             ' (10, 11).
-            DataGridViewElementForces.Item(4, I - 1).Style = style
-            DataGridViewElementForces.Item(9, I - 1).Style = style
-            DataGridViewElementForces.Item(10, I - 1).Style = style
-            DataGridViewElementForces.Item(11, I - 1).Style = style
+            DgvInternalForcesGlobal.Item(4, I - 1).Style = style
+            DgvInternalForcesGlobal.Item(9, I - 1).Style = style
+            DgvInternalForcesGlobal.Item(10, I - 1).Style = style
+            DgvInternalForcesGlobal.Item(11, I - 1).Style = style
 
             ' The row header carries the one-based element number.
-            DataGridViewElementForces.Rows(I - 1).HeaderCell.Value = CStr(I)
+            DgvInternalForcesGlobal.Rows(I - 1).HeaderCell.Value = CStr(I)
         Next
-        DataGridViewElementForces.TopLeftHeaderCell.Value = StringTable.GetString(-1870143459)
+        DgvInternalForcesGlobal.TopLeftHeaderCell.Value = StringTable.GetString(-1870143459)
 
         Dim SumForceX, SumForceY, SumMoment As Double
 
@@ -224,42 +224,42 @@ Partial Public Class FrmResults
         SumForceY = SumFYj + SumFYi + SumFY + SumInertiaFY
         SumMoment = SumMZj + SumMZi + SumM + SumInertiaM
 
-        DataGridViewEquilibrium.Rows.Clear()
+        DgvNodalDisp.Rows.Clear()
         ' The rows are added in the order nodal loads, element loads, inertia, reactions,
         ' total. The header captions set below at rows 0 to 4 depend on this order.
-        DataGridViewEquilibrium.Rows.Add(NumberFormatter.FormatDecimals(SumFXj, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
+        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumFXj, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
             NumberFormatter.FormatDecimals(SumFYj, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
             NumberFormatter.FormatDecimals(SumMZj, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment)))
-        DataGridViewEquilibrium.Rows.Add(NumberFormatter.FormatDecimals(SumFX, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
+        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumFX, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
             NumberFormatter.FormatDecimals(SumFY, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
             NumberFormatter.FormatDecimals(SumM, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment)))
-        DataGridViewEquilibrium.Rows.Add(NumberFormatter.FormatDecimals(SumInertiaFX, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
+        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumInertiaFX, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
             NumberFormatter.FormatDecimals(SumInertiaFY, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
             NumberFormatter.FormatDecimals(SumInertiaM, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment)))
-        DataGridViewEquilibrium.Rows.Add(NumberFormatter.FormatDecimals(SumFXi, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
+        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumFXi, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
             NumberFormatter.FormatDecimals(SumFYi, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
             NumberFormatter.FormatDecimals(SumMZi, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment)))
-        DataGridViewEquilibrium.Rows.Add(NumberFormatter.FormatDecimals(SumForceX, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
+        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumForceX, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
             NumberFormatter.FormatDecimals(SumForceY, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
             NumberFormatter.FormatDecimals(SumMoment, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment)))
-        DataGridViewEquilibrium.Rows(0).HeaderCell.Value = StringTable.GetString(-1870175724)
-        DataGridViewEquilibrium.Rows(1).HeaderCell.Value = StringTable.GetString(-1870183969)
-        DataGridViewEquilibrium.Rows(2).HeaderCell.Value = StringTable.GetString(-1870143444)
-        DataGridViewEquilibrium.Rows(3).HeaderCell.Value = StringTable.GetString(-1870188151)
-        DataGridViewEquilibrium.Rows(4).HeaderCell.Value = StringTable.GetString(-1870143028)
+        DgvNodalDisp.Rows(0).HeaderCell.Value = StringTable.GetString(-1870175724)
+        DgvNodalDisp.Rows(1).HeaderCell.Value = StringTable.GetString(-1870183969)
+        DgvNodalDisp.Rows(2).HeaderCell.Value = StringTable.GetString(-1870143444)
+        DgvNodalDisp.Rows(3).HeaderCell.Value = StringTable.GetString(-1870188151)
+        DgvNodalDisp.Rows(4).HeaderCell.Value = StringTable.GetString(-1870143028)
 
         ' Only the last row, the totals, gets bold header and cells.
-        DataGridViewEquilibrium.Rows(4).HeaderCell.Style.Font = New Font(Control.DefaultFont, FontStyle.Bold)
+        DgvNodalDisp.Rows(4).HeaderCell.Style.Font = New Font(Control.DefaultFont, FontStyle.Bold)
         For J = 0 To 2
             Dim style As New DataGridViewCellStyle()
-            style.Font = New Font(DataGridViewEquilibrium.Font, FontStyle.Bold)
+            style.Font = New Font(DgvNodalDisp.Font, FontStyle.Bold)
 
-            DataGridViewEquilibrium.Item(J, 4).Style = style
+            DgvNodalDisp.Item(J, 4).Style = style
         Next
-        DataGridViewEquilibrium.TopLeftHeaderCell.Value = StringTable.GetString(-1870143022)
+        DgvNodalDisp.TopLeftHeaderCell.Value = StringTable.GetString(-1870143022)
 
 
-        If ModelAndAnalysis.Model.NumNODES > 10 Then
+        If ModelAndAnalysis.Model.GetNodeCount() > 10 Then
             Me.Close()
         End If
 
@@ -268,12 +268,12 @@ Partial Public Class FrmResults
 
 #Region "Event Handlers"
 
-    Private Sub HandleGridKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub HandleGridKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles DgvMaterial.KeyDown, DgvSectionPropsActive.KeyDown, DgvResultsSupports.KeyDown, DgvNodalDisp.KeyDown, DgvInternalForcesGlobal.KeyDown
         Dim MyDataGridView As DataGridView = CType(sender, DataGridView)
         If e.Control Then
             Select Case e.KeyCode
                 Case Keys.C
-                    StatusNotifier.ShowMessage(StatusLabelMessage, StringTable.GetString(-1870180068), StatusNotifier.NotificationKind.Information, 4)
+                    StatusNotifier.ShowMessage(LblOutput, StringTable.GetString(-1870180068), StatusNotifier.NotificationKind.Information, 4)
                 Case Keys.A
                     ' Select all the cells.
                     MyDataGridView.SelectAll()
@@ -284,7 +284,7 @@ Partial Public Class FrmResults
     ''' <summary>
     ''' To evaluate if any cell has been selected
     ''' </summary>
-    Private Sub HandleGridCellMouseUp(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
+    Private Sub HandleGridCellMouseUp(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles DgvMaterial.CellMouseUp, DgvSectionPropsActive.CellMouseUp, DgvResultsSupports.CellMouseUp, DgvNodalDisp.CellMouseUp, DgvInternalForcesGlobal.CellMouseUp
         Dim MyDataGridView As DataGridView = CType(sender, DataGridView)
         ' A header click gives an index of -1, so this test runs first. Copy is enabled only
         ' when the clicked cell is part of the current selection.
@@ -292,30 +292,30 @@ Partial Public Class FrmResults
             e.ColumnIndex <> -1 AndAlso _
             MyDataGridView.SelectedCells.Contains( _
             MyDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex)) Then
-            ToolStripMenuItemCopyDataGridView.Enabled = True
+            CMS_ProjectCopyToClipBoard.Enabled = True
         Else
-            ToolStripMenuItemCopyDataGridView.Enabled = False
+            CMS_ProjectCopyToClipBoard.Enabled = False
         End If
     End Sub
 
-    Private Sub PaintAlternateRowBorders(sender As Object, e As DataGridViewCellPaintingEventArgs)
+    Private Sub PaintAlternateRowBorders(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles DgvSectionPropsActive.CellPainting
         ' Floating division picks out odd rows. Because Int rounds down, the header row (-1)
         ' also matches: -0.5 <> Int(-0.5) = -1.
         If e.RowIndex / 2 <> Int(e.RowIndex / 2) Then
             e.Paint(e.CellBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border Or DataGridViewPaintParts.ContentForeground Or DataGridViewPaintParts.ErrorIcon Or DataGridViewPaintParts.Focus Or DataGridViewPaintParts.SelectionBackground)
 
             ' The border widths are in the order left, top, right, bottom, so only a 3-pixel
-            ' bottom line is drawn. It always uses DataGridViewResults.GridColor, whichever
+            ' bottom line is drawn. It always uses DgvSectionPropsActive.GridColor, whichever
             ' grid raised the event.
-            ControlPaint.DrawBorder(e.Graphics, e.CellBounds, DataGridViewResults.GridColor, 0, ButtonBorderStyle.Solid, DataGridViewResults.GridColor, 0, ButtonBorderStyle.Solid, DataGridViewResults.GridColor, 0, ButtonBorderStyle.Solid, DataGridViewResults.GridColor, 3, ButtonBorderStyle.Solid)
+            ControlPaint.DrawBorder(e.Graphics, e.CellBounds, DgvSectionPropsActive.GridColor, 0, ButtonBorderStyle.Solid, DgvSectionPropsActive.GridColor, 0, ButtonBorderStyle.Solid, DgvSectionPropsActive.GridColor, 0, ButtonBorderStyle.Solid, DgvSectionPropsActive.GridColor, 3, ButtonBorderStyle.Solid)
 
             ' Suppresses default painting for these rows only; even rows paint normally.
             e.Handled = True
         End If
     End Sub
 
-    Private Sub CloseButtonClick(sender As Object, e As EventArgs)
-        Me.Dispose()
+    Private Sub CloseButtonClick(sender As Object, e As EventArgs) Handles BtnCancel.Click
+        Me.Close()
     End Sub
 
 #End Region
@@ -347,7 +347,7 @@ Partial Public Class FrmResults
         ' minimum of 16. This includes nodes later skipped. For example, a widest value of 10
         ' characters gives 16, and one of 15 gives 17.
         Dim MaxLength As Integer = 0
-        For I = 1 To ModelAndAnalysis.Model.NumNODES
+        For I = 1 To ModelAndAnalysis.Model.GetNodeCount()
             Dim MyNodeViewString As String = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 0), Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force))
             Dim MyNodeHtmlString2 As String = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 1), Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force))
             Dim MyNodeHtmlString3 As String = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 2), Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment))
@@ -358,7 +358,7 @@ Partial Public Class FrmResults
         ColorText.AppendFormattedText(MyRichTextBox, StringTable.GetString(-1870149258).PadLeft(ColumnWidth) & StringTable.GetString(-1870140507).PadLeft(ColumnWidth) & StringTable.GetString(-1870140579).PadLeft(ColumnWidth) & StringTable.GetString(-1870140651).PadLeft(ColumnWidth), myBoldUnderlineFont, BackColor, ForeColor, System.Windows.Forms.HorizontalAlignment.Left, True)
 
 
-        For I = 1 To ModelAndAnalysis.Model.NumNODES
+        For I = 1 To ModelAndAnalysis.Model.GetNodeCount()
             Dim __NodeNumberString As String = I.ToString
             Dim __RXString As String
             Dim __RYString As String
@@ -456,7 +456,7 @@ Partial Public Class FrmResults
             ColorValue = ProjectSettingsModule.Settings.App_ColorSpringDOF
             ColorText.AppendFormattedText(MyRichTextBox, StringTable.GetString(-1870160148), NewFont, BackColor, ColorValue, System.Windows.Forms.HorizontalAlignment.Left, False)
         End If
-        If ModelAndAnalysis.Model.NumNODES > 10 Then
+        If ModelAndAnalysis.Model.GetNodeCount() > 10 Then
             Stop
         End If
     End Sub

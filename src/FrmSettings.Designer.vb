@@ -301,9 +301,9 @@ Partial Class FrmSettings
         'drawSnapToPoint
         '
         Me.drawSnapToPoint.AutoSize = True
-        Me.drawSnapToPoint.Checked = My.MySettings.Default.DrawSettings_SnapMode
+        Me.drawSnapToPoint.Checked = My.MySettings.Default.DrawGeneral_SnapToNodeOption
         Me.drawSnapToPoint.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.drawSnapToPoint.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawSettings_SnapMode", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.drawSnapToPoint.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawGeneral_SnapToNodeOption", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.drawSnapToPoint.Location = New System.Drawing.Point(6, 17)
         Me.drawSnapToPoint.Name = "drawSnapToPoint"
         Me.drawSnapToPoint.Size = New System.Drawing.Size(85, 17)
@@ -315,9 +315,9 @@ Partial Class FrmSettings
         'drawSnapMode
         '
         Me.drawSnapMode.AutoSize = True
-        Me.drawSnapMode.Checked = My.MySettings.Default.DrawSettings_SnapToNode
+        Me.drawSnapMode.Checked = My.MySettings.Default.DrawGeneral_SnapModeOption
         Me.drawSnapMode.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.drawSnapMode.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawSettings_SnapToNode", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.drawSnapMode.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawGeneral_SnapModeOption", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.drawSnapMode.Location = New System.Drawing.Point(6, 74)
         Me.drawSnapMode.Name = "drawSnapMode"
         Me.drawSnapMode.Size = New System.Drawing.Size(97, 17)
@@ -328,12 +328,12 @@ Partial Class FrmSettings
         '
         'drawSnapSize
         '
-        Me.drawSnapSize.DataBindings.Add(New System.Windows.Forms.Binding("Text", My.MySettings.Default, "DrawSettings_SnapSize", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.drawSnapSize.DataBindings.Add(New System.Windows.Forms.Binding("Text", My.MySettings.Default, "DrawGeneral_SnapSize", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.drawSnapSize.Location = New System.Drawing.Point(25, 48)
         Me.drawSnapSize.Name = "drawSnapSize"
         Me.drawSnapSize.Size = New System.Drawing.Size(62, 22)
         Me.drawSnapSize.TabIndex = 6
-        Me.drawSnapSize.Text = My.MySettings.Default.DrawSettings_SnapSize
+        Me.drawSnapSize.Text = My.MySettings.Default.DrawGeneral_SnapSize
         Me.tooltip.SetToolTip(Me.drawSnapSize, "Imposta unità di misura degli agganciamenti")
         '
         'label71
@@ -361,9 +361,9 @@ Partial Class FrmSettings
         'drawShowAxes
         '
         Me.drawShowAxes.AutoSize = True
-        Me.drawShowAxes.Checked = My.MySettings.Default.Show_Axes
+        Me.drawShowAxes.Checked = My.MySettings.Default.DrawGeneral_ShowAxes
         Me.drawShowAxes.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.drawShowAxes.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_Axes", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.drawShowAxes.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawGeneral_ShowAxes", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.drawShowAxes.Location = New System.Drawing.Point(6, 19)
         Me.drawShowAxes.Name = "drawShowAxes"
         Me.drawShowAxes.Size = New System.Drawing.Size(85, 17)
@@ -375,9 +375,9 @@ Partial Class FrmSettings
         'drawShowGrid
         '
         Me.drawShowGrid.AutoSize = True
-        Me.drawShowGrid.Checked = My.MySettings.Default.Show_Grid
+        Me.drawShowGrid.Checked = My.MySettings.Default.DrawGeneral_ShowGrid
         Me.drawShowGrid.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.drawShowGrid.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_Grid", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.drawShowGrid.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawGeneral_ShowGrid", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.drawShowGrid.Location = New System.Drawing.Point(6, 35)
         Me.drawShowGrid.Name = "drawShowGrid"
         Me.drawShowGrid.Size = New System.Drawing.Size(48, 17)
@@ -388,12 +388,12 @@ Partial Class FrmSettings
         '
         'drawGridSize
         '
-        Me.drawGridSize.DataBindings.Add(New System.Windows.Forms.Binding("Text", My.MySettings.Default, "DrawSettings_GridSize", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.drawGridSize.DataBindings.Add(New System.Windows.Forms.Binding("Text", My.MySettings.Default, "DrawGeneral_GridSize", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.drawGridSize.Location = New System.Drawing.Point(25, 66)
         Me.drawGridSize.Name = "drawGridSize"
         Me.drawGridSize.Size = New System.Drawing.Size(61, 22)
         Me.drawGridSize.TabIndex = 3
-        Me.drawGridSize.Text = My.MySettings.Default.DrawSettings_GridSize
+        Me.drawGridSize.Text = My.MySettings.Default.DrawGeneral_GridSize
         Me.tooltip.SetToolTip(Me.drawGridSize, "Imposta unità di misura della griglia")
         '
         'label69
@@ -461,9 +461,9 @@ Partial Class FrmSettings
         'loadsShowValues
         '
         Me.loadsShowValues.AutoSize = True
-        Me.loadsShowValues.Checked = My.MySettings.Default.Show_AccelerationValues
+        Me.loadsShowValues.Checked = My.MySettings.Default.DrawModel_AccelShowValues
         Me.loadsShowValues.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.loadsShowValues.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_AccelerationValues", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.loadsShowValues.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_AccelShowValues", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.loadsShowValues.Location = New System.Drawing.Point(6, 36)
         Me.loadsShowValues.Name = "loadsShowValues"
         Me.loadsShowValues.Size = New System.Drawing.Size(90, 17)
@@ -475,9 +475,9 @@ Partial Class FrmSettings
         'loadsShowAcceleration
         '
         Me.loadsShowAcceleration.AutoSize = True
-        Me.loadsShowAcceleration.Checked = My.MySettings.Default.Show_AccelerationVector
+        Me.loadsShowAcceleration.Checked = My.MySettings.Default.DrawModel_AccelShowVectors
         Me.loadsShowAcceleration.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.loadsShowAcceleration.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_AccelerationVector", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.loadsShowAcceleration.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_AccelShowVectors", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.loadsShowAcceleration.Location = New System.Drawing.Point(6, 20)
         Me.loadsShowAcceleration.Name = "loadsShowAcceleration"
         Me.loadsShowAcceleration.Size = New System.Drawing.Size(91, 17)
@@ -502,9 +502,9 @@ Partial Class FrmSettings
         'loadsShowElementalLoadValues
         '
         Me.loadsShowElementalLoadValues.AutoSize = True
-        Me.loadsShowElementalLoadValues.Checked = My.MySettings.Default.Show_ElementalLoadsValues
+        Me.loadsShowElementalLoadValues.Checked = My.MySettings.Default.DrawModel_LoadsShowElementalValues
         Me.loadsShowElementalLoadValues.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.loadsShowElementalLoadValues.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_ElementalLoadsValues", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.loadsShowElementalLoadValues.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_LoadsShowElementalValues", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.loadsShowElementalLoadValues.Location = New System.Drawing.Point(6, 74)
         Me.loadsShowElementalLoadValues.Name = "loadsShowElementalLoadValues"
         Me.loadsShowElementalLoadValues.Size = New System.Drawing.Size(99, 17)
@@ -516,9 +516,9 @@ Partial Class FrmSettings
         'loadsShowNodalLoadValues
         '
         Me.loadsShowNodalLoadValues.AutoSize = True
-        Me.loadsShowNodalLoadValues.Checked = My.MySettings.Default.Show_NodalLoadsValues
+        Me.loadsShowNodalLoadValues.Checked = My.MySettings.Default.DrawModel_LoadsShowNodalValues
         Me.loadsShowNodalLoadValues.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.loadsShowNodalLoadValues.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_NodalLoadsValues", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.loadsShowNodalLoadValues.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_LoadsShowNodalValues", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.loadsShowNodalLoadValues.Location = New System.Drawing.Point(6, 36)
         Me.loadsShowNodalLoadValues.Name = "loadsShowNodalLoadValues"
         Me.loadsShowNodalLoadValues.Size = New System.Drawing.Size(97, 17)
@@ -530,9 +530,9 @@ Partial Class FrmSettings
         'loadsShowElementalLoads
         '
         Me.loadsShowElementalLoads.AutoSize = True
-        Me.loadsShowElementalLoads.Checked = My.MySettings.Default.Show_ElementalLoads
+        Me.loadsShowElementalLoads.Checked = My.MySettings.Default.DrawModel_LoadsShowElemental
         Me.loadsShowElementalLoads.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.loadsShowElementalLoads.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_ElementalLoads", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.loadsShowElementalLoads.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_LoadsShowElemental", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.loadsShowElementalLoads.Location = New System.Drawing.Point(6, 58)
         Me.loadsShowElementalLoads.Name = "loadsShowElementalLoads"
         Me.loadsShowElementalLoads.Size = New System.Drawing.Size(86, 17)
@@ -544,9 +544,9 @@ Partial Class FrmSettings
         'loadsShowNodalLoads
         '
         Me.loadsShowNodalLoads.AutoSize = True
-        Me.loadsShowNodalLoads.Checked = My.MySettings.Default.Show_NodalLoads
+        Me.loadsShowNodalLoads.Checked = My.MySettings.Default.DrawModel_LoadsShowNodal
         Me.loadsShowNodalLoads.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.loadsShowNodalLoads.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_NodalLoads", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.loadsShowNodalLoads.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_LoadsShowNodal", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.loadsShowNodalLoads.Location = New System.Drawing.Point(6, 20)
         Me.loadsShowNodalLoads.Name = "loadsShowNodalLoads"
         Me.loadsShowNodalLoads.Size = New System.Drawing.Size(90, 17)
@@ -574,8 +574,8 @@ Partial Class FrmSettings
         'elementsShowLength
         '
         Me.elementsShowLength.AutoSize = True
-        Me.elementsShowLength.Checked = My.MySettings.Default.Show_ElementsLength
-        Me.elementsShowLength.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_ElementsLength", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.elementsShowLength.Checked = My.MySettings.Default.DrawModel_EleShowLengths
+        Me.elementsShowLength.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_EleShowLengths", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.elementsShowLength.Location = New System.Drawing.Point(6, 116)
         Me.elementsShowLength.Name = "elementsShowLength"
         Me.elementsShowLength.Size = New System.Drawing.Size(62, 17)
@@ -587,8 +587,8 @@ Partial Class FrmSettings
         'elementsShowSections
         '
         Me.elementsShowSections.AutoSize = True
-        Me.elementsShowSections.Checked = My.MySettings.Default.Show_ElementsSections
-        Me.elementsShowSections.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_ElementsSections", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.elementsShowSections.Checked = My.MySettings.Default.DrawModel_EleShowSections
+        Me.elementsShowSections.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_EleShowSections", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.elementsShowSections.Location = New System.Drawing.Point(6, 100)
         Me.elementsShowSections.Name = "elementsShowSections"
         Me.elementsShowSections.Size = New System.Drawing.Size(64, 17)
@@ -600,8 +600,8 @@ Partial Class FrmSettings
         'elementsShowMaterials
         '
         Me.elementsShowMaterials.AutoSize = True
-        Me.elementsShowMaterials.Checked = My.MySettings.Default.Show_ElementsMaterials
-        Me.elementsShowMaterials.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_ElementsMaterials", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.elementsShowMaterials.Checked = My.MySettings.Default.DrawModel_EleShowMaterials
+        Me.elementsShowMaterials.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_EleShowMaterials", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.elementsShowMaterials.Location = New System.Drawing.Point(6, 84)
         Me.elementsShowMaterials.Name = "elementsShowMaterials"
         Me.elementsShowMaterials.Size = New System.Drawing.Size(68, 17)
@@ -613,9 +613,9 @@ Partial Class FrmSettings
         'elementsShowOrientation
         '
         Me.elementsShowOrientation.AutoSize = True
-        Me.elementsShowOrientation.Checked = My.MySettings.Default.Show_ElementsOrientation
+        Me.elementsShowOrientation.Checked = My.MySettings.Default.DrawModel_EleShowOrientation
         Me.elementsShowOrientation.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.elementsShowOrientation.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_ElementsOrientation", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.elementsShowOrientation.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_EleShowOrientation", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.elementsShowOrientation.Location = New System.Drawing.Point(6, 68)
         Me.elementsShowOrientation.Name = "elementsShowOrientation"
         Me.elementsShowOrientation.Size = New System.Drawing.Size(86, 17)
@@ -627,9 +627,9 @@ Partial Class FrmSettings
         'elementsShowHinges
         '
         Me.elementsShowHinges.AutoSize = True
-        Me.elementsShowHinges.Checked = My.MySettings.Default.Show_ElementsHinges
+        Me.elementsShowHinges.Checked = My.MySettings.Default.DrawModel_EleShowHinges
         Me.elementsShowHinges.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.elementsShowHinges.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_ElementsHinges", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.elementsShowHinges.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_EleShowHinges", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.elementsShowHinges.Location = New System.Drawing.Point(6, 52)
         Me.elementsShowHinges.Name = "elementsShowHinges"
         Me.elementsShowHinges.Size = New System.Drawing.Size(62, 17)
@@ -641,9 +641,9 @@ Partial Class FrmSettings
         'elementsShowNumbers
         '
         Me.elementsShowNumbers.AutoSize = True
-        Me.elementsShowNumbers.Checked = My.MySettings.Default.Show_ElementsNum
+        Me.elementsShowNumbers.Checked = My.MySettings.Default.DrawModel_EleShowNum
         Me.elementsShowNumbers.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.elementsShowNumbers.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_ElementsNum", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.elementsShowNumbers.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_EleShowNum", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.elementsShowNumbers.Location = New System.Drawing.Point(6, 36)
         Me.elementsShowNumbers.Name = "elementsShowNumbers"
         Me.elementsShowNumbers.Size = New System.Drawing.Size(84, 17)
@@ -655,9 +655,9 @@ Partial Class FrmSettings
         'elementsShowLine
         '
         Me.elementsShowLine.AutoSize = True
-        Me.elementsShowLine.Checked = My.MySettings.Default.Show_ElementsLine
+        Me.elementsShowLine.Checked = My.MySettings.Default.DrawModel_EleShowLines
         Me.elementsShowLine.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.elementsShowLine.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_ElementsLine", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.elementsShowLine.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_EleShowLines", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.elementsShowLine.Location = New System.Drawing.Point(6, 20)
         Me.elementsShowLine.Name = "elementsShowLine"
         Me.elementsShowLine.Size = New System.Drawing.Size(72, 17)
@@ -684,9 +684,9 @@ Partial Class FrmSettings
         'nodesShowSpringValues
         '
         Me.nodesShowSpringValues.AutoSize = True
-        Me.nodesShowSpringValues.Checked = My.MySettings.Default.Show_SpringValues
+        Me.nodesShowSpringValues.Checked = My.MySettings.Default.DrawModel_NodShowSpringValues
         Me.nodesShowSpringValues.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.nodesShowSpringValues.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_SpringValues", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.nodesShowSpringValues.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_NodShowSpringValues", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.nodesShowSpringValues.Location = New System.Drawing.Point(6, 100)
         Me.nodesShowSpringValues.Name = "nodesShowSpringValues"
         Me.nodesShowSpringValues.Size = New System.Drawing.Size(95, 17)
@@ -698,9 +698,9 @@ Partial Class FrmSettings
         'nodesShowSprings
         '
         Me.nodesShowSprings.AutoSize = True
-        Me.nodesShowSprings.Checked = My.MySettings.Default.Show_Springs
+        Me.nodesShowSprings.Checked = My.MySettings.Default.DrawModel_NodShowSprings
         Me.nodesShowSprings.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.nodesShowSprings.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_Springs", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.nodesShowSprings.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_NodShowSprings", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.nodesShowSprings.Location = New System.Drawing.Point(6, 84)
         Me.nodesShowSprings.Name = "nodesShowSprings"
         Me.nodesShowSprings.Size = New System.Drawing.Size(65, 17)
@@ -712,8 +712,8 @@ Partial Class FrmSettings
         'nodesShowCoords
         '
         Me.nodesShowCoords.AutoSize = True
-        Me.nodesShowCoords.Checked = My.MySettings.Default.Show_NodesCoords
-        Me.nodesShowCoords.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_NodesCoords", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.nodesShowCoords.Checked = My.MySettings.Default.DrawModel_NodShowCoords
+        Me.nodesShowCoords.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_NodShowCoords", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.nodesShowCoords.Location = New System.Drawing.Point(6, 68)
         Me.nodesShowCoords.Name = "nodesShowCoords"
         Me.nodesShowCoords.Size = New System.Drawing.Size(89, 17)
@@ -725,9 +725,9 @@ Partial Class FrmSettings
         'nodesShowConstraints
         '
         Me.nodesShowConstraints.AutoSize = True
-        Me.nodesShowConstraints.Checked = My.MySettings.Default.Show_Constraints
+        Me.nodesShowConstraints.Checked = My.MySettings.Default.DrawModel_NodShowConstraints
         Me.nodesShowConstraints.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.nodesShowConstraints.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_Constraints", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.nodesShowConstraints.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_NodShowConstraints", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.nodesShowConstraints.Location = New System.Drawing.Point(6, 52)
         Me.nodesShowConstraints.Name = "nodesShowConstraints"
         Me.nodesShowConstraints.Size = New System.Drawing.Size(85, 17)
@@ -739,9 +739,9 @@ Partial Class FrmSettings
         'nodesShowNumbers
         '
         Me.nodesShowNumbers.AutoSize = True
-        Me.nodesShowNumbers.Checked = My.MySettings.Default.Show_NodesNum
+        Me.nodesShowNumbers.Checked = My.MySettings.Default.DrawModel_NodShowNum
         Me.nodesShowNumbers.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.nodesShowNumbers.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_NodesNum", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.nodesShowNumbers.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_NodShowNum", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.nodesShowNumbers.Location = New System.Drawing.Point(6, 36)
         Me.nodesShowNumbers.Name = "nodesShowNumbers"
         Me.nodesShowNumbers.Size = New System.Drawing.Size(84, 17)
@@ -753,9 +753,9 @@ Partial Class FrmSettings
         'nodesShow
         '
         Me.nodesShow.AutoSize = True
-        Me.nodesShow.Checked = My.MySettings.Default.Show_Nodes
+        Me.nodesShow.Checked = My.MySettings.Default.DrawModel_NodShowNodes
         Me.nodesShow.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.nodesShow.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_Nodes", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.nodesShow.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawModel_NodShowNodes", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.nodesShow.Location = New System.Drawing.Point(6, 20)
         Me.nodesShow.Name = "nodesShow"
         Me.nodesShow.Size = New System.Drawing.Size(59, 17)
@@ -1006,9 +1006,9 @@ Partial Class FrmSettings
         'diagramsShowFill
         '
         Me.diagramsShowFill.AutoSize = True
-        Me.diagramsShowFill.Checked = My.MySettings.Default.Show_DiagramsFill
+        Me.diagramsShowFill.Checked = My.MySettings.Default.DrawNVM_ShowFill
         Me.diagramsShowFill.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.diagramsShowFill.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_DiagramsFill", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.diagramsShowFill.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawNVM_ShowFill", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.diagramsShowFill.Location = New System.Drawing.Point(6, 68)
         Me.diagramsShowFill.Name = "diagramsShowFill"
         Me.diagramsShowFill.Size = New System.Drawing.Size(41, 17)
@@ -1020,9 +1020,9 @@ Partial Class FrmSettings
         'diagramsShowIntermediateLines
         '
         Me.diagramsShowIntermediateLines.AutoSize = True
-        Me.diagramsShowIntermediateLines.Checked = My.MySettings.Default.Show_DiagramsIntermediateLines
+        Me.diagramsShowIntermediateLines.Checked = My.MySettings.Default.DrawNVM_ShowIntermediateLines
         Me.diagramsShowIntermediateLines.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.diagramsShowIntermediateLines.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_DiagramsIntermediateLines", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.diagramsShowIntermediateLines.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawNVM_ShowIntermediateLines", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.diagramsShowIntermediateLines.Location = New System.Drawing.Point(5, 52)
         Me.diagramsShowIntermediateLines.Name = "diagramsShowIntermediateLines"
         Me.diagramsShowIntermediateLines.Size = New System.Drawing.Size(89, 17)
@@ -1034,9 +1034,9 @@ Partial Class FrmSettings
         'diagramsShowIntermediateValues
         '
         Me.diagramsShowIntermediateValues.AutoSize = True
-        Me.diagramsShowIntermediateValues.Checked = My.MySettings.Default.Show_DiagramsIntermediateValues
+        Me.diagramsShowIntermediateValues.Checked = My.MySettings.Default.DrawNVM_ShowIntermediateValues
         Me.diagramsShowIntermediateValues.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.diagramsShowIntermediateValues.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_DiagramsIntermediateValues", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.diagramsShowIntermediateValues.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawNVM_ShowIntermediateValues", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.diagramsShowIntermediateValues.Location = New System.Drawing.Point(5, 36)
         Me.diagramsShowIntermediateValues.Name = "diagramsShowIntermediateValues"
         Me.diagramsShowIntermediateValues.Size = New System.Drawing.Size(97, 17)
@@ -1048,9 +1048,9 @@ Partial Class FrmSettings
         'diagramsShowExtremumValues
         '
         Me.diagramsShowExtremumValues.AutoSize = True
-        Me.diagramsShowExtremumValues.Checked = My.MySettings.Default.Show_DiagramsNodalExtremumValues
+        Me.diagramsShowExtremumValues.Checked = My.MySettings.Default.DrawNVM_ShowNodalValues
         Me.diagramsShowExtremumValues.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.diagramsShowExtremumValues.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "Show_DiagramsNodalExtremumValues", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.diagramsShowExtremumValues.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "DrawNVM_ShowNodalValues", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.diagramsShowExtremumValues.Location = New System.Drawing.Point(5, 20)
         Me.diagramsShowExtremumValues.Name = "diagramsShowExtremumValues"
         Me.diagramsShowExtremumValues.Size = New System.Drawing.Size(108, 17)
@@ -1115,13 +1115,13 @@ Partial Class FrmSettings
         '
         'TransparencyBendingMoment
         '
-        Me.TransparencyBendingMoment.DataBindings.Add(New System.Windows.Forms.Binding("Value", My.MySettings.Default, "Color_FillTransparencyBendingMoment", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.TransparencyBendingMoment.DataBindings.Add(New System.Windows.Forms.Binding("Value", My.MySettings.Default, "ColorsNVM_FillTransparencyBendingMoment", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.TransparencyBendingMoment.Location = New System.Drawing.Point(194, 61)
         Me.TransparencyBendingMoment.Name = "TransparencyBendingMoment"
         Me.TransparencyBendingMoment.Size = New System.Drawing.Size(42, 22)
         Me.TransparencyBendingMoment.TabIndex = 44
         Me.tooltip.SetToolTip(Me.TransparencyBendingMoment, "Scala: il 100% è il punto ideale di intervento in campo elastico lineare.")
-        Me.TransparencyBendingMoment.Value = My.MySettings.Default.Color_FillTransparencyBendingMoment
+        Me.TransparencyBendingMoment.Value = My.MySettings.Default.ColorsNVM_FillTransparencyBendingMoment
         '
         'label58
         '
@@ -1133,13 +1133,13 @@ Partial Class FrmSettings
         '
         'TransparencyShearForce
         '
-        Me.TransparencyShearForce.DataBindings.Add(New System.Windows.Forms.Binding("Value", My.MySettings.Default, "Color_FillTransparencyShearForce", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.TransparencyShearForce.DataBindings.Add(New System.Windows.Forms.Binding("Value", My.MySettings.Default, "ColorsNVM_FillTransparencyShearForce", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.TransparencyShearForce.Location = New System.Drawing.Point(194, 39)
         Me.TransparencyShearForce.Name = "TransparencyShearForce"
         Me.TransparencyShearForce.Size = New System.Drawing.Size(42, 22)
         Me.TransparencyShearForce.TabIndex = 42
         Me.tooltip.SetToolTip(Me.TransparencyShearForce, "Scala: il 100% è il punto ideale di intervento in campo elastico lineare.")
-        Me.TransparencyShearForce.Value = My.MySettings.Default.Color_FillTransparencyShearForce
+        Me.TransparencyShearForce.Value = My.MySettings.Default.ColorsNVM_FillTransparencyShearForce
         '
         'label57
         '
@@ -1151,19 +1151,19 @@ Partial Class FrmSettings
         '
         'TransparencyAxialForce
         '
-        Me.TransparencyAxialForce.DataBindings.Add(New System.Windows.Forms.Binding("Value", My.MySettings.Default, "Color_FillTransparencyAxialForce", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.TransparencyAxialForce.DataBindings.Add(New System.Windows.Forms.Binding("Value", My.MySettings.Default, "ColorsNVM_FillTransparencyAxialForce", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.TransparencyAxialForce.Location = New System.Drawing.Point(194, 17)
         Me.TransparencyAxialForce.Name = "TransparencyAxialForce"
         Me.TransparencyAxialForce.Size = New System.Drawing.Size(42, 22)
         Me.TransparencyAxialForce.TabIndex = 40
         Me.tooltip.SetToolTip(Me.TransparencyAxialForce, "Scala: il 100% è il punto ideale di intervento in campo elastico lineare.")
-        Me.TransparencyAxialForce.Value = My.MySettings.Default.Color_FillTransparencyAxialForce
+        Me.TransparencyAxialForce.Value = My.MySettings.Default.ColorsNVM_FillTransparencyAxialForce
         '
         'pbAxialForce
         '
-        Me.pbAxialForce.BackColor = My.MySettings.Default.Color_AxialForce
+        Me.pbAxialForce.BackColor = My.MySettings.Default.ColorsNVM_AxialForce
         Me.pbAxialForce.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pbAxialForce.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "Color_AxialForce", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.pbAxialForce.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "ColorsNVM_AxialForce", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.pbAxialForce.Location = New System.Drawing.Point(6, 19)
         Me.pbAxialForce.Name = "pbAxialForce"
         Me.pbAxialForce.Size = New System.Drawing.Size(24, 13)
@@ -1212,9 +1212,9 @@ Partial Class FrmSettings
         '
         'pbDeformation1
         '
-        Me.pbDeformation1.BackColor = My.MySettings.Default.Color_Deformation
+        Me.pbDeformation1.BackColor = My.MySettings.Default.ColorsD_DeformedModel
         Me.pbDeformation1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pbDeformation1.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "Color_Deformation", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.pbDeformation1.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "ColorsD_DeformedModel", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.pbDeformation1.Location = New System.Drawing.Point(6, 85)
         Me.pbDeformation1.Name = "pbDeformation1"
         Me.pbDeformation1.Size = New System.Drawing.Size(24, 13)
@@ -1223,9 +1223,9 @@ Partial Class FrmSettings
         '
         'pbShearForce
         '
-        Me.pbShearForce.BackColor = My.MySettings.Default.Color_ShearForce
+        Me.pbShearForce.BackColor = My.MySettings.Default.ColorsNVM_ShearForce
         Me.pbShearForce.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pbShearForce.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "Color_ShearForce", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.pbShearForce.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "ColorsNVM_ShearForce", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.pbShearForce.Location = New System.Drawing.Point(6, 41)
         Me.pbShearForce.Name = "pbShearForce"
         Me.pbShearForce.Size = New System.Drawing.Size(24, 13)
@@ -1234,9 +1234,9 @@ Partial Class FrmSettings
         '
         'pbBendingMoment
         '
-        Me.pbBendingMoment.BackColor = My.MySettings.Default.Color_BendingMoment
+        Me.pbBendingMoment.BackColor = My.MySettings.Default.ColorsNVM_BendingMoment
         Me.pbBendingMoment.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pbBendingMoment.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "Color_BendingMoment", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.pbBendingMoment.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "ColorsNVM_BendingMoment", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.pbBendingMoment.Location = New System.Drawing.Point(6, 63)
         Me.pbBendingMoment.Name = "pbBendingMoment"
         Me.pbBendingMoment.Size = New System.Drawing.Size(24, 13)
@@ -1272,9 +1272,9 @@ Partial Class FrmSettings
         '
         'pbAcceleration
         '
-        Me.pbAcceleration.BackColor = My.MySettings.Default.Color_Acceleration
+        Me.pbAcceleration.BackColor = My.MySettings.Default.ColorsModel_Acceleration
         Me.pbAcceleration.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pbAcceleration.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "Color_Acceleration", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.pbAcceleration.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "ColorsModel_Acceleration", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.pbAcceleration.Location = New System.Drawing.Point(6, 91)
         Me.pbAcceleration.Name = "pbAcceleration"
         Me.pbAcceleration.Size = New System.Drawing.Size(24, 13)
@@ -1283,9 +1283,9 @@ Partial Class FrmSettings
         '
         'pictureBox1
         '
-        Me.pictureBox1.BackColor = My.MySettings.Default.Color_Nodes
+        Me.pictureBox1.BackColor = My.MySettings.Default.ColorsModel_Nodes
         Me.pictureBox1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pictureBox1.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "Color_Nodes", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.pictureBox1.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "ColorsModel_Nodes", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.pictureBox1.Location = New System.Drawing.Point(6, 19)
         Me.pictureBox1.Name = "pictureBox1"
         Me.pictureBox1.Size = New System.Drawing.Size(24, 13)
@@ -1326,9 +1326,9 @@ Partial Class FrmSettings
         '
         'pbElements
         '
-        Me.pbElements.BackColor = My.MySettings.Default.Color_Elements
+        Me.pbElements.BackColor = My.MySettings.Default.ColorsModel_Elements
         Me.pbElements.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pbElements.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "Color_Elements", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.pbElements.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "ColorsModel_Elements", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.pbElements.Location = New System.Drawing.Point(6, 37)
         Me.pbElements.Name = "pbElements"
         Me.pbElements.Size = New System.Drawing.Size(24, 13)
@@ -1337,9 +1337,9 @@ Partial Class FrmSettings
         '
         'pbNodalLoads
         '
-        Me.pbNodalLoads.BackColor = My.MySettings.Default.Color_NodalLoads
+        Me.pbNodalLoads.BackColor = My.MySettings.Default.ColorsModel_NodalLoads
         Me.pbNodalLoads.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pbNodalLoads.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "Color_NodalLoads", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.pbNodalLoads.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "ColorsModel_NodalLoads", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.pbNodalLoads.Location = New System.Drawing.Point(6, 55)
         Me.pbNodalLoads.Name = "pbNodalLoads"
         Me.pbNodalLoads.Size = New System.Drawing.Size(24, 13)
@@ -1348,9 +1348,9 @@ Partial Class FrmSettings
         '
         'pbElementalLoad
         '
-        Me.pbElementalLoad.BackColor = My.MySettings.Default.Color_ElementalLoads
+        Me.pbElementalLoad.BackColor = My.MySettings.Default.ColorsModel_ElementalLoads
         Me.pbElementalLoad.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pbElementalLoad.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "Color_ElementalLoads", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.pbElementalLoad.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "ColorsModel_ElementalLoads", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.pbElementalLoad.Location = New System.Drawing.Point(6, 73)
         Me.pbElementalLoad.Name = "pbElementalLoad"
         Me.pbElementalLoad.Size = New System.Drawing.Size(24, 13)
@@ -1374,9 +1374,9 @@ Partial Class FrmSettings
         '
         'pbDiagramFill
         '
-        Me.pbDiagramFill.BackColor = My.MySettings.Default.Color_Background
+        Me.pbDiagramFill.BackColor = My.MySettings.Default.ColorsGeneral_Background
         Me.pbDiagramFill.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pbDiagramFill.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "Color_Background", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.pbDiagramFill.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "ColorsGeneral_Background", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.pbDiagramFill.Location = New System.Drawing.Point(6, 19)
         Me.pbDiagramFill.Name = "pbDiagramFill"
         Me.pbDiagramFill.Size = New System.Drawing.Size(24, 13)
@@ -1409,9 +1409,9 @@ Partial Class FrmSettings
         '
         'pbDiagramLine
         '
-        Me.pbDiagramLine.BackColor = My.MySettings.Default.Color_Axes
+        Me.pbDiagramLine.BackColor = My.MySettings.Default.ColorsGeneral_Axes
         Me.pbDiagramLine.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pbDiagramLine.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "Color_Axes", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.pbDiagramLine.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "ColorsGeneral_Axes", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.pbDiagramLine.Location = New System.Drawing.Point(6, 37)
         Me.pbDiagramLine.Name = "pbDiagramLine"
         Me.pbDiagramLine.Size = New System.Drawing.Size(24, 13)
@@ -1420,9 +1420,9 @@ Partial Class FrmSettings
         '
         'pbDiagramBorder
         '
-        Me.pbDiagramBorder.BackColor = My.MySettings.Default.Color_Grid
+        Me.pbDiagramBorder.BackColor = My.MySettings.Default.ColorsGeneral_Grid
         Me.pbDiagramBorder.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pbDiagramBorder.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "Color_Grid", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.pbDiagramBorder.DataBindings.Add(New System.Windows.Forms.Binding("BackColor", My.MySettings.Default, "ColorsGeneral_Grid", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.pbDiagramBorder.Location = New System.Drawing.Point(6, 55)
         Me.pbDiagramBorder.Name = "pbDiagramBorder"
         Me.pbDiagramBorder.Size = New System.Drawing.Size(24, 13)
@@ -1960,4 +1960,139 @@ Partial Class FrmSettings
         Me.ResumeLayout(False)
 
     End Sub
+
+    Friend WithEvents mastertab As System.Windows.Forms.TabControl
+    Friend WithEvents tabappearance As System.Windows.Forms.TabPage
+    Friend WithEvents tabloads As System.Windows.Forms.TabPage
+    Friend WithEvents tabsymbols As System.Windows.Forms.TabPage
+    Friend WithEvents tabdiagrams As System.Windows.Forms.TabPage
+    Friend WithEvents tabdecimals As System.Windows.Forms.TabPage
+    Friend WithEvents tabdimensions As System.Windows.Forms.TabPage
+    Friend WithEvents buttonresettabappearance As System.Windows.Forms.Button
+    Friend WithEvents appStartup As System.Windows.Forms.Button
+    Friend WithEvents loadsDefault As System.Windows.Forms.Button
+    Friend WithEvents appDefaults As System.Windows.Forms.Button
+    Friend WithEvents buttonResetTabSymbols As System.Windows.Forms.Button
+    Friend WithEvents appResetDetails As System.Windows.Forms.Button
+    Friend WithEvents buttonResetTabDiagrams As System.Windows.Forms.Button
+    Friend WithEvents buttonDiagramBack As System.Windows.Forms.Button
+    Friend WithEvents buttonDiagramNext As System.Windows.Forms.Button
+    Friend WithEvents buttonResetTabDecimals As System.Windows.Forms.Button
+    Friend WithEvents buttonLoadsNext As System.Windows.Forms.Button
+    Friend WithEvents buttonResetTabDimensions As System.Windows.Forms.Button
+    Friend WithEvents btnNext As System.Windows.Forms.Button
+    Friend WithEvents buttonDimensionsBack As System.Windows.Forms.Button
+    Friend WithEvents btnRestoreProjectDim As System.Windows.Forms.Button
+    Friend WithEvents groupbox16 As System.Windows.Forms.GroupBox
+    Friend WithEvents groupbox41 As System.Windows.Forms.GroupBox
+    Friend WithEvents groupbox15 As System.Windows.Forms.GroupBox
+    Friend WithEvents groupbox28 As System.Windows.Forms.GroupBox
+    Friend WithEvents groupbox19 As System.Windows.Forms.GroupBox
+    Friend WithEvents groupbox20 As System.Windows.Forms.GroupBox
+    Friend WithEvents symbolsSimbology As System.Windows.Forms.GroupBox
+    Friend WithEvents groupbox38 As System.Windows.Forms.GroupBox
+    Friend WithEvents groupbox14 As System.Windows.Forms.GroupBox
+    Friend WithEvents groupbox18 As System.Windows.Forms.GroupBox
+    Friend WithEvents groupbox22 As System.Windows.Forms.GroupBox
+    Friend WithEvents appAllowToCheckForUpdates As System.Windows.Forms.CheckBox
+    Friend WithEvents drawSnapToPoint As System.Windows.Forms.CheckBox
+    Friend WithEvents drawSnapMode As System.Windows.Forms.CheckBox
+    Friend WithEvents drawShowAxes As System.Windows.Forms.CheckBox
+    Friend WithEvents drawShowGrid As System.Windows.Forms.CheckBox
+    Friend WithEvents loadsShowValues As System.Windows.Forms.CheckBox
+    Friend WithEvents loadsShowAcceleration As System.Windows.Forms.CheckBox
+    Friend WithEvents loadsShowElementalLoadValues As System.Windows.Forms.CheckBox
+    Friend WithEvents loadsShowNodalLoadValues As System.Windows.Forms.CheckBox
+    Friend WithEvents loadsShowElementalLoads As System.Windows.Forms.CheckBox
+    Friend WithEvents loadsShowNodalLoads As System.Windows.Forms.CheckBox
+    Friend WithEvents elementsShowLength As System.Windows.Forms.CheckBox
+    Friend WithEvents elementsShowSections As System.Windows.Forms.CheckBox
+    Friend WithEvents elementsShowMaterials As System.Windows.Forms.CheckBox
+    Friend WithEvents elementsShowOrientation As System.Windows.Forms.CheckBox
+    Friend WithEvents elementsShowHinges As System.Windows.Forms.CheckBox
+    Friend WithEvents elementsShowNumbers As System.Windows.Forms.CheckBox
+    Friend WithEvents elementsShowLine As System.Windows.Forms.CheckBox
+    Friend WithEvents nodesShowSpringValues As System.Windows.Forms.CheckBox
+    Friend WithEvents nodesShowSprings As System.Windows.Forms.CheckBox
+    Friend WithEvents nodesShowCoords As System.Windows.Forms.CheckBox
+    Friend WithEvents nodesShowConstraints As System.Windows.Forms.CheckBox
+    Friend WithEvents nodesShowNumbers As System.Windows.Forms.CheckBox
+    Friend WithEvents nodesShow As System.Windows.Forms.CheckBox
+    Friend WithEvents diagramsShowFill As System.Windows.Forms.CheckBox
+    Friend WithEvents diagramsShowIntermediateLines As System.Windows.Forms.CheckBox
+    Friend WithEvents diagramsShowIntermediateValues As System.Windows.Forms.CheckBox
+    Friend WithEvents diagramsShowExtremumValues As System.Windows.Forms.CheckBox
+    Friend WithEvents drawSnapSize As System.Windows.Forms.TextBox
+    Friend WithEvents drawGridSize As System.Windows.Forms.TextBox
+    Friend WithEvents label71 As System.Windows.Forms.Label
+    Friend WithEvents label69 As System.Windows.Forms.Label
+    Friend WithEvents label58 As System.Windows.Forms.Label
+    Friend WithEvents label57 As System.Windows.Forms.Label
+    Friend WithEvents label22 As System.Windows.Forms.Label
+    Friend WithEvents label56 As System.Windows.Forms.Label
+    Friend WithEvents label47 As System.Windows.Forms.Label
+    Friend WithEvents label86 As System.Windows.Forms.Label
+    Friend WithEvents label87 As System.Windows.Forms.Label
+    Friend WithEvents label44 As System.Windows.Forms.Label
+    Friend WithEvents label83 As System.Windows.Forms.Label
+    Friend WithEvents label38 As System.Windows.Forms.Label
+    Friend WithEvents label35 As System.Windows.Forms.Label
+    Friend WithEvents label33 As System.Windows.Forms.Label
+    Friend WithEvents labelForceInfo As System.Windows.Forms.Label
+    Friend WithEvents labelMomentInfo As System.Windows.Forms.Label
+    Friend WithEvents labelRotationInfo As System.Windows.Forms.Label
+    Friend WithEvents labelDisplacementInfo As System.Windows.Forms.Label
+    Friend WithEvents labelLengthInfo As System.Windows.Forms.Label
+    Friend WithEvents labelCoordinateInfo As System.Windows.Forms.Label
+    Friend WithEvents labelDecimalsTitle As System.Windows.Forms.Label
+    Friend WithEvents labelLength As System.Windows.Forms.Label
+    Friend WithEvents labelForce As System.Windows.Forms.Label
+    Friend WithEvents labelCoordinate As System.Windows.Forms.Label
+    Friend WithEvents labelDisplacement As System.Windows.Forms.Label
+    Friend WithEvents labelMoment As System.Windows.Forms.Label
+    Friend WithEvents labelRotation As System.Windows.Forms.Label
+    Friend WithEvents labelGravity As System.Windows.Forms.Label
+    Friend WithEvents labelStatusBar As System.Windows.Forms.Label
+    Friend WithEvents historyBack As System.Windows.Forms.PictureBox
+    Friend WithEvents pictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbAxialForce As System.Windows.Forms.PictureBox
+    Friend WithEvents pbDeformation1 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbShearForce As System.Windows.Forms.PictureBox
+    Friend WithEvents pbBendingMoment As System.Windows.Forms.PictureBox
+    Friend WithEvents pbAcceleration As System.Windows.Forms.PictureBox
+    Friend WithEvents pictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbElements As System.Windows.Forms.PictureBox
+    Friend WithEvents pbNodalLoads As System.Windows.Forms.PictureBox
+    Friend WithEvents pbElementalLoad As System.Windows.Forms.PictureBox
+    Friend WithEvents pbDiagramFill As System.Windows.Forms.PictureBox
+    Friend WithEvents pbDiagramLine As System.Windows.Forms.PictureBox
+    Friend WithEvents pbDiagramBorder As System.Windows.Forms.PictureBox
+    Friend WithEvents historyNext As System.Windows.Forms.RadioButton
+    Friend WithEvents standard As System.Windows.Forms.RadioButton
+    Friend WithEvents norm As System.Windows.Forms.RadioButton
+    Friend WithEvents custom As System.Windows.Forms.RadioButton
+    Friend WithEvents norm2 As System.Windows.Forms.RadioButton
+    Friend WithEvents custom2 As System.Windows.Forms.RadioButton
+    Friend WithEvents norm3 As System.Windows.Forms.RadioButton
+    Friend WithEvents custom3 As System.Windows.Forms.RadioButton
+    Friend WithEvents radio3D As System.Windows.Forms.RadioButton
+    Friend WithEvents radio2D As System.Windows.Forms.RadioButton
+    Friend WithEvents radioGravityY As System.Windows.Forms.RadioButton
+    Friend WithEvents radioGravityZ As System.Windows.Forms.RadioButton
+    Friend WithEvents TransparencyBendingMoment As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TransparencyShearForce As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TransparencyAxialForce As System.Windows.Forms.NumericUpDown
+    Friend WithEvents diagramsNormal As System.Windows.Forms.NumericUpDown
+    Friend WithEvents diagramsCut As System.Windows.Forms.NumericUpDown
+    Friend WithEvents btnLengthDec As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numDecimalsDisplacement As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numDecimalsRotation As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numDecimalsMoment As System.Windows.Forms.NumericUpDown
+    Friend WithEvents tooltip As System.Windows.Forms.ToolTip
+    Friend WithEvents errorProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents helpProvider As System.Windows.Forms.HelpProvider
+    Friend WithEvents imglistTileView As System.Windows.Forms.ImageList
+    Friend WithEvents imgListHeader As System.Windows.Forms.ImageList
 End Class

@@ -10,8 +10,18 @@ Partial Public Class FrmSettings
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-
+        ' Added here rather than with Handles, so that it runs after the bindings InitializeComponent
+        ' made have written a box's new value into My.Settings.
+        For Each numberBox As NumericUpDown In {TransparencyAxialForce, TransparencyShearForce, TransparencyBendingMoment,
+                diagramsCut, diagramsNormal, numDecimalsDisplacement, numDecimalsRotation, btnLengthDec, numDecimalsMoment}
+            AddHandler numberBox.ValueChanged, AddressOf Setting_ValueChanged
+        Next
     End Sub
+
+    ''' <summary>The label that the form's notices are shown on.</summary>
+    Private Function GetMessageHost() As Label
+        Return labelStatusBar
+    End Function
 
     'Overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

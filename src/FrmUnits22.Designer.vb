@@ -379,7 +379,7 @@ Partial Class FrmUnits22
         Me.TimeRadio.Name = "TimeRadio"
         Me.TimeRadio.Size = New System.Drawing.Size(48, 17)
         Me.TimeRadio.TabIndex = 47
-        Me.TimeRadio.Text = "Winkel"
+        Me.TimeRadio.Text = "Zeit"
         Me.TimeRadio.UseVisualStyleBackColor = True
         '
         'LengthRadio
@@ -419,7 +419,7 @@ Partial Class FrmUnits22
         Me.AreaRadio.Name = "AreaRadio"
         Me.AreaRadio.Size = New System.Drawing.Size(48, 17)
         Me.AreaRadio.TabIndex = 45
-        Me.AreaRadio.Text = "Kräfte"
+        Me.AreaRadio.Text = "Flächen"
         Me.AreaRadio.UseVisualStyleBackColor = True
         '
         'VolumeRadio
@@ -429,7 +429,7 @@ Partial Class FrmUnits22
         Me.VolumeRadio.Name = "VolumeRadio"
         Me.VolumeRadio.Size = New System.Drawing.Size(64, 17)
         Me.VolumeRadio.TabIndex = 44
-        Me.VolumeRadio.Text = "Druck(*)"
+        Me.VolumeRadio.Text = "Volumen"
         Me.VolumeRadio.UseVisualStyleBackColor = True
         '
         'HelpProvider

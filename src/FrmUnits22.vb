@@ -133,100 +133,99 @@ Public Class FrmUnits22
         ' New UnitEntry(5) has upper bound 5, giving six entries; every index assigned below must
         ' stay within that bound.
         UnitCatalog.UnitTables.FLUnits = New UnitCatalog.UnitEntry(5) {}
-        UnitCatalog.UnitTables.FLUnits(0).UnitName = "Newton [N]"
+        UnitCatalog.UnitTables.FLUnits(0).UnitName = "Meter [m]"
         UnitCatalog.UnitTables.FLUnits(0).ConversationFactor = 1
         UnitCatalog.UnitTables.FLUnits(0).UnitComment = ""
-        UnitCatalog.UnitTables.FLUnits(1).UnitName = "KiloNewton [kN]"
+        UnitCatalog.UnitTables.FLUnits(1).UnitName = "Centimeter [cm]"
         UnitCatalog.UnitTables.FLUnits(1).ConversationFactor = 100
-        UnitCatalog.UnitTables.FLUnits(2).UnitName = "Megatonf [Mt] (*)"
+        UnitCatalog.UnitTables.FLUnits(2).UnitName = "Millimeter [mm]"
         UnitCatalog.UnitTables.FLUnits(2).ConversationFactor = 1000
-        UnitCatalog.UnitTables.FLUnits(3).UnitName = "Tonnef [Tn] (*)"
+        UnitCatalog.UnitTables.FLUnits(3).UnitName = "Inch [in]"
         UnitCatalog.UnitTables.FLUnits(3).ConversationFactor = 39.37007874015748
-        UnitCatalog.UnitTables.FLUnits(4).UnitName = "KiloPond [KP] (*)"
+        UnitCatalog.UnitTables.FLUnits(4).UnitName = "Foot [ft]"
         UnitCatalog.UnitTables.FLUnits(4).ConversationFactor = 3.2808398950131235
-        UnitCatalog.UnitTables.FLUnits(5).UnitName = "Milipond [MiP] (*)"
+        UnitCatalog.UnitTables.FLUnits(5).UnitName = "Kilometer [km]"
         UnitCatalog.UnitTables.FLUnits(5).ConversationFactor = 0.001
 
         UnitCatalog.UnitTables.LoadUnits = New UnitCatalog.UnitEntry(5) {}
-        UnitCatalog.UnitTables.LoadUnits(0).UnitName = "N/m"
+        UnitCatalog.UnitTables.LoadUnits(0).UnitName = "m" & ChrW(&HB2)
         UnitCatalog.UnitTables.LoadUnits(0).ConversationFactor = 1
-        UnitCatalog.UnitTables.LoadUnits(1).UnitName = "N/cm"
+        UnitCatalog.UnitTables.LoadUnits(1).UnitName = "cm" & ChrW(&HB2)
         UnitCatalog.UnitTables.LoadUnits(1).ConversationFactor = 10000
-        UnitCatalog.UnitTables.LoadUnits(2).UnitName = "N/mm"
+        UnitCatalog.UnitTables.LoadUnits(2).UnitName = "mm" & ChrW(&HB2)
         UnitCatalog.UnitTables.LoadUnits(2).ConversationFactor = 1000000
-        UnitCatalog.UnitTables.LoadUnits(3).UnitName = "N/in"
+        UnitCatalog.UnitTables.LoadUnits(3).UnitName = "in" & ChrW(&HB2)
         UnitCatalog.UnitTables.LoadUnits(3).ConversationFactor = 1550.0031000062002
-        UnitCatalog.UnitTables.LoadUnits(4).UnitName = "N/ft"
+        UnitCatalog.UnitTables.LoadUnits(4).UnitName = "ft" & ChrW(&HB2)
         UnitCatalog.UnitTables.LoadUnits(4).ConversationFactor = 10.763910416709724
-        UnitCatalog.UnitTables.LoadUnits(5).UnitName = "N/km"
+        UnitCatalog.UnitTables.LoadUnits(5).UnitName = "km" & ChrW(&HB2)
         UnitCatalog.UnitTables.LoadUnits(5).ConversationFactor = 0.000001
 
         UnitCatalog.UnitTables.PressUnits = New UnitCatalog.UnitEntry(5) {}
-        UnitCatalog.UnitTables.PressUnits(0).UnitName = "N/m"
+        UnitCatalog.UnitTables.PressUnits(0).UnitName = "m" & ChrW(&HB3)
         UnitCatalog.UnitTables.PressUnits(0).ConversationFactor = 1
-        UnitCatalog.UnitTables.PressUnits(1).UnitName = "N/cm"
+        UnitCatalog.UnitTables.PressUnits(1).UnitName = "cm" & ChrW(&HB3)
         UnitCatalog.UnitTables.PressUnits(1).ConversationFactor = 1000000
-        UnitCatalog.UnitTables.PressUnits(2).UnitName = "N/mm"
+        UnitCatalog.UnitTables.PressUnits(2).UnitName = "mm" & ChrW(&HB3)
         UnitCatalog.UnitTables.PressUnits(2).ConversationFactor = 1000000000
-        UnitCatalog.UnitTables.PressUnits(3).UnitName = "N/in"
+        UnitCatalog.UnitTables.PressUnits(3).UnitName = "in" & ChrW(&HB3)
         UnitCatalog.UnitTables.PressUnits(3).ConversationFactor = 61023.74409473229
-        UnitCatalog.UnitTables.PressUnits(4).UnitName = "N/ft"
+        UnitCatalog.UnitTables.PressUnits(4).UnitName = "ft" & ChrW(&HB3)
         UnitCatalog.UnitTables.PressUnits(4).ConversationFactor = 35.31466672148859
-        UnitCatalog.UnitTables.PressUnits(5).UnitName = "N/km"
+        UnitCatalog.UnitTables.PressUnits(5).UnitName = "km" & ChrW(&HB3)
         UnitCatalog.UnitTables.PressUnits(5).ConversationFactor = 0.000000001
 
-        ' Names within one table must stay distinct, because Convert matches by text. Index 4
-        ' differs from index 14 only by an appended character.
+        ' Names within one table must stay distinct, because Convert matches by text.
         UnitCatalog.UnitTables.MomentUnits = New UnitCatalog.UnitEntry(18) {}
-        UnitCatalog.UnitTables.MomentUnits(0).UnitName = "N*m"
+        UnitCatalog.UnitTables.MomentUnits(0).UnitName = "kg"
         UnitCatalog.UnitTables.MomentUnits(0).ConversationFactor = 1
         UnitCatalog.UnitTables.MomentUnits(0).UnitComment = "Nm"
-        UnitCatalog.UnitTables.MomentUnits(1).UnitName = "N*cm"
+        UnitCatalog.UnitTables.MomentUnits(1).UnitName = "g"
         UnitCatalog.UnitTables.MomentUnits(1).ConversationFactor = 1000
-        UnitCatalog.UnitTables.MomentUnits(2).UnitName = "N*mm"
+        UnitCatalog.UnitTables.MomentUnits(2).UnitName = "t"
         UnitCatalog.UnitTables.MomentUnits(2).ConversationFactor = 0.001
-        UnitCatalog.UnitTables.MomentUnits(3).UnitName = "kp*m" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(3).UnitName = "kp*s" & ChrW(&HB2) & "/m"
         UnitCatalog.UnitTables.MomentUnits(3).ConversationFactor = 0.10197162129779283
-        UnitCatalog.UnitTables.MomentUnits(4).UnitName = "kp*cm" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(4).UnitName = "kp*s" & ChrW(&HB2) & "/cm"
         UnitCatalog.UnitTables.MomentUnits(4).ConversationFactor = 0.0010197162129779282
-        UnitCatalog.UnitTables.MomentUnits(5).UnitName = "kp*mm" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(5).UnitName = "kp*s" & ChrW(&HB2) & "/mm"
         UnitCatalog.UnitTables.MomentUnits(5).ConversationFactor = 0.00010197162129779283
-        UnitCatalog.UnitTables.MomentUnits(6).UnitName = "kN*cm" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(6).UnitName = "slug"
         UnitCatalog.UnitTables.MomentUnits(6).ConversationFactor = 0.06852176585679175
-        UnitCatalog.UnitTables.MomentUnits(7).UnitName = "kN*ft" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(7).UnitName = "lb*s" & ChrW(&HB2) & "/in"
         UnitCatalog.UnitTables.MomentUnits(7).ConversationFactor = 0.005710147154732646
-        UnitCatalog.UnitTables.MomentUnits(8).UnitName = "lb*ft" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(8).UnitName = "lb"
         UnitCatalog.UnitTables.MomentUnits(8).ConversationFactor = 2.2046226218487757
-        UnitCatalog.UnitTables.MomentUnits(9).UnitName = "lb*in" & ChrW(&H2070)
+        UnitCatalog.UnitTables.MomentUnits(9).UnitName = "mg"
         UnitCatalog.UnitTables.MomentUnits(9).ConversationFactor = 1000000
-        UnitCatalog.UnitTables.MomentUnits(10).UnitName = "lb*in/rd"
+        UnitCatalog.UnitTables.MomentUnits(10).UnitName = ChrW(&HB5) & "g"
         UnitCatalog.UnitTables.MomentUnits(10).ConversationFactor = 1000000000
-        UnitCatalog.UnitTables.MomentUnits(11).UnitName = "N*in"
+        UnitCatalog.UnitTables.MomentUnits(11).UnitName = "cg"
         UnitCatalog.UnitTables.MomentUnits(11).ConversationFactor = 100000
-        UnitCatalog.UnitTables.MomentUnits(12).UnitName = "N*cm (*)"
+        UnitCatalog.UnitTables.MomentUnits(12).UnitName = "dg"
         UnitCatalog.UnitTables.MomentUnits(12).ConversationFactor = 10000
-        UnitCatalog.UnitTables.MomentUnits(13).UnitName = "N*mm (*)"
+        UnitCatalog.UnitTables.MomentUnits(13).UnitName = "ct"
         UnitCatalog.UnitTables.MomentUnits(13).ConversationFactor = 5000
-        UnitCatalog.UnitTables.MomentUnits(14).UnitName = "kp*cm"
+        UnitCatalog.UnitTables.MomentUnits(14).UnitName = "gr"
         UnitCatalog.UnitTables.MomentUnits(14).ConversationFactor = 15432.35835294143
-        UnitCatalog.UnitTables.MomentUnits(15).UnitName = "kp*in"
+        UnitCatalog.UnitTables.MomentUnits(15).UnitName = "oz t"
         UnitCatalog.UnitTables.MomentUnits(15).ConversationFactor = 32.15074656862798
-        UnitCatalog.UnitTables.MomentUnits(16).UnitName = "kN*mm"
+        UnitCatalog.UnitTables.MomentUnits(16).UnitName = "short ton"
         UnitCatalog.UnitTables.MomentUnits(16).ConversationFactor = 0.001102311310924388
-        UnitCatalog.UnitTables.MomentUnits(17).UnitName = "m*Tn"
+        UnitCatalog.UnitTables.MomentUnits(17).UnitName = "long ton"
         UnitCatalog.UnitTables.MomentUnits(17).ConversationFactor = 0.0009842065276110606
-        UnitCatalog.UnitTables.MomentUnits(18).UnitName = "m*Tons"
+        UnitCatalog.UnitTables.MomentUnits(18).UnitName = "oz"
         UnitCatalog.UnitTables.MomentUnits(18).ConversationFactor = 35.273368606701936
 
 
         UnitCatalog.UnitTables.AccUnits = New UnitCatalog.UnitEntry(5) {}
-        UnitCatalog.UnitTables.AccUnits(0).UnitName = "m/s" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AccUnits(0).UnitName = "g"
         UnitCatalog.UnitTables.AccUnits(0).ConversationFactor = 1
-        UnitCatalog.UnitTables.AccUnits(1).UnitName = ChrW(177) & "g"
+        UnitCatalog.UnitTables.AccUnits(1).UnitName = "m/s" & ChrW(&HB2)
         UnitCatalog.UnitTables.AccUnits(1).ConversationFactor = 9.80665
-        UnitCatalog.UnitTables.AccUnits(2).UnitName = "km/s" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AccUnits(2).UnitName = "cm/s" & ChrW(&HB2)
         UnitCatalog.UnitTables.AccUnits(2).ConversationFactor = 980.665
-        UnitCatalog.UnitTables.AccUnits(3).UnitName = "cm/s" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AccUnits(3).UnitName = "mm/s" & ChrW(&HB2)
         UnitCatalog.UnitTables.AccUnits(3).ConversationFactor = 9806.65
         UnitCatalog.UnitTables.AccUnits(4).UnitName = "ft/s" & ChrW(&HB2)
         UnitCatalog.UnitTables.AccUnits(4).ConversationFactor = 32.17404855643044
@@ -234,23 +233,23 @@ Public Class FrmUnits22
         UnitCatalog.UnitTables.AccUnits(5).ConversationFactor = 386.08858267716533
 
         UnitCatalog.UnitTables.AngleUnits = New UnitCatalog.UnitEntry(8) {}
-        UnitCatalog.UnitTables.AngleUnits(0).UnitName = "Rad"
+        UnitCatalog.UnitTables.AngleUnits(0).UnitName = "s"
         UnitCatalog.UnitTables.AngleUnits(0).ConversationFactor = 1
-        UnitCatalog.UnitTables.AngleUnits(1).UnitName = "Min"
+        UnitCatalog.UnitTables.AngleUnits(1).UnitName = "min"
         UnitCatalog.UnitTables.AngleUnits(1).ConversationFactor = 0.016666666666666666
-        UnitCatalog.UnitTables.AngleUnits(2).UnitName = "Sec"
+        UnitCatalog.UnitTables.AngleUnits(2).UnitName = "h"
         UnitCatalog.UnitTables.AngleUnits(2).ConversationFactor = 0.0002777777777777778
-        UnitCatalog.UnitTables.AngleUnits(3).UnitName = "'"
+        UnitCatalog.UnitTables.AngleUnits(3).UnitName = "d"
         UnitCatalog.UnitTables.AngleUnits(3).ConversationFactor = 0.000011574074074074073
-        UnitCatalog.UnitTables.AngleUnits(4).UnitName = "''"
+        UnitCatalog.UnitTables.AngleUnits(4).UnitName = "week"
         UnitCatalog.UnitTables.AngleUnits(4).ConversationFactor = 0.0000016534391534391533
-        UnitCatalog.UnitTables.AngleUnits(5).UnitName = "Grad"
+        UnitCatalog.UnitTables.AngleUnits(5).UnitName = "year"
         UnitCatalog.UnitTables.AngleUnits(5).ConversationFactor = 0.00000003168808781402895
-        UnitCatalog.UnitTables.AngleUnits(6).UnitName = "Deg" & ChrW(&HB3)
+        UnitCatalog.UnitTables.AngleUnits(6).UnitName = "ms"
         UnitCatalog.UnitTables.AngleUnits(6).ConversationFactor = 1000
-        UnitCatalog.UnitTables.AngleUnits(7).UnitName = "Deg" & ChrW(&HB3) & " (*)"
+        UnitCatalog.UnitTables.AngleUnits(7).UnitName = ChrW(&HB5) & "s"
         UnitCatalog.UnitTables.AngleUnits(7).ConversationFactor = 1000000
-        UnitCatalog.UnitTables.AngleUnits(8).UnitName = "Deg" & ChrW(&HB3) & " (**)"
+        UnitCatalog.UnitTables.AngleUnits(8).UnitName = "ns"
         UnitCatalog.UnitTables.AngleUnits(8).ConversationFactor = 1000000000
 
     End Sub
@@ -375,8 +374,7 @@ Public Class FrmUnits22
     End Sub
 
     ''' <summary>
-    ''' Same pattern, filled from LoadUnits. PressUnits uses the same names, but the two tables are
-    ''' never mixed in one lookup.
+    ''' Same pattern, filled from LoadUnits.
     ''' </summary>
     Private Sub AreaRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AreaRadio.CheckedChanged
         SourceUnitCombo.Items.Clear()

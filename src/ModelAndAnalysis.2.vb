@@ -989,6 +989,8 @@ DoAgain:
             SetNodeCount(GetNodeCount() + newCount)
             NumELEMENTS += newCount
 
+            Analyzed = False
+
         End Sub
 
         ''' <summary>
@@ -1031,27 +1033,27 @@ DoAgain:
             Dim Node0Y As Double
             Dim Highest0Y As Double
 
-            Node0X = Model.Node(0).X
-            Node0Y = Model.Node(0).Y
+            Node0X = Node(0).X
+            Node0Y = Node(0).Y
 
-            Highest0X = Model.Node(0).X
-            Highest0Y = Model.Node(0).Y
+            Highest0X = Node(0).X
+            Highest0Y = Node(0).Y
 
-            For ll = 2 To Model.GetNodeCount()
-                If Model.Node(ll - 1).X < Node0X Then
-                    Node0X = Model.Node(ll - 1).X
+            For ll = 2 To GetNodeCount()
+                If Node(ll - 1).X < Node0X Then
+                    Node0X = Node(ll - 1).X
                 End If
 
-                If Model.Node(ll - 1).X > Highest0X Then
-                    Highest0X = Model.Node(ll - 1).X
+                If Node(ll - 1).X > Highest0X Then
+                    Highest0X = Node(ll - 1).X
                 End If
 
-                If Model.Node(ll - 1).Y < Node0Y Then
-                    Node0Y = Model.Node(ll - 1).Y
+                If Node(ll - 1).Y < Node0Y Then
+                    Node0Y = Node(ll - 1).Y
                 End If
 
-                If Model.Node(ll - 1).Y > Highest0Y Then
-                    Highest0Y = Model.Node(ll - 1).Y
+                If Node(ll - 1).Y > Highest0Y Then
+                    Highest0Y = Node(ll - 1).Y
                 End If
             Next ll
 
@@ -1097,7 +1099,7 @@ DoAgain:
             Dim pointI As New PointF(Node(nodeI - 1).X, Node(nodeI - 1).Y)
             Dim pointJ As New PointF(Node(nodeJ - 1).X, Node(nodeJ - 1).Y)
 
-            length = MathGeometry.boj(pointI, pointJ)
+            length = MathGeometry.Distance(pointI, pointJ)
 
             density = Material(Element(elementNum - 1).Material - 1).Density
             area = Section(Element(elementNum - 1).Section - 1).Area
@@ -1108,13 +1110,13 @@ DoAgain:
             qyJ = ElementalLoad(elementNum - 1).fYj + (density * area * AccelerationY)
 
             Dim direction As New ComplexNumbers.ComplexNumber(pointJ.X - pointI.X, pointJ.Y - pointI.Y)
-            angle = direction.brq()
+            angle = direction.Argument()
 
             loadI = New MathGeometry.TwoDPoint(qxI, qyI)
             loadJ = New MathGeometry.TwoDPoint(qxJ, qyJ)
 
-            localLoadI = MathGeometry.boj(loadI, -angle)
-            localLoadJ = MathGeometry.boj(loadJ, -angle)
+            localLoadI = MathGeometry.RotatePoint(loadI, -angle)
+            localLoadJ = MathGeometry.RotatePoint(loadJ, -angle)
 
             qiLocal = localLoadI.X
             qjLocal = localLoadJ.X
@@ -1150,7 +1152,7 @@ DoAgain:
             Dim pointI As New PointF(Node(nodeI - 1).X, Node(nodeI - 1).Y)
             Dim pointJ As New PointF(Node(nodeJ - 1).X, Node(nodeJ - 1).Y)
 
-            length = MathGeometry.boj(pointI, pointJ)
+            length = MathGeometry.Distance(pointI, pointJ)
 
             density = Material(Element(elementNum - 1).Material - 1).Density
             area = Section(Element(elementNum - 1).Section - 1).Area
@@ -1165,13 +1167,13 @@ DoAgain:
             End If
 
             Dim direction As New ComplexNumbers.ComplexNumber(pointJ.X - pointI.X, pointJ.Y - pointI.Y)
-            angle = direction.brq()
+            angle = direction.Argument()
 
             loadI = New MathGeometry.TwoDPoint(qxI, qyI)
             loadJ = New MathGeometry.TwoDPoint(qxJ, qyJ)
 
-            localLoadI = MathGeometry.boj(loadI, -angle)
-            localLoadJ = MathGeometry.boj(loadJ, -angle)
+            localLoadI = MathGeometry.RotatePoint(loadI, -angle)
+            localLoadJ = MathGeometry.RotatePoint(loadJ, -angle)
 
             qiLocal = localLoadI.Y
             qjLocal = localLoadJ.Y
@@ -1209,7 +1211,7 @@ DoAgain:
             Dim pointI As New PointF(Node(nodeI - 1).X, Node(nodeI - 1).Y)
             Dim pointJ As New PointF(Node(nodeJ - 1).X, Node(nodeJ - 1).Y)
 
-            length = MathGeometry.boj(pointI, pointJ)
+            length = MathGeometry.Distance(pointI, pointJ)
             cosA = (pointJ.X - pointI.X) / length
             sinA = (pointJ.Y - pointI.Y) / length
 
@@ -1278,7 +1280,7 @@ DoAgain:
             Dim pointI As New PointF(Node(nodeI - 1).X, Node(nodeI - 1).Y)
             Dim pointJ As New PointF(Node(nodeJ - 1).X, Node(nodeJ - 1).Y)
 
-            length = MathGeometry.boj(pointI, pointJ)
+            length = MathGeometry.Distance(pointI, pointJ)
             cosA = (pointJ.X - pointI.X) / length
             sinA = (pointJ.Y - pointI.Y) / length
 
@@ -1324,7 +1326,7 @@ DoAgain:
         ''' parameter. It returns GetMomentAt for that element.
         ''' </summary>
         Function GetAxialLoadAtPassElement(x As Double) As Double
-            Return Model.GetMomentAt(PassElement, x)
+            Return GetMomentAt(PassElement, x)
         End Function
 
         Function FindDeflectionRoots(elementNum As Long) As Double()
@@ -1344,7 +1346,7 @@ DoAgain:
             Dim pointI As New PointF(Node(nodeI - 1).X, Node(nodeI - 1).Y)
             Dim pointJ As New PointF(Node(nodeJ - 1).X, Node(nodeJ - 1).Y)
 
-            length = MathGeometry.boj(pointI, pointJ)
+            length = MathGeometry.Distance(pointI, pointJ)
 
             roots = NumberFormatter.hz(fn, 0, length, 10, 1000)
             Return roots
@@ -1360,7 +1362,7 @@ DoAgain:
             Dim pointI As New PointF(Node(nodeI - 1).X, Node(nodeI - 1).Y)
             Dim pointJ As New PointF(Node(nodeJ - 1).X, Node(nodeJ - 1).Y)
 
-            length = MathGeometry.boj(pointI, pointJ)
+            length = MathGeometry.Distance(pointI, pointJ)
 
             ' xPart and yPart are the global offsets of the point at distance x along the member:
             ' dx 3, dy 4, length 5 and x 2.5 give 1.5 and 2.
@@ -1392,7 +1394,7 @@ DoAgain:
             Dim pointI As New PointF(Node(nodeI - 1).X, Node(nodeI - 1).Y)
             Dim pointJ As New PointF(Node(nodeJ - 1).X, Node(nodeJ - 1).Y)
 
-            length = MathGeometry.boj(pointI, pointJ)
+            length = MathGeometry.Distance(pointI, pointJ)
 
             dx = pointJ.X - pointI.X
             dy = pointJ.Y - pointI.Y
@@ -1422,7 +1424,7 @@ DoAgain:
             Dim pointI As New PointF(Node(nodeI - 1).X, Node(nodeI - 1).Y)
             Dim pointJ As New PointF(Node(nodeJ - 1).X, Node(nodeJ - 1).Y)
 
-            length = MathGeometry.boj(pointI, pointJ)
+            length = MathGeometry.Distance(pointI, pointJ)
 
             dx = pointJ.X - pointI.X
             dy = pointJ.Y - pointI.Y
@@ -1481,7 +1483,7 @@ DoAgain:
             Dim pointI As New PointF(Node(nodeI - 1).X, Node(nodeI - 1).Y)
             Dim pointJ As New PointF(Node(nodeJ - 1).X, Node(nodeJ - 1).Y)
 
-            length = MathGeometry.boj(pointI, pointJ)
+            length = MathGeometry.Distance(pointI, pointJ)
 
             dx = pointJ.X - pointI.X
             dy = pointJ.Y - pointI.Y
@@ -1514,12 +1516,12 @@ DoAgain:
             dispJ = New MathGeometry.TwoDPoint(dispXJ, dispYJ)
 
             Dim direction As New ComplexNumbers.ComplexNumber(pointJ.X - pointI.X, pointJ.Y - pointI.Y)
-            angle = direction.brq()
+            angle = direction.Argument()
 
-            localLoadI = MathGeometry.boj(loadI, -angle)
-            localLoadJ = MathGeometry.boj(loadJ, -angle)
-            localDispI = MathGeometry.boj(dispI, -angle)
-            localDispJ = MathGeometry.boj(dispJ, -angle)
+            localLoadI = MathGeometry.RotatePoint(loadI, -angle)
+            localLoadJ = MathGeometry.RotatePoint(loadJ, -angle)
+            localDispI = MathGeometry.RotatePoint(dispI, -angle)
+            localDispJ = MathGeometry.RotatePoint(dispJ, -angle)
 
             localDispYI = localDispI.Y
             localDispYJ = localDispJ.Y
@@ -1593,7 +1595,7 @@ DoAgain:
                 pointJ.X = Node(nodeJ - 1).X
                 pointJ.Y = Node(nodeJ - 1).Y
 
-                length = MathGeometry.boj(pointI, pointJ)
+                length = MathGeometry.Distance(pointI, pointJ)
 
                 dx = Node(Element(ll - 1).NodeJ - 1).X - Node(Element(ll - 1).NodeI - 1).X
                 dy = Node(Element(ll - 1).NodeJ - 1).Y - Node(Element(ll - 1).NodeI - 1).Y
@@ -1707,7 +1709,7 @@ DoAgain:
                 pointJ.X = Node(nodeJ - 1).X
                 pointJ.Y = Node(nodeJ - 1).Y
 
-                length = MathGeometry.boj(pointI, pointJ)
+                length = MathGeometry.Distance(pointI, pointJ)
 
                 For kk = 0 To numSegments
                     x = kk / numSegments * length
@@ -1730,22 +1732,22 @@ DoAgain:
             Dim maxForce As Double = 0
             Dim kk, ll As Integer
 
-            For kk = 1 To Model.GetNodeCount()
-                If Math.Abs(Model.NodalLoad(kk - 1).FX) > maxForce Then
-                    maxForce = Math.Abs(Model.NodalLoad(kk - 1).FX)
+            For kk = 1 To GetNodeCount()
+                If Math.Abs(NodalLoad(kk - 1).FX) > maxForce Then
+                    maxForce = Math.Abs(NodalLoad(kk - 1).FX)
                 End If
-                If Math.Abs(Model.NodalLoad(kk - 1).FY) > maxForce Then
-                    maxForce = Math.Abs(Model.NodalLoad(kk - 1).FY)
+                If Math.Abs(NodalLoad(kk - 1).FY) > maxForce Then
+                    maxForce = Math.Abs(NodalLoad(kk - 1).FY)
                 End If
             Next kk
 
             If includeReactions AndAlso Analyzed Then
-                For ll = 1 To Model.GetNodeCount()
-                    If Math.Abs(Model.RESULTSConstraintSpringReactionsMAT.Item(ll - 1, 0)) > maxForce Then
-                        maxForce = Math.Abs(Model.RESULTSConstraintSpringReactionsMAT.Item(ll - 1, 0))
+                For ll = 1 To GetNodeCount()
+                    If Math.Abs(RESULTSConstraintSpringReactionsMAT.Item(ll - 1, 0)) > maxForce Then
+                        maxForce = Math.Abs(RESULTSConstraintSpringReactionsMAT.Item(ll - 1, 0))
                     End If
-                    If Math.Abs(Model.RESULTSConstraintSpringReactionsMAT.Item(ll - 1, 1)) > maxForce Then
-                        maxForce = Math.Abs(Model.RESULTSConstraintSpringReactionsMAT.Item(ll - 1, 1))
+                    If Math.Abs(RESULTSConstraintSpringReactionsMAT.Item(ll - 1, 1)) > maxForce Then
+                        maxForce = Math.Abs(RESULTSConstraintSpringReactionsMAT.Item(ll - 1, 1))
                     End If
                 Next ll
             End If
@@ -1758,16 +1760,16 @@ DoAgain:
             Dim maxMoment As Double = 0
             Dim kk, ll As Integer
 
-            For kk = 1 To Model.GetNodeCount()
-                If Math.Abs(Model.NodalLoad(kk - 1).MZ) > maxMoment Then
-                    maxMoment = Math.Abs(Model.NodalLoad(kk - 1).MZ)
+            For kk = 1 To GetNodeCount()
+                If Math.Abs(NodalLoad(kk - 1).MZ) > maxMoment Then
+                    maxMoment = Math.Abs(NodalLoad(kk - 1).MZ)
                 End If
             Next kk
 
             If includeReactions AndAlso Analyzed Then
-                For ll = 1 To Model.GetNodeCount()
-                    If Math.Abs(Model.RESULTSConstraintSpringReactionsMAT.Item(ll - 1, 2)) > maxMoment Then
-                        maxMoment = Math.Abs(Model.RESULTSConstraintSpringReactionsMAT.Item(ll - 1, 2))
+                For ll = 1 To GetNodeCount()
+                    If Math.Abs(RESULTSConstraintSpringReactionsMAT.Item(ll - 1, 2)) > maxMoment Then
+                        maxMoment = Math.Abs(RESULTSConstraintSpringReactionsMAT.Item(ll - 1, 2))
                     End If
                 Next ll
             End If
@@ -1783,8 +1785,8 @@ DoAgain:
             Dim count As Integer = 0
             Dim kk As Long
 
-            For kk = 1 To Model.NumELEMENTS
-                If Model.Element(kk - 1).NodeI = nodeNum OrElse Model.Element(kk - 1).NodeJ = nodeNum Then
+            For kk = 1 To NumELEMENTS
+                If Element(kk - 1).NodeI = nodeNum OrElse Element(kk - 1).NodeJ = nodeNum Then
                     count += 1
                 End If
             Next kk
@@ -1797,11 +1799,11 @@ DoAgain:
             Dim count As Integer = 0
             Dim kk As Long
 
-            For kk = 1 To Model.NumELEMENTS
-                If Model.Element(kk - 1).NodeI = nodeNum AndAlso Model.Element(kk - 1).HingeI Then
+            For kk = 1 To NumELEMENTS
+                If Element(kk - 1).NodeI = nodeNum AndAlso Element(kk - 1).HingeI Then
                     count += 1
                 End If
-                If Model.Element(kk - 1).NodeJ = nodeNum AndAlso Model.Element(kk - 1).HingeJ Then
+                If Element(kk - 1).NodeJ = nodeNum AndAlso Element(kk - 1).HingeJ Then
                     count += 1
                 End If
             Next kk
@@ -1820,7 +1822,7 @@ DoAgain:
             Dim ll As Integer
             Dim kk, jj, mm, added, excessHinges, connected, hinges As Long
 
-            For ll = 1 To Model.GetNodeCount()
+            For ll = 1 To GetNodeCount()
 
                 connected = CountElementsAtNode(ll)
                 hinges = CountHingesAtNode(ll)
@@ -1833,25 +1835,25 @@ DoAgain:
                     Case 0
 
                     Case -1
-                        For kk = 1 To Model.NumELEMENTS
-                            If Model.Element(kk - 1).NodeI = ll AndAlso Model.Element(kk - 1).HingeI Then
-                                Model.Element(kk - 1).HingeI = False
+                        For kk = 1 To NumELEMENTS
+                            If Element(kk - 1).NodeI = ll AndAlso Element(kk - 1).HingeI Then
+                                Element(kk - 1).HingeI = False
                                 Exit For
                             End If
-                            If Model.Element(kk - 1).NodeJ = ll AndAlso Model.Element(kk - 1).HingeJ Then
-                                Model.Element(kk - 1).HingeJ = False
+                            If Element(kk - 1).NodeJ = ll AndAlso Element(kk - 1).HingeJ Then
+                                Element(kk - 1).HingeJ = False
                                 Exit For
                             End If
                         Next kk
 
                     Case Is >= 1
                         added = 0
-                        For jj = 1 To Model.NumELEMENTS
-                            If Model.Element(jj - 1).NodeI = ll AndAlso Not Model.Element(jj - 1).HingeI Then
-                                Model.Element(jj - 1).HingeI = True
+                        For jj = 1 To NumELEMENTS
+                            If Element(jj - 1).NodeI = ll AndAlso Not Element(jj - 1).HingeI Then
+                                Element(jj - 1).HingeI = True
                                 added += 1
-                            ElseIf Model.Element(jj - 1).NodeJ = ll AndAlso Not Model.Element(jj - 1).HingeJ Then
-                                Model.Element(jj - 1).HingeJ = True
+                            ElseIf Element(jj - 1).NodeJ = ll AndAlso Not Element(jj - 1).HingeJ Then
+                                Element(jj - 1).HingeJ = True
                                 added += 1
                             End If
                             If added = excessHinges Then
@@ -1862,16 +1864,16 @@ DoAgain:
 
             Next ll
 
-            For mm = 1 To Model.GetNodeCount()
-                If Model.Constraint(mm - 1).RZCon Then
-                    Model.Constraint(mm - 1).RZCon = False
+            For mm = 1 To GetNodeCount()
+                If Constraint(mm - 1).RZCon Then
+                    Constraint(mm - 1).RZCon = False
                 End If
-                If Model.Spring(mm - 1).RZStif <> 0 Then
-                    Model.Spring(mm - 1).RZStif = 0
+                If Spring(mm - 1).RZStif <> 0 Then
+                    Spring(mm - 1).RZStif = 0
                 End If
             Next mm
 
-            Model.Analyzed = False
+            Analyzed = False
 
         End Function
 
@@ -1884,37 +1886,37 @@ DoAgain:
             Dim momentXI, momentXJ, momentYI, momentYJ As Double
             Dim momentI, momentJ As Double
 
-            Dim nodeI As Long = Model.Element(elementNum - 1).NodeI
-            Dim nodeJ As Long = Model.Element(elementNum - 1).NodeJ
+            Dim nodeI As Long = Element(elementNum - 1).NodeI
+            Dim nodeJ As Long = Element(elementNum - 1).NodeJ
 
-            nodeIX = Model.Node(nodeI - 1).X
-            nodeIY = Model.Node(nodeI - 1).Y
+            nodeIX = Node(nodeI - 1).X
+            nodeIY = Node(nodeI - 1).Y
 
             Dim shearI, shearJ As Double
 
-            Dim nodeJX As Double = Model.Node(nodeJ - 1).X
-            Dim nodeJY As Double = Model.Node(nodeJ - 1).Y
+            Dim nodeJX As Double = Node(nodeJ - 1).X
+            Dim nodeJY As Double = Node(nodeJ - 1).Y
 
-            length = Model.GetElementLength(elementNum)
+            length = GetElementLength(elementNum)
 
-            density = Model.Material(Model.Element(elementNum - 1).Material - 1).Density
-            area = Model.Section(Model.Element(elementNum - 1).Section - 1).Area
+            density = Material(Element(elementNum - 1).Material - 1).Density
+            area = Section(Element(elementNum - 1).Section - 1).Area
 
-            qxI = Model.ElementalLoad(elementNum - 1).fXi
-            qxJ = Model.ElementalLoad(elementNum - 1).fXj
-            qyI = Model.ElementalLoad(elementNum - 1).fYi
-            qyJ = Model.ElementalLoad(elementNum - 1).fYj
+            qxI = ElementalLoad(elementNum - 1).fXi
+            qxJ = ElementalLoad(elementNum - 1).fXj
+            qyI = ElementalLoad(elementNum - 1).fYi
+            qyJ = ElementalLoad(elementNum - 1).fYj
 
             Dim inertiaMomentXI, inertiaMomentXJ, inertiaMomentYI, inertiaMomentYJ, sumX, sumY, sumMomentI, sumMomentJ As Double
 
-            Dim inertiaLoadX As Double = density * area * Model.AccelerationX
-            Dim inertiaLoadY As Double = density * area * Model.AccelerationY
+            Dim inertiaLoadX As Double = density * area * AccelerationX
+            Dim inertiaLoadY As Double = density * area * AccelerationY
 
             Dim direction As New ComplexNumbers.ComplexNumber(nodeJX - nodeIX, nodeJY - nodeIY)
-            angle = direction.brq()
+            angle = direction.Argument()
 
-            totalX = MathGeometry.boj(qxI, qxJ, length)
-            totalY = MathGeometry.boj(qyI, qyJ, length)
+            totalX = MathGeometry.TrapezoidalResultant(qxI, qxJ, length)
+            totalY = MathGeometry.TrapezoidalResultant(qyI, qyJ, length)
 
             inertialX = inertiaLoadX * length
             inertialY = inertiaLoadY * length
@@ -1922,12 +1924,12 @@ DoAgain:
             dy = nodeJY - nodeIY
             dx = nodeJX - nodeIX
 
-            axialI = Model.RESULTSElementLocalForcesMAT.Item(elementNum - 1, 0)
-            shearI = Model.RESULTSElementLocalForcesMAT.Item(elementNum - 1, 1)
-            momentI = Model.RESULTSElementLocalForcesMAT.Item(elementNum - 1, 2)
-            axialJ = Model.RESULTSElementLocalForcesMAT.Item(elementNum - 1, 3)
-            shearJ = Model.RESULTSElementLocalForcesMAT.Item(elementNum - 1, 4)
-            momentJ = Model.RESULTSElementLocalForcesMAT.Item(elementNum - 1, 5)
+            axialI = RESULTSElementLocalForcesMAT.Item(elementNum - 1, 0)
+            shearI = RESULTSElementLocalForcesMAT.Item(elementNum - 1, 1)
+            momentI = RESULTSElementLocalForcesMAT.Item(elementNum - 1, 2)
+            axialJ = RESULTSElementLocalForcesMAT.Item(elementNum - 1, 3)
+            shearJ = RESULTSElementLocalForcesMAT.Item(elementNum - 1, 4)
+            momentJ = RESULTSElementLocalForcesMAT.Item(elementNum - 1, 5)
 
             'global forces at node i and node j
             globalXI = axialI * Math.Cos(angle) - shearI * Math.Sin(angle)
@@ -1941,8 +1943,8 @@ DoAgain:
             sumY = totalY + inertialY + globalYI + globalYJ
 
             If totalX <> 0.0 Then
-                momentXI = -totalX * MathGeometry.bok(qxI, qxJ, length) * Math.Sin(angle)
-                momentXJ = totalX * MathGeometry.bok(qxJ, qxI, length) * Math.Sin(angle)
+                momentXI = -totalX * MathGeometry.TrapezoidalCentroid(qxI, qxJ, length) * Math.Sin(angle)
+                momentXJ = totalX * MathGeometry.TrapezoidalCentroid(qxJ, qxI, length) * Math.Sin(angle)
             Else
                 ' With zero net load, the load reduces to a pure couple, which is the same about
                 ' any point, so both ends get the same value. For end values qxI and -qxI the
@@ -1955,8 +1957,8 @@ DoAgain:
             inertiaMomentXJ = inertialX * length / 2 * Math.Sin(angle)
 
             If totalY <> 0.0 Then
-                momentYI = totalY * MathGeometry.bok(qyI, qyJ, length) * Math.Cos(angle)
-                momentYJ = -totalY * MathGeometry.bok(qyJ, qyI, length) * Math.Cos(angle)
+                momentYI = totalY * MathGeometry.TrapezoidalCentroid(qyI, qyJ, length) * Math.Cos(angle)
+                momentYJ = -totalY * MathGeometry.TrapezoidalCentroid(qyJ, qyI, length) * Math.Cos(angle)
             Else
                 ' Same couple for the Y load, with the opposite sign and lever dx.
                 momentYI = -qyI * length * dx / 6
@@ -2039,10 +2041,10 @@ DoAgain:
                 inertiaLoadY = density * area * AccelerationY
 
                 Dim direction As New ComplexNumbers.ComplexNumber(nodeJX - nodeIX, nodeJY - nodeIY)
-                angle = direction.brq()
+                angle = direction.Argument()
 
-                totalX = MathGeometry.boj(qxI, qxJ, length)
-                totalY = MathGeometry.boj(qyI, qyJ, length)
+                totalX = MathGeometry.TrapezoidalResultant(qxI, qxJ, length)
+                totalY = MathGeometry.TrapezoidalResultant(qyI, qyJ, length)
 
                 inertialX = inertiaLoadX * length
                 inertialY = inertiaLoadY * length
@@ -2056,7 +2058,7 @@ DoAgain:
                 sumInertiaY += inertialY
 
                 If totalX <> 0.0 Then
-                    momentX = -totalX * (nodeIY + MathGeometry.bok(qxI, qxJ, length) * Math.Sin(angle))
+                    momentX = -totalX * (nodeIY + MathGeometry.TrapezoidalCentroid(qxI, qxJ, length) * Math.Sin(angle))
                 Else
                     ' A zero net load is handled as a couple, as in GetElementEndForcesGlobal.
                     momentX = qxI * length * dy / 6
@@ -2066,7 +2068,7 @@ DoAgain:
                 inertiaMomentX = -inertialX * (nodeIY + length / 2 * Math.Sin(angle))
 
                 If totalY <> 0.0 Then
-                    momentY = totalY * (nodeIX + MathGeometry.bok(qyI, qyJ, length) * Math.Cos(angle))
+                    momentY = totalY * (nodeIX + MathGeometry.TrapezoidalCentroid(qyI, qyJ, length) * Math.Cos(angle))
                 Else
                     momentY = -qyI * length * dx / 6
                 End If

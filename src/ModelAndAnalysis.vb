@@ -313,7 +313,7 @@ Partial Module ModelAndAnalysis
 
         'form rotation matrix for element e
 
-        la = MathGeometry.boj(TD1, TD2)
+        la = MathGeometry.Distance(TD1, TD2)
         cosA = (TD2.X - TD1.X) / la
         Dim sinA As Double = (TD2.Y - TD1.Y) / la
 

@@ -23,6 +23,8 @@ Friend Module ModelRenderer
         Dim w As Integer = pic.ClientSize.Width
         Dim h As Integer = pic.ClientSize.Height
         If w < 1 OrElse h < 1 Then
+            AppState.DrawBitmap = New Bitmap(1, 1)
+            AppState.DrawSurface = Graphics.FromImage(AppState.DrawBitmap)
             Return
         End If
 
@@ -272,7 +274,7 @@ Friend Module ModelRenderer
             Point_text_acc.Y = 0
             ' (58, 0) is the tip distance, 40 + 18 px, turned the same way as the arrow. Aligned
             ' with −vA, the text then sits beyond the tip.
-            Dim New_Acc_point_text As TwoDPoint = Rotate(Point_text_acc, NumberFormatter.DegToRad(vA))
+            Dim New_Acc_point_text As TwoDPoint = RotatePoint(Point_text_acc, NumberFormatter.DegToRad(vA))
 
             If ProjectSettingsModule.Settings().DrawModel_AccelShowValues Then
                 ' The components are printed with ToString in the current culture, not with the
@@ -317,8 +319,8 @@ Friend Module ModelRenderer
         SolBrush1.Color = Color.FromArgb(160, SolBrush1.Color.R, SolBrush1.Color.G, SolBrush1.Color.B)
 
         Dim LengthActMoment As Double = CanvasDrawing.ToDeviceLength(0.14 * view.Results.SymbolSize, view.Transform)
-        Dim MaxForce As Double = ModelAndAnalysis.Model.MaxForce(True)
-        Dim MaxMoment As Double = ModelAndAnalysis.Model.MaxMoment(True)
+        Dim MaxForce As Double = ModelAndAnalysis.Model.GetMaxNodalForce(True)
+        Dim MaxMoment As Double = ModelAndAnalysis.Model.GetMaxNodalMoment(True)
         MomentPen.EndCap = LineCap.Round
 
         Dim strForce As String = String.Empty
@@ -336,7 +338,7 @@ Friend Module ModelRenderer
         Dim New_Force_M_Vector, New_Force_M_Vector_final As MathMatrix.Matrix1
         Dim PerVector, PerpenVectorrot_M As TwoDPoint
 
-        For i As Integer = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
+        For i As Integer = 1 To CInt(ModelAndAnalysis.Model.GetNodeCount())
             nodeX = ModelAndAnalysis.Model.Node(i - 1).X
             nodeY = ModelAndAnalysis.Model.Node(i - 1).Y
 
@@ -403,7 +405,7 @@ Friend Module ModelRenderer
                     Dim rotAngle As Double = -NumberFormatter.DegToRad(MomentAngle)
                     PerVector.X = LengthActMoment
                     PerVector.Y = 0
-                    PerpenVectorrot_M = Rotate(PerVector, rotAngle)
+                    PerpenVectorrot_M = RotatePoint(PerVector, rotAngle)
                     xc = PerpenVectorrot_M.X
                     yc = PerpenVectorrot_M.Y
 
@@ -447,7 +449,7 @@ Friend Module ModelRenderer
         Next
 
         'Equilibrium sums
-        Dim sums As Double() = ModelAndAnalysis.Model.EquilibriumSums()
+        Dim sums As Double() = ModelAndAnalysis.Model.GetTotalResultants()
         strForce = StringTable.GetString(-1870176741)
         strForce = strForce + StringTable.GetString(-1870176705) + NumberFormatter.FormatValue(sums(0), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force)) + StringTable.GetString(-1870176754)
         strForce = strForce + StringTable.GetString(-1870176306) + NumberFormatter.FormatValue(sums(1), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force)) + StringTable.GetString(-1870176754)
@@ -486,7 +488,7 @@ Friend Module ModelRenderer
         Dim sf As StringFormat
         Dim strText As String
 
-        For i As Long = 1 To ModelAndAnalysis.Model.NodeCount()
+        For i As Long = 1 To ModelAndAnalysis.Model.GetNodeCount()
 
             'Draws Nodes
             If ProjectSettingsModule.Settings().DrawModel_NodShowNodes Then
@@ -670,7 +672,7 @@ Friend Module ModelRenderer
             ptelementFin.Y = ModelAndAnalysis.Model.Node(CInt(NodJ - 1)).Y
             ptElementString.X = (4.5 * ptelementInitial.X + 5.5 * ptelementFin.X) / 10
             ptElementString.Y = (4.5 * ptelementInitial.Y + 5.5 * ptelementFin.Y) / 10
-            el_length = VDist(ptelementInitial, ptelementFin)
+            el_length = Distance(ptelementInitial, ptelementFin)
             Dim VEle As New ComplexNumbers.ComplexNumber(ptelementFin.X - ptelementInitial.X, ptelementFin.Y - ptelementInitial.Y)
             Dim elementAngle As Single = CSng(NumberFormatter.RadToDeg(VEle.Argument()))
 
@@ -820,8 +822,8 @@ Friend Module ModelRenderer
             ' Offset mod spacing gives the shift of the first line, so the lines move with the
             ' model while panning. Example: spacing 1 at Scale 40 is 40 px; OffsetX 100 gives
             ' CenterX 20 and lines at x = −20, 20, 60 and so on.
-            Dim CenterX As Double = view.Transform.OffsetX Mod GridSize2
-            Dim CenterY As Double = view.Transform.OffsetY Mod GridSize2
+            Dim CenterX As Double = view.Transform.OriginX Mod GridSize2
+            Dim CenterY As Double = view.Transform.OriginY Mod GridSize2
 
             ' Below 15 px the grid is skipped and a warning shows for 4 s.
             If GridSize2 < 15 Then
@@ -870,11 +872,11 @@ Friend Module ModelRenderer
         ' those two views. Reactions use the same maxima as DrawSupportReactions, so loads and
         ' reactions share one scale.
         If tool = AppState.ExportOptions.Model Then
-            MaxForce = ModelAndAnalysis.Model.MaxForce(False)
-            MaxMoment = ModelAndAnalysis.Model.MaxMoment(False)
+            MaxForce = ModelAndAnalysis.Model.GetMaxNodalForce(False)
+            MaxMoment = ModelAndAnalysis.Model.GetMaxNodalMoment(False)
         ElseIf tool = AppState.ExportOptions.Reactions Then
-            MaxForce = ModelAndAnalysis.Model.MaxForce(True)
-            MaxMoment = ModelAndAnalysis.Model.MaxMoment(True)
+            MaxForce = ModelAndAnalysis.Model.GetMaxNodalForce(True)
+            MaxMoment = ModelAndAnalysis.Model.GetMaxNodalMoment(True)
         End If
 
         Dim angle As Double
@@ -892,7 +894,7 @@ Friend Module ModelRenderer
         Dim New_Force_M_Vector, New_Force_M_Vector_final As MathMatrix.Matrix1
         Dim PerVectorM, PerpenVectorrot_M As TwoDPoint
 
-        For i As Integer = 1 To CInt(ModelAndAnalysis.Model.NodeCount())
+        For i As Integer = 1 To CInt(ModelAndAnalysis.Model.GetNodeCount())
             nodeX = ModelAndAnalysis.Model.Node(i - 1).X
             nodeY = ModelAndAnalysis.Model.Node(i - 1).Y
 
@@ -986,7 +988,7 @@ Friend Module ModelRenderer
                 PerVectorM.Y = 0
                 ' (xc, yc) is the end of the arc: radius LengthActMoment turned through the sweep.
                 ' The arrowhead and the value are both placed there.
-                PerpenVectorrot_M = Rotate(PerVectorM, rotAngle)
+                PerpenVectorrot_M = RotatePoint(PerVectorM, rotAngle)
                 xc = PerpenVectorrot_M.X
                 yc = PerpenVectorrot_M.Y
 
@@ -1306,7 +1308,7 @@ Friend Module ModelRenderer
             ptI.Y = CSng(ModelAndAnalysis.Model.Node(CInt(nodI - 1)).Y)
             ptJ.X = CSng(ModelAndAnalysis.Model.Node(CInt(nodJ - 1)).X)
             ptJ.Y = CSng(ModelAndAnalysis.Model.Node(CInt(nodJ - 1)).Y)
-            L = VDist(CType(ptI, TwoDPoint), CType(ptJ, TwoDPoint))
+            L = Distance(CType(ptI, TwoDPoint), CType(ptJ, TwoDPoint))
             density = ModelAndAnalysis.Model.Material(CInt(ModelAndAnalysis.Model.Element(CInt(c - 1)).Material - 1)).Density
             area = ModelAndAnalysis.Model.Section(CInt(ModelAndAnalysis.Model.Element(CInt(c - 1)).Section - 1)).Area
             Dim VEle As New ComplexNumbers.ComplexNumber(ptJ.X - ptI.X, ptJ.Y - ptI.Y)
@@ -1360,7 +1362,7 @@ Friend Module ModelRenderer
                 ' The offset is built in the element's own frame, perpendicular to it, then turned
                 ' by −angleRad because device Y grows downward.
                 ptOff = New PointF(0, CSng(-diagScale * value * signConv * fiberSign))
-                ptOffRot = CType(Rotate(CType(ptOff, TwoDPoint), -angleRad), PointF)
+                ptOffRot = CType(RotatePoint(CType(ptOff, TwoDPoint), -angleRad), PointF)
                 pts(k + 1).X = ptBase.X + ptOffRot.X
                 pts(k + 1).Y = ptBase.Y + ptOffRot.Y
                 strValue = NumberFormatter.FormatValue(-value * signConv, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
@@ -1395,7 +1397,7 @@ Friend Module ModelRenderer
                 ' included, acts on the element. AxialZeroPositions takes the 1-based index c.
                 ' Only its first two entries are read, and NaN marks an unused entry.
                 If qxi <> 0 OrElse qxj <> 0 OrElse qyi <> 0 OrElse qyj <> 0 Then
-                    zeros = ModelAndAnalysis.Model.AxialZeroPositions(c)
+                    zeros = ModelAndAnalysis.Model.FindTransverseZeroPoints(c)
                     For j As Integer = 0 To 1
                         If Not Double.IsNaN(zeros(j)) Then
                             ' When both entries are the same position, it is labelled once.
@@ -1432,7 +1434,7 @@ Friend Module ModelRenderer
             If ProjectSettingsModule.Settings().DrawNVM_ShowMinMaxValues Then
                 ' A NaN position draws nothing. The marker line and the label appear only strictly
                 ' inside the element.
-                Dim posMax As Double = ModelAndAnalysis.Model.AxialExtremumPosition(c)
+                Dim posMax As Double = ModelAndAnalysis.Model.FindZeroShearLocation(c)
                 If Not Double.IsNaN(posMax) Then
                     Dim mx As Double = posMax / L * dxModel
                     Dim my As Double = posMax / L * dyModel
@@ -1446,7 +1448,7 @@ Friend Module ModelRenderer
                     End If
                     Dim ptMax As New PointF(CSng(x1 + mdx), CSng(y1 + mdy))
                     Dim ptMaxOff As New PointF(0, CSng(-diagScale * maxValue * signConv * fiberSign))
-                    Dim ptMaxOffRot As PointF = CType(Rotate(CType(ptMaxOff, TwoDPoint), -angleRad), PointF)
+                    Dim ptMaxOffRot As PointF = CType(RotatePoint(CType(ptMaxOff, TwoDPoint), -angleRad), PointF)
                     If posMax <> 0 AndAlso posMax <> L Then
                         CanvasDrawing.DrawLineSpan(g, markerPen, CInt(ptMax.X), CInt(ptMax.Y), CInt(ptMaxOffRot.X), CInt(ptMaxOffRot.Y))
                         Dim ptMaxLabel As New PointF(ptMax.X + ptMaxOffRot.X, ptMax.Y + ptMaxOffRot.Y)
@@ -1535,7 +1537,7 @@ Friend Module ModelRenderer
             ptI.Y = CSng(ModelAndAnalysis.Model.Node(CInt(nodI - 1)).Y)
             ptJ.X = CSng(ModelAndAnalysis.Model.Node(CInt(nodJ - 1)).X)
             ptJ.Y = CSng(ModelAndAnalysis.Model.Node(CInt(nodJ - 1)).Y)
-            L = VDist(CType(ptI, TwoDPoint), CType(ptJ, TwoDPoint))
+            L = Distance(CType(ptI, TwoDPoint), CType(ptJ, TwoDPoint))
             density = ModelAndAnalysis.Model.Material(CInt(ModelAndAnalysis.Model.Element(CInt(c - 1)).Material - 1)).Density
             area = ModelAndAnalysis.Model.Section(CInt(ModelAndAnalysis.Model.Element(CInt(c - 1)).Section - 1)).Area
             Dim VEle As New ComplexNumbers.ComplexNumber(ptJ.X - ptI.X, ptJ.Y - ptI.Y)
@@ -1581,7 +1583,7 @@ Friend Module ModelRenderer
                 ' Negated here and again for the extremum value, so both plot with the same sign.
                 value = -BeamFormulas.AccumulateMoment(VI, qxi, qxj, qyi, qyj, posX, posY, L, posL)
                 ptOff = New PointF(0, CSng(-diagScale * value * signConv * fiberSign))
-                ptOffRot = CType(Rotate(CType(ptOff, TwoDPoint), -angleRad), PointF)
+                ptOffRot = CType(RotatePoint(CType(ptOff, TwoDPoint), -angleRad), PointF)
                 strValue = NumberFormatter.FormatValue(-value * signConv, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
                 ptLabel = New PointF(ptBase.X + ptOffRot.X, ptBase.Y + ptOffRot.Y)
                 If value * signConv * fiberSign >= 0 Then
@@ -1608,7 +1610,7 @@ Friend Module ModelRenderer
             If qxi <> 0 OrElse qxj <> 0 OrElse qyi <> 0 OrElse qyj <> 0 Then
                 ' ShearZeroPositions takes the 1-based index c. Only its first two entries are
                 ' read, and NaN marks an unused entry.
-                zeros = ModelAndAnalysis.Model.ShearZeroPositions(c)
+                zeros = ModelAndAnalysis.Model.FindAxialZeroPoints(c)
                 For j As Integer = 0 To 1
                     If Not Double.IsNaN(zeros(j)) Then
                         If j = 1 And zeros(1) = zeros(0) Then
@@ -1638,7 +1640,7 @@ Friend Module ModelRenderer
             End If
 
             'Position of the extreme shear force
-            Dim posMax As Double = ModelAndAnalysis.Model.ShearExtremumPosition(c)
+            Dim posMax As Double = ModelAndAnalysis.Model.FindZeroMomentLocation(c)
             ' The extremum is looked up for every element, loaded or not. A NaN position draws
             ' nothing, and the end positions are not marked.
             If Not Double.IsNaN(posMax) Then
@@ -1654,7 +1656,7 @@ Friend Module ModelRenderer
                 End If
                 Dim ptMax As New PointF(CSng(x1 + mdx), CSng(y1 + mdy))
                 Dim ptMaxOff As New PointF(0, CSng(-diagScale * maxValue * signConv * fiberSign))
-                Dim ptMaxOffRot As PointF = CType(Rotate(CType(ptMaxOff, TwoDPoint), -angleRad), PointF)
+                Dim ptMaxOffRot As PointF = CType(RotatePoint(CType(ptMaxOff, TwoDPoint), -angleRad), PointF)
                 If ProjectSettingsModule.Settings().DrawNVM_ShowNodalValues AndAlso posMax <> 0 AndAlso posMax <> L Then
                     CanvasDrawing.DrawLineSpan(g, markerPen, CInt(ptMax.X), CInt(ptMax.Y), CInt(ptMaxOffRot.X), CInt(ptMaxOffRot.Y))
                     Dim ptMaxLabel As New PointF(ptMax.X + ptMaxOffRot.X, ptMax.Y + ptMaxOffRot.Y)
@@ -1741,7 +1743,7 @@ Friend Module ModelRenderer
             ptI.Y = CSng(ModelAndAnalysis.Model.Node(CInt(nodI - 1)).Y)
             ptJ.X = CSng(ModelAndAnalysis.Model.Node(CInt(nodJ - 1)).X)
             ptJ.Y = CSng(ModelAndAnalysis.Model.Node(CInt(nodJ - 1)).Y)
-            L = VDist(CType(ptI, TwoDPoint), CType(ptJ, TwoDPoint))
+            L = Distance(CType(ptI, TwoDPoint), CType(ptJ, TwoDPoint))
             density = ModelAndAnalysis.Model.Material(CInt(ModelAndAnalysis.Model.Element(CInt(c - 1)).Material - 1)).Density
             area = ModelAndAnalysis.Model.Section(CInt(ModelAndAnalysis.Model.Element(CInt(c - 1)).Section - 1)).Area
             Dim VEle As New ComplexNumbers.ComplexNumber(ptJ.X - ptI.X, ptJ.Y - ptI.Y)
@@ -1787,7 +1789,7 @@ Friend Module ModelRenderer
                 Dim ptBase As New PointF(CSng(x1 + k * stepX), CSng(y1 + k * stepY))
                 value = BeamFormulas.ComputeSegmentDeflection(MI, VI, qxi, qxj, qyi, qyj, posX, posY, L, posL)
                 ptOff = New PointF(0, CSng(-diagScale * value * signConv * fiberSign))
-                ptOffRot = CType(Rotate(CType(ptOff, TwoDPoint), -angleRad), PointF)
+                ptOffRot = CType(RotatePoint(CType(ptOff, TwoDPoint), -angleRad), PointF)
                 pts(k + 1).X = ptBase.X + ptOffRot.X
                 pts(k + 1).Y = ptBase.Y + ptOffRot.Y
                 ptLabel = New PointF(ptBase.X + ptOffRot.X, ptBase.Y + ptOffRot.Y)
@@ -1818,7 +1820,7 @@ Friend Module ModelRenderer
                 If qxi <> 0 OrElse qxj <> 0 OrElse qyi <> 0 OrElse qyj <> 0 Then
                     ' Positions come from the shear routine with the 1-based index c. Only its
                     ' first two entries are read, and a repeated position is shown once.
-                    extremes = ModelAndAnalysis.Model.ShearZeroPositions(c)
+                    extremes = ModelAndAnalysis.Model.FindAxialZeroPoints(c)
                     For j As Integer = 0 To 1
                         If Not Double.IsNaN(extremes(j)) Then
                             If j = 1 And extremes(1) = extremes(0) Then
@@ -1841,7 +1843,7 @@ Friend Module ModelRenderer
                                 End If
                                 Dim ptMax As New PointF(CSng(x1 + stepX), CSng(y1 + stepY))
                                 Dim ptMaxOff As New PointF(0, CSng(-diagScale * maxValue * signConv * fiberSign))
-                                Dim ptMaxOffRot As PointF = CType(Rotate(CType(ptMaxOff, TwoDPoint), -angleRad), PointF)
+                                Dim ptMaxOffRot As PointF = CType(RotatePoint(CType(ptMaxOff, TwoDPoint), -angleRad), PointF)
                                 If pos <> 0 AndAlso pos <> L Then
                                     CanvasDrawing.DrawLineSpan(g, markerPen, CInt(ptMax.X), CInt(ptMax.Y), CInt(ptMaxOffRot.X), CInt(ptMaxOffRot.Y))
                                     Dim ptMaxLabel As New PointF(ptMax.X + ptMaxOffRot.X, ptMax.Y + ptMaxOffRot.Y)
@@ -1861,7 +1863,7 @@ Friend Module ModelRenderer
                 ' are skipped. Unlike the force diagrams, this list is read even with no
                 ' distributed load, because a straight moment line can cross zero inside the
                 ' element.
-                zeros = ModelAndAnalysis.Model.MomentZeroPositions(c)
+                zeros = ModelAndAnalysis.Model.FindDeflectionRoots(c)
                 If zeros IsNot Nothing Then
                     For p As Integer = 0 To zeros.Length - 1
                         If Double.IsNaN(zeros(p)) Then
@@ -1933,7 +1935,7 @@ Friend Module ModelRenderer
             ptI.Y = CSng(ModelAndAnalysis.Model.Node(CInt(nodI - 1)).Y)
             ptJ.X = CSng(ModelAndAnalysis.Model.Node(CInt(nodJ - 1)).X)
             ptJ.Y = CSng(ModelAndAnalysis.Model.Node(CInt(nodJ - 1)).Y)
-            L = VDist(CType(ptI, TwoDPoint), CType(ptJ, TwoDPoint))
+            L = Distance(CType(ptI, TwoDPoint), CType(ptJ, TwoDPoint))
             Dim VEle As New ComplexNumbers.ComplexNumber(ptJ.X - ptI.X, ptJ.Y - ptI.Y)
             angleRad = CSng(VEle.Argument())
 
@@ -1942,12 +1944,12 @@ Friend Module ModelRenderer
             For s As Double = 0 To nDiv
                 posL = s / nDiv * L
                 ' This call takes the 1-based element number c, while the arrays above use c − 1.
-                localDisp = ModelAndAnalysis.Model.LocalDisplacementAt(CLng(c), posL)
+                localDisp = ModelAndAnalysis.Model.GetDeflectionAt(CLng(c), posL)
                 dispX = localDisp.X
                 dispY = localDisp.Y
                 baseX = ptI.X + posL / L * (ptJ.X - ptI.X)
                 baseY = ptI.Y + posL / L * (ptJ.Y - ptI.Y)
-                globalDisp = Rotate(New TwoDPoint(dispX, dispY), angleRad)
+                globalDisp = RotatePoint(New TwoDPoint(dispX, dispY), angleRad)
                 ' Only the displacement is multiplied by DeformationScale, never the undeformed
                 ' base point. Example: a displacement of 0.005 at scale 100 moves the point 0.5
                 ' model units.
@@ -2028,8 +2030,8 @@ Friend Module ModelRenderer
         Dim target As AppState.ViewState = ComputeViewport(pic, view, tool)
         If animate Then
             Dim scale0 As Double = view.Transform.Scale
-            Dim offsetX0 As Double = view.Transform.OffsetX
-            Dim offsetY0 As Double = view.Transform.OffsetY
+            Dim offsetX0 As Double = view.Transform.OriginX
+            Dim offsetY0 As Double = view.Transform.OriginY
             Dim symbol0 As Double = view.Results.SymbolSize
             Dim axial0 As Double = view.Results.AxialScale
             Dim shear0 As Double = view.Results.ShearScale
@@ -2040,8 +2042,8 @@ Friend Module ModelRenderer
                 view.Transform.Scale = scale0 + (target.Transform.Scale - scale0) * fraction
                 ' Each frame's offset is rounded from the start value, not from the previous
                 ' frame, so rounding does not build up.
-                view.Transform.OffsetX = CInt(offsetX0 + (target.Transform.OffsetX - offsetX0) * fraction)
-                view.Transform.OffsetY = CInt(offsetY0 + (target.Transform.OffsetY - offsetY0) * fraction)
+                view.Transform.OriginX = CInt(offsetX0 + (target.Transform.OriginX - offsetX0) * fraction)
+                view.Transform.OriginY = CInt(offsetY0 + (target.Transform.OriginY - offsetY0) * fraction)
                 view.Results.SymbolSize = symbol0 + (target.Results.SymbolSize - symbol0) * fraction
                 ' Only the scale of the current result view moves. The other result scales keep
                 ' their values.
@@ -2059,8 +2061,8 @@ Friend Module ModelRenderer
             Next
         Else
             view.Transform.Scale = target.Transform.Scale
-            view.Transform.OffsetX = target.Transform.OffsetX
-            view.Transform.OffsetY = target.Transform.OffsetY
+            view.Transform.OriginX = target.Transform.OriginX
+            view.Transform.OriginY = target.Transform.OriginY
             view.Results.SymbolSize = target.Results.SymbolSize
             Select Case tool
                 Case AppState.ExportOptions.AxialForce
@@ -2097,8 +2099,8 @@ Friend Module ModelRenderer
             margin = 0
         End If
         Dim scale0 As Double = view.Transform.Scale
-        Dim offsetX0 As Double = view.Transform.OffsetX
-        Dim offsetY0 As Double = view.Transform.OffsetY
+        Dim offsetX0 As Double = view.Transform.OriginX
+        Dim offsetY0 As Double = view.Transform.OriginY
         Dim symbol0 As Double = view.Results.SymbolSize
         Dim axial0 As Double = view.Results.AxialScale
         Dim shear0 As Double = view.Results.ShearScale
@@ -2106,8 +2108,8 @@ Friend Module ModelRenderer
         Dim deformation0 As Double = view.Results.DeformationScale
         Dim target As AppState.ViewState = FitViewToPoints(pic, p1, p2, CInt(margin), view, withMargin, tool)
         Dim scale1 As Double = target.Transform.Scale
-        Dim offsetX1 As Double = target.Transform.OffsetX
-        Dim offsetY1 As Double = target.Transform.OffsetY
+        Dim offsetX1 As Double = target.Transform.OriginX
+        Dim offsetY1 As Double = target.Transform.OriginY
         Dim symbol1 As Double = target.Results.SymbolSize
         Dim axial1 As Double = target.Results.AxialScale
         Dim shear1 As Double = target.Results.ShearScale
@@ -2115,8 +2117,8 @@ Friend Module ModelRenderer
         Dim deformation1 As Double = target.Results.DeformationScale
         If Not animate Then
             view.Transform.Scale = scale1
-            view.Transform.OffsetX = CInt(offsetX1)
-            view.Transform.OffsetY = CInt(offsetY1)
+            view.Transform.OriginX = CInt(offsetX1)
+            view.Transform.OriginY = CInt(offsetY1)
             view.Results.SymbolSize = symbol1
             view.Results.AxialScale = axial1
             view.Results.ShearScale = shear1
@@ -2127,8 +2129,8 @@ Friend Module ModelRenderer
             For stepIndex As Integer = 1 To 8
                 fraction = stepIndex / 8
                 view.Transform.Scale = scale0 + (scale1 - scale0) * fraction
-                view.Transform.OffsetX = CInt(offsetX0 + (offsetX1 - offsetX0) * fraction)
-                view.Transform.OffsetY = CInt(offsetY0 + (offsetY1 - offsetY0) * fraction)
+                view.Transform.OriginX = CInt(offsetX0 + (offsetX1 - offsetX0) * fraction)
+                view.Transform.OriginY = CInt(offsetY0 + (offsetY1 - offsetY0) * fraction)
                 view.Results.SymbolSize = symbol0 + (symbol1 - symbol0) * fraction
                 view.Results.AxialScale = axial0 + (axial1 - axial0) * fraction
                 view.Results.ShearScale = shear0 + (shear1 - shear0) * fraction
@@ -2152,22 +2154,22 @@ Friend Module ModelRenderer
         Dim picHeight As Double = pic.Height
         Dim diagonal As Double = Math.Sqrt(picWidth ^ 2 + CDbl(pic.Height) ^ 2)
         Dim margin As Double = diagonal / 10
-        Dim count As Long = ModelAndAnalysis.Model.NodeCount()
+        Dim count As Long = ModelAndAnalysis.Model.GetNodeCount()
         ' Only the case with two or more nodes goes through FitViewToPoints. The other cases set
         ' only the Transform fields of result.
         Dim result As AppState.ViewState
         If count = 0 Then
             result.Transform.Scale = view.Transform.Scale
-            result.Transform.OffsetX = -100
-            result.Transform.OffsetY = 100
+            result.Transform.OriginX = -100
+            result.Transform.OriginY = 100
         ElseIf count = 1 Then
             result.Transform.Scale = view.Transform.Scale
             ' Subtracting half the picture size from the node's pixel position puts that node at
             ' the centre of pic.
-            result.Transform.OffsetX = CInt(CanvasDrawing.ToDeviceLength(ModelAndAnalysis.Model.Node(0).X, view.Transform) - picWidth / 2)
-            result.Transform.OffsetY = CInt(picHeight - CanvasDrawing.ToDeviceLength(ModelAndAnalysis.Model.Node(0).Y, view.Transform) - picHeight / 2)
+            result.Transform.OriginX = CInt(CanvasDrawing.ToDeviceLength(ModelAndAnalysis.Model.Node(0).X, view.Transform) - picWidth / 2)
+            result.Transform.OriginY = CInt(picHeight - CanvasDrawing.ToDeviceLength(ModelAndAnalysis.Model.Node(0).Y, view.Transform) - picHeight / 2)
         ElseIf count >= 2 Then
-            Dim bounds As TwoDPoint() = ModelAndAnalysis.Model.ModelBounds()
+            Dim bounds As TwoDPoint() = ModelAndAnalysis.Model.GetBoundingBox()
             Dim pMax As TwoDPoint
             Dim pMin As TwoDPoint = bounds(0)
             pMax = bounds(1)
@@ -2187,8 +2189,8 @@ Friend Module ModelRenderer
         Dim scaleX, scaleY, maxDisplacement, maxMoment, maxAxial, maxShear As Double
         Dim result, empty As AppState.ViewState
         result.Transform.Scale = view.Transform.Scale
-        result.Transform.OffsetX = view.Transform.OffsetX
-        result.Transform.OffsetY = view.Transform.OffsetY
+        result.Transform.OriginX = view.Transform.OriginX
+        result.Transform.OriginY = view.Transform.OriginY
         result.Results.SymbolSize = view.Results.SymbolSize
         result.Results.AxialScale = view.Results.AxialScale
         result.Results.ShearScale = view.Results.ShearScale
@@ -2230,16 +2232,16 @@ Friend Module ModelRenderer
         ' the > 0 tests keep it from being chosen.
         If pMax.Y = pMin.Y OrElse (scaleX <= scaleY AndAlso scaleX > 0) Then
             result.Transform.Scale = scaleX
-            result.Transform.OffsetX = CInt(CanvasDrawing.ToDeviceLength(pMin.X, result.Transform) - margin)
+            result.Transform.OriginX = CInt(CanvasDrawing.ToDeviceLength(pMin.X, result.Transform) - margin)
             ' Centres the vertical extent, leaving half of the unused pixel height above the
             ' rectangle and half below it.
-            result.Transform.OffsetY = CInt(pic.Height - CanvasDrawing.ToDeviceLength(pMax.Y, result.Transform) - (pic.Height - CanvasDrawing.ToDeviceLength(pMax.Y - pMin.Y, result.Transform)) / 2)
+            result.Transform.OriginY = CInt(pic.Height - CanvasDrawing.ToDeviceLength(pMax.Y, result.Transform) - (pic.Height - CanvasDrawing.ToDeviceLength(pMax.Y - pMin.Y, result.Transform)) / 2)
         ElseIf pMax.X = pMin.X OrElse (scaleX > scaleY AndAlso scaleY > 0) Then
             result.Transform.Scale = scaleY
             ' Centres the horizontal extent in the same way. In Y, the top of the rectangle sits
             ' one margin below the top edge.
-            result.Transform.OffsetX = CInt(CanvasDrawing.ToDeviceLength(pMin.X, result.Transform) - (pic.Width - CanvasDrawing.ToDeviceLength(pMax.X - pMin.X, result.Transform)) / 2)
-            result.Transform.OffsetY = CInt(pic.Height - CanvasDrawing.ToDeviceLength(pMax.Y, result.Transform) - margin)
+            result.Transform.OriginX = CInt(CanvasDrawing.ToDeviceLength(pMin.X, result.Transform) - (pic.Width - CanvasDrawing.ToDeviceLength(pMax.X - pMin.X, result.Transform)) / 2)
+            result.Transform.OriginY = CInt(pic.Height - CanvasDrawing.ToDeviceLength(pMax.Y, result.Transform) - margin)
         End If
 
         ' The largest diagram ordinate gets the margin minus 20 px. Example: margin 100, Scale 60
@@ -2251,18 +2253,18 @@ Friend Module ModelRenderer
         ' Result maxima are read only for result views. The model view gets by without analysis
         ' results here.
         If tool <> AppState.ExportOptions.Model Then
-            maxima = ModelAndAnalysis.Model.MaxInternalForces()
+            maxima = ModelAndAnalysis.Model.GetMaxElementForces()
             maxAxial = maxima(0)
             maxShear = maxima(1)
             maxMoment = maxima(2)
-            maxDisplacement = ModelAndAnalysis.Model.MaxDisplacement()
+            maxDisplacement = ModelAndAnalysis.Model.GetMaxDeflection()
         End If
         If scaleResults Then
             Select Case tool
                 ' Symbol size follows the zoom: ten times AppState.DefaultFontSize converted to
                 ' pixels.
                 Case AppState.ExportOptions.Model, AppState.ExportOptions.Reactions
-                    result.Results.SymbolSize = CanvasDrawing.ToDeviceLength(AppState.DefaultFontSize, result.Transform) * 10
+                    result.Results.SymbolSize = CanvasDrawing.ToWorldLength(AppState.DefaultFontSize, result.Transform) * 10
                 Case AppState.ExportOptions.AxialForce
                     ' A maximum at or below 1E-10 keeps the previous scale instead of dividing by
                     ' a value close to zero.
@@ -2308,8 +2310,8 @@ Friend Module ModelRenderer
         ' makes the product zero, so none of the divisions below runs with a zero maximum.
         If ModelAndAnalysis.Model.Analyzed Then
             Dim maxDisplacement As Double
-            Dim maxima As Double() = ModelAndAnalysis.Model.MaxInternalForces()
-            maxDisplacement = ModelAndAnalysis.Model.MaxDisplacement()
+            Dim maxima As Double() = ModelAndAnalysis.Model.GetMaxElementForces()
+            maxDisplacement = ModelAndAnalysis.Model.GetMaxDeflection()
             If view.Transform.Scale * view.Results.AxialScale * maxima(0) > 10000 Then
                 view.Results.AxialScale = 10000 / maxima(0) / view.Transform.Scale
             End If

@@ -2,6 +2,23 @@ Imports System.ComponentModel
 Imports System.Runtime.InteropServices
 Public Class frmBodyLoads
 
+    ' Status texts and the two literals the input handlers use (the same "," and "{TAB}" stand in
+    ' frmMain's and FrmResults' number boxes).
+    Private Const StatusOfClipboard As String = "Selected cells copied to the clipboard."
+    Private Const StatusOfClipboardFailed As String = "Copy to the clipboard failed: "
+    Private Const StatusOfValueChanged As String = "Acceleration x changed to: "
+    Private Const StatusOfResetAcceleration As String = "Accelerations reset to zero."
+    Private Const StrReplaceCheckNumber As String = "Please enter a number."
+    Private Const SearchForDotInNumber As String = ","
+    Private Const TaskKeyTabMsg As String = "{TAB}"
+
+    ''' <summary>The main window, which opens this dialog.</summary>
+    Private ReadOnly Property fmain As frmMain
+        Get
+            Return MyInstances.GetForms().MainForm
+        End Get
+    End Property
+
     Private Sub UpdateDataGridView()
         'do the update table
         Dim dValueAccelEffectX As String
@@ -30,8 +47,8 @@ Public Class frmBodyLoads
 
             Dim dDensity As Double
             Dim dArea As Double
-            dDensity = ModelAndAnalysis.Model.Material.Item((ModelAndAnalysis.Model.Element(k - 1).Material) - 1).Density
-            dArea = ModelAndAnalysis.Model.Section.Item((ModelAndAnalysis.Model.Element(k - 1).Section) - 1).Area
+            dDensity = ModelAndAnalysis.Model.Material((ModelAndAnalysis.Model.Element(k - 1).Material) - 1).Density
+            dArea = ModelAndAnalysis.Model.Section((ModelAndAnalysis.Model.Element(k - 1).Section) - 1).Area
             ' The body force per unit length is density times area times acceleration, e.g. 7850 *
             ' 0.01 * 9.81 = 770.085.
             dValueAccelEffectX = (dDensity * dArea * ModelAndAnalysis.Model.AccelerationX).ToString
@@ -123,6 +140,7 @@ Public Class frmBodyLoads
                 ' refreshes the table and redraws.
                 If Val(myTextBox.Text) <> ModelAndAnalysis.Model.AccelerationX Then
                     ModelAndAnalysis.Model.AccelerationX = Val(myTextBox.Text)
+                    ModelAndAnalysis.Model.Analyzed = False
                     StatusNotifier.ShowTextInfo(StatusLabel, StatusOfValueChanged & ModelAndAnalysis.Model.AccelerationX.ToString, StatusNotifier.NotificationKind.Information, 4)
                     UpdateDataGridView() 'Update ValuesGrid TABLE
                     AppState.ExportSettings = AppState.ExportOptions.NO
@@ -131,6 +149,7 @@ Public Class frmBodyLoads
             Case "TextBoxAccelY"
                 If Val(myTextBox.Text) <> ModelAndAnalysis.Model.AccelerationY Then
                     ModelAndAnalysis.Model.AccelerationY = Val(myTextBox.Text)
+                    ModelAndAnalysis.Model.Analyzed = False
                     StatusNotifier.ShowTextInfo(StatusLabel, "Acceleration y changed to: " & ModelAndAnalysis.Model.AccelerationY.ToString, StatusNotifier.NotificationKind.Information, 4)
                     UpdateDataGridView() 'Update ValuesGrid TABLE
                     AppState.ExportSettings = AppState.ExportOptions.NO
@@ -190,6 +209,7 @@ Public Class frmBodyLoads
         'change the table
         ModelAndAnalysis.Model.AccelerationX = 0
         ModelAndAnalysis.Model.AccelerationY = 0
+        ModelAndAnalysis.Model.Analyzed = False
 
         StatusNotifier.ShowTextInfo(StatusLabel, StatusOfResetAcceleration, StatusNotifier.NotificationKind.Information, 4)
         UpdateDataGridView()  'Update ValuesGrid TABLE

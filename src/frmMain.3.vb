@@ -117,14 +117,14 @@ Partial Public Class frmMain
         'Normal control
         RefreshPanelToggleIcon()
         'Load file (if Any)
-        If Environment.GetCommandLineArgs.Length > 1 Then
+        If Environment.GetCommandLineArgs.Length > 1 AndAlso Not Environment.GetCommandLineArgs(1).EndsWith("nosplash", StringComparison.OrdinalIgnoreCase) Then
             ' A silent run never imports the file and always starts with default picture settings
             ' and no file path.
             If Not m_SilentRun Then
                 ' When the import fails, the model is emptied and the file path cleared, so the
                 ' program starts as a new, unnamed model.
                 If BeamModelIO.ImportModelFile(ModelAndAnalysis.Model, AppState.View, True, Environment.GetCommandLineArgs(1)) = False Then
-                    ModelAndAnalysis.Model.DeleteAll()
+                    ModelAndAnalysis.Model.ClearModel()
                     LoadDefaultPictureScaleSettings()
                     AppState.FilePath = String.Empty
                 End If
@@ -237,7 +237,7 @@ Partial Public Class frmMain
         End If
     End Sub
     Public Sub ShowRegistrationWelcome()
-        StatusNotifier.ShowNotificationMessageTemp(ScreenHotspot, "Hello " & My.Settings.Registration_RegistrationName, _
+        StatusNotifier.ShowNotificationMessageTemp(GetLabel1, "Hello " & My.Settings.Registration_RegistrationName, _
                                     StatusNotifier.NotificationKind.TopLeft, 6)
     End Sub
     Public Sub HideSplashScreen()

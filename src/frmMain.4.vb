@@ -5,7 +5,7 @@ Partial Public Class frmMain
 
     '3. ZA RISUVANE:
 
-    Private Sub DrawCanvas(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub DrawCanvas(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles GetPictureBox1.Paint
 
         Dim FEPForceSignFactor As Integer
         Dim ForceSymbolLength As Double
@@ -44,6 +44,7 @@ Partial Public Class frmMain
         Dim InitialArrowArcRadius As Integer
         Dim ArrowBaseLength As Double
         Dim dblNormalForceLocalConstantMax As Double
+        Dim dblShearForceLocalConstantMax As Double
         Dim ForceSymbolBaseLength As Integer
         Dim FirstArrowAngle As Double
         Dim SecondArrowAngle As Double
@@ -91,7 +92,7 @@ Partial Public Class frmMain
         End If
 
         ' This gates every overlay below on _selectedElementIndex not passing the largest node ID.
-        If _selectedElementIndex <= ModelAndAnalysis.Model.GetMaxNodeIDnumber() Then
+        If _selectedElementIndex <= ModelAndAnalysis.Model.GetNodeCount() Then
 
             ' Element(_nearestElementIndex - 1) is read later, so an index beyond the element
             ' count ends drawing here.
@@ -345,9 +346,9 @@ Partial Public Class frmMain
 
                     ' The symbol dimensions are fixed fractions of the symbol scale length, turned
                     ' into device pixels: base 0.5, arrow half-base 0.1, arc radius 0.06.
-                    ForceSymbolBaseLength = CInt(CanvasDrawing.ToDeviceLength(0.5 * AppState.View.SymbolScale.Length, AppState.View.Transform))
-                    ForceSymbolHalfArrowBaseLength = CInt(CanvasDrawing.ToDeviceLength(0.1 * AppState.View.SymbolScale.Length, AppState.View.Transform))
-                    InitialArrowArcRadius = CInt(CanvasDrawing.ToDeviceLength(0.06 * AppState.View.SymbolScale.Length, AppState.View.Transform))
+                    ForceSymbolBaseLength = CInt(CanvasDrawing.ToDeviceLength(0.5 * AppState.View.Results.SymbolSize, AppState.View.Transform))
+                    ForceSymbolHalfArrowBaseLength = CInt(CanvasDrawing.ToDeviceLength(0.1 * AppState.View.Results.SymbolSize, AppState.View.Transform))
+                    InitialArrowArcRadius = CInt(CanvasDrawing.ToDeviceLength(0.06 * AppState.View.Results.SymbolSize, AppState.View.Transform))
 
                     ForceElementBaseMomentOffsetY = 3
                     ArrowBaseLength = 2
@@ -365,13 +366,13 @@ Partial Public Class frmMain
 
                     ' The moment arc radius is 0.14 of the symbol scale length in device units,
                     ' plus 6 pixels, so a tiny scale still leaves the arc clear of the node.
-                    intBaseLocalMomentOffset = CInt(CanvasDrawing.ToDeviceLength(0.14 * AppState.View.SymbolScale.Length, AppState.View.Transform) + 6)
+                    intBaseLocalMomentOffset = CInt(CanvasDrawing.ToDeviceLength(0.14 * AppState.View.Results.SymbolSize, AppState.View.Transform) + 6)
 
                     ' The largest axial force scales all four linear force symbols below, so their
                     ' lengths can be compared within one element.
-                    dblNormalForceLocalConstantMax = ModelAndAnalysis.Model.GetMAXNormalForceINELEMENTSCONSTANTINLOCALCOORDSYS(True)
+                    dblNormalForceLocalConstantMax = GetMAXNormalForceINELEMENTSCONSTANTINLOCALCOORDSYS(True)
 
-                    ModelAndAnalysis.Model.GetMAXFYfromELEMENTSCONSTANTINLOCALCOORDSYS(True)
+                    dblShearForceLocalConstantMax = GetMAXFYfromELEMENTSCONSTANTINLOCALCOORDSYS(True)
                     ElementEndForceText = String.Empty
 
                     Dim ElementDirection As ComplexNumbers.ComplexNumber
@@ -466,7 +467,7 @@ Partial Public Class frmMain
                             angleangle = 270
                         End If
 
-                        ForceSymbolLength = ForceSymbolBaseLength * Abs(LocalShearForceNodeI) / dblNormalForceLocalConstantMax
+                        ForceSymbolLength = ForceSymbolBaseLength * Abs(LocalShearForceNodeI) / dblShearForceLocalConstantMax
                         If ForceSymbolLength < 8 Then
                             ForceSymbolLength = 8
                         End If
@@ -488,7 +489,7 @@ Partial Public Class frmMain
                             angleangle = 270
                         End If
 
-                        ForceSymbolLength = ForceSymbolBaseLength * Abs(LocalShearForceNodeJ) / dblNormalForceLocalConstantMax
+                        ForceSymbolLength = ForceSymbolBaseLength * Abs(LocalShearForceNodeJ) / dblShearForceLocalConstantMax
                         If ForceSymbolLength < 8 Then
                             ForceSymbolLength = 8
                         End If
@@ -666,9 +667,9 @@ Partial Public Class frmMain
 
             ' Both frame-buffer objects are disposed after use. The next paint calls
             ' CreateFrameBuffer again before drawing the bitmap.
-            AppState.DrawSurface.Dispose()
-            AppState.DrawBitmap.Dispose()
         End If
+        AppState.DrawSurface.Dispose()
+        AppState.DrawBitmap.Dispose()
     End Sub
 
 End Class

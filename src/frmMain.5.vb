@@ -23,7 +23,7 @@ Partial Public Class frmMain
 
         ' With no nodes, these commands and their menu items are disabled together. The button and
         ' menu item states must stay paired.
-        If ModelAndAnalysis.Model.NumNODES() = 0 Then
+        If ModelAndAnalysis.Model.GetNodeCount() = 0 Then
             ToolButton13().Enabled = False
             ToolButton13().ToolTipText = StringTable.GetString(-1870190602)
             MenuItem13().Enabled = False
@@ -100,10 +100,10 @@ Partial Public Class frmMain
 
 #Region "Mouse Selection"
 
-    Private Sub HandleGiveFeedback(ByVal sender As Object, ByVal e As System.Windows.Forms.GiveFeedbackEventArgs)
+    Private Sub HandleGiveFeedback(ByVal sender As Object, ByVal e As System.Windows.Forms.GiveFeedbackEventArgs) Handles GetPictureBox1.GiveFeedback
     End Sub
 
-    Private Sub HandleCanvasEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleCanvasEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetPictureBox1.MouseEnter
         ' _canvasHovered is set on form activation. Before that, entering the canvas does not take
         ' focus.
         If _canvasHovered Then
@@ -112,11 +112,11 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub HandleCanvasLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleCanvasLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetPictureBox1.MouseLeave
         _canvasFocused = False
     End Sub
 
-    Private Sub HandleCanvasMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub HandleCanvasMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GetPictureBox1.MouseWheel
         Dim ScreenX As Integer = e.X
         Dim ScreenY As Integer = e.Y
         Dim DrawingWindowCursor As Cursor
@@ -131,24 +131,24 @@ Partial Public Class frmMain
         If _canvasFocused Then
             ' The world point under the cursor is captured before the zoom changes so that the
             ' origin can be shifted afterwards to keep that point under the cursor.
-            Dim TempX As Double = CanvasDrawing.ToWorldUnits(ScreenX, AppState.View.ImageAttributes)
-            Dim TempY As Double = CanvasDrawing.ToWorldY(ScreenY, AppState.View.ImageAttributes, GetPictureBox1().Height)
+            Dim TempX As Double = CanvasDrawing.ToWorldUnits(ScreenX, AppState.View.Transform)
+            Dim TempY As Double = CanvasDrawing.ToWorldY(ScreenY, AppState.View.Transform, GetPictureBox1().Height)
 
             ' The zoom is scaled by the wheel delta. A delta of 120 gives a factor of 1 + 120 *
             ' 0.0015 = 1.18, and -120 gives 0.82. A delta of 0 leaves the zoom unchanged.
-            AppState.View.ImageAttributes.Zoom = AppState.View.ImageAttributes.Zoom * (1 + e.Delta * 0.0015F)
+            AppState.View.Transform.Scale = AppState.View.Transform.Scale * (1 + e.Delta * 0.0015F)
 
             ' The clamp runs before the new device positions are computed, so the anchor
             ' correction uses the zoom that is actually applied.
             Call ModelRenderer.ClampViewState(AppState.View)
 
-            Dim NewTempX As Double = CanvasDrawing.ToDeviceUnits(TempX, AppState.View.ImageAttributes)
-            Dim NewTempY As Double = CanvasDrawing.ToDeviceY(TempY, AppState.View.ImageAttributes, GetPictureBox1().Height)
+            Dim NewTempX As Double = CanvasDrawing.ToDeviceUnits(TempX, AppState.View.Transform)
+            Dim NewTempY As Double = CanvasDrawing.ToDeviceY(TempY, AppState.View.Transform, GetPictureBox1().Height)
 
             ' The origin moves by the distance the anchored point drifted on screen, rounded by
             ' CInt to whole pixels.
-            AppState.View.ImageAttributes.OriginX = CInt(AppState.View.ImageAttributes.OriginX + (NewTempX - ScreenX))
-            AppState.View.ImageAttributes.OriginY = CInt(AppState.View.ImageAttributes.OriginY + (NewTempY - ScreenY))
+            AppState.View.Transform.OriginX = CInt(AppState.View.Transform.OriginX + (NewTempX - ScreenX))
+            AppState.View.Transform.OriginY = CInt(AppState.View.Transform.OriginY + (NewTempY - ScreenY))
 
             Call ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         End If
@@ -163,7 +163,7 @@ Partial Public Class frmMain
         _canvasHovered = True
     End Sub
 
-    Private Sub HandleConstraintClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleConstraintClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
         ' This does nothing unless a node is under the cursor. Constraint is indexed with
         ' _selectedElementIndex - 1, so the node number is 1-based and must be at least 1.
         If Not _isDragging Then
@@ -199,12 +199,12 @@ Partial Public Class frmMain
         Call StatusNotifier.UpdateDrawing()
     End Sub
 
-    Private Sub HandleCanvasMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub HandleCanvasMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GetPictureBox1.MouseDown
 
         Dim ScreenX As Integer = e.X
         Dim ScreenY As Integer = e.Y
-        Dim UserX As Double = CanvasDrawing.ToWorldUnits(ScreenX, AppState.View.ImageAttributes)
-        Dim UserY As Double = CanvasDrawing.ToWorldY(ScreenY, AppState.View.ImageAttributes, GetPictureBox1().Height)
+        Dim UserX As Double = CanvasDrawing.ToWorldUnits(ScreenX, AppState.View.Transform)
+        Dim UserY As Double = CanvasDrawing.ToWorldY(ScreenY, AppState.View.Transform, GetPictureBox1().Height)
 
         _dragStartX = ScreenX
         _dragStartY = ScreenY
@@ -237,8 +237,8 @@ Partial Public Class frmMain
             SaveAsMenuItem().Visible = True
             ExitMenuItem().Visible = True
             EditMenuItem().Visible = True
-            GetNodeSpringMenuItem().Visible = True
-            If ModelAndAnalysis.Model.NodeHasSpring(_selectedElementIndex) Then
+            UndoMenuItem().Visible = True
+            If ModelAndAnalysis.Model.IsNodeSprung(_selectedElementIndex) Then
                 RedoMenuItem().Visible = True
             Else
                 RedoMenuItem().Visible = False
@@ -248,18 +248,18 @@ Partial Public Class frmMain
             SaveAsMenuItem().Text = StringTable.GetString(-1870191994) & _selectedElementIndex & "..."
             ExitMenuItem().Text = "Change position of node#" & _selectedElementIndex
             EditMenuItem().Text = "Modify spring attached to node# " & _selectedElementIndex
-            If ModelAndAnalysis.Model.NodeHasSpring(_selectedElementIndex) Then
-                GetNodeSpringMenuItem().Text = "Modify spring attached to node# " & _selectedElementIndex & "..."
+            If ModelAndAnalysis.Model.IsNodeSprung(_selectedElementIndex) Then
+                UndoMenuItem().Text = "Modify spring attached to node# " & _selectedElementIndex & "..."
                 RedoMenuItem().Text = "Delete spring attached to node# " & _selectedElementIndex
             Else
-                GetNodeSpringMenuItem().Text = "Attach a spring to node# " & _selectedElementIndex
+                UndoMenuItem().Text = "Attach a spring to node# " & _selectedElementIndex
             End If
         Else
             SaveMenuItem().Visible = False
             SaveAsMenuItem().Visible = False
             ExitMenuItem().Visible = False
             EditMenuItem().Visible = False
-            GetNodeSpringMenuItem().Visible = False
+            UndoMenuItem().Visible = False
             RedoMenuItem().Visible = False
         End If
 
@@ -273,7 +273,7 @@ Partial Public Class frmMain
             AboutMenuItem().Visible = True
             ' The pin-connection item is shown only for an element that already has a pin
             ' connection.
-            If ModelAndAnalysis.Model.ElementHasPinConnection(_nearestElementIndex) Then
+            If ElementHasPinConnection(_nearestElementIndex) Then
                 UpdateMenuItem().Visible = True
             Else
                 UpdateMenuItem().Visible = False
@@ -284,7 +284,7 @@ Partial Public Class frmMain
             FitMenuItem().Text = StringTable.GetString(-1870192125) & _nearestElementIndex
             GridMenuItem().Text = StringTable.GetString(-1870192099) & _nearestElementIndex
             HelpMenuItem().Text = StringTable.GetString(-1870192066) & _nearestElementIndex
-            If ModelAndAnalysis.Model.ElementHasPinConnection(_nearestElementIndex) Then
+            If ElementHasPinConnection(_nearestElementIndex) Then
                 AboutMenuItem().Text = StringTable.GetString(-1870192066) & _nearestElementIndex & "..."
                 UpdateMenuItem().Text = StringTable.GetString(-1870191658) & _nearestElementIndex
             Else
@@ -302,9 +302,9 @@ Partial Public Class frmMain
 
         ' The separator is needed only when both the node group and the element group are visible.
         If _isDragging AndAlso _elementSelected AndAlso AppState.DisplaySettings = AppState.DisplayOptions.Draw AndAlso AppState.ExportSettings = AppState.ExportOptions.Geometry Then
-            GetNodeElementSeparator().Visible = True
+            MenuSeparator().Visible = True
         Else
-            GetNodeElementSeparator().Visible = False
+            MenuSeparator().Visible = False
         End If
 
         ' With neither a node nor an element under the cursor, the first context menu has nothing
@@ -324,8 +324,8 @@ Partial Public Class frmMain
         ' Middle-button presses, and left presses in pan mode, only record the pan start and
         ' return. They never reach node creation.
         If ((e.Button = Windows.Forms.MouseButtons.Middle) OrElse (e.Button = Windows.Forms.MouseButtons.Left AndAlso AppState.DisplaySettings = AppState.DisplayOptions.Pan)) Then
-            _panStartX = AppState.View.ImageAttributes.OriginX + ScreenX
-            _panStartY = AppState.View.ImageAttributes.OriginY + ScreenY
+            _panStartX = AppState.View.Transform.OriginX + ScreenX
+            _panStartY = AppState.View.Transform.OriginY + ScreenY
             Exit Sub
         End If
 
@@ -350,8 +350,8 @@ Partial Public Class frmMain
             If _isDragging Then
                 ' Fix truncates toward zero before CInt, so 12.7 gives 12. CInt alone would round
                 ' it to 13.
-                _dragStartX2 = CInt(Fix(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).X, AppState.View.ImageAttributes)))
-                _dragStartY2 = CInt(Fix(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).Y, AppState.View.ImageAttributes, GetPictureBox1().Height)))
+                _dragStartX2 = CInt(Fix(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).X, AppState.View.Transform)))
+                _dragStartY2 = CInt(Fix(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).Y, AppState.View.Transform, GetPictureBox1().Height)))
 
                 _dragStartModelX = ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).X
                 _dragStartModelY = ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).Y
@@ -370,7 +370,7 @@ Partial Public Class frmMain
                     ModelAndAnalysis.Model.AddNode(SnapUserX, SnapUserY)
                     ' The new node is the last one, so its 1-based number equals the node count
                     ' after AddNode.
-                    _pressedNodeIndex = CInt(ModelAndAnalysis.Model.NumNODES())
+                    _pressedNodeIndex = CInt(ModelAndAnalysis.Model.GetNodeCount())
                     ' This records whether the press added a node, as opposed to picking an
                     ' existing one.
                     _createdNewNode = True
@@ -381,7 +381,7 @@ Partial Public Class frmMain
                     _dragStartModelY = UserY
                     'Node
                     ModelAndAnalysis.Model.AddNode(UserX, UserY)
-                    _pressedNodeIndex = CInt(ModelAndAnalysis.Model.NumNODES())
+                    _pressedNodeIndex = CInt(ModelAndAnalysis.Model.GetNodeCount())
                     _createdNewNode = True
                 End If
                 Call StatusNotifier.UpdateDrawing()

@@ -9,7 +9,7 @@ Partial Public Class frmMain
     ''' Runs before analysis. Zero-length elements are checked first, then unconnected nodes, and
     ''' analysis starts only if neither prompt is cancelled.
     ''' </summary>
-    Private Sub ValidateAndHighlightNodes(sender As Object, e As EventArgs)
+    Private Sub ValidateAndHighlightNodes(sender As Object, e As EventArgs) Handles MenuItem15.Click, ToolButton20.Click
         ' Disposes the project settings form, if one exists, before the model is checked and
         ' changed.
         If MyInstances.GetForms().ProjectSettingsFormInstance IsNot Nothing Then
@@ -78,9 +78,9 @@ Partial Public Class frmMain
                 Dim HighlightBrush As New SolidBrush(Color.FromArgb(60, ProjectSettingsModule.Settings.ColorsGUI_ActiveNode))
                 Dim HighlightPen As New Pen(ProjectSettingsModule.Settings.ColorsGUI_ActiveNode, 3)
                 ' Model.Node is indexed from zero here, so node number 5 is read from Node(4).
-                Dim NodeX As Integer = CInt(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(CInt(NotConnectedNodes(CInt(j - 1)) - 1)).X, AppState.View.PictureScale))
+                Dim NodeX As Integer = CInt(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(CInt(NotConnectedNodes(CInt(j - 1)) - 1)).X, AppState.View.Transform))
                 ' The Y conversion also takes the picture box height; the X conversion does not.
-                Dim NodeY As Integer = CInt(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(CInt(NotConnectedNodes(CInt(j - 1)) - 1)).Y, AppState.View.PictureScale, GetPictureBox1().Height))
+                Dim NodeY As Integer = CInt(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(CInt(NotConnectedNodes(CInt(j - 1)) - 1)).Y, AppState.View.Transform, GetPictureBox1().Height))
                 ' A 32-pixel circle is centred on the node by offsetting 16 pixels, half its size.
                 ' It is drawn straight onto the control, so it lasts only until the box next
                 ' repaints.
@@ -122,6 +122,8 @@ Partial Public Class frmMain
 
         ' Execute Analysis
         ModelAndAnalysis.Model.RunAnalysis()
+        ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
+        Call SetToolStripItems()
     End Sub
 
 #Region "DEBUG STUFF"
@@ -181,35 +183,35 @@ Partial Public Class frmMain
         newPen.Dispose()
     End Sub
 
-    Private Sub ShowEditorDialog(sender As Object, e As EventArgs)
+    Private Sub ShowEditorDialog(sender As Object, e As EventArgs) Handles MenuItem10.Click, ToolButton10.Click
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
         MyInstances.GetForms().GetEditorForm().ShowDialog()
     End Sub
 
-    Private Sub ShowOptionsDialog(sender As Object, e As EventArgs)
+    Private Sub ShowOptionsDialog(sender As Object, e As EventArgs) Handles OpenMenuItem.Click
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
         MyInstances.GetForms().GetOptionsForm().ShowDialog()
     End Sub
 
-    Private Sub ShowSettingsDialog(sender As Object, e As EventArgs)
+    Private Sub ShowSettingsDialog(sender As Object, e As EventArgs) Handles MenuItem26.Click
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
         MyInstances.GetForms().GetSettingsForm().ShowDialog()
     End Sub
 #End Region
 
-    Private Sub ShowMaterialSectionDialog(sender As Object, e As EventArgs)
+    Private Sub ShowMaterialSectionDialog(sender As Object, e As EventArgs) Handles MenuItem12.Click, ToolButton12.Click
         ' Checked in this order: both lists empty, no materials, no sections. The dialog opens
         ' only when both counts are at least 1.
         If ModelAndAnalysis.Model.NumMATERIALS = 0 AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 Then
-            StatusNotifier.ShowNotification(GetMessageLabel(), StringTable.GetString(-1870191085), StatusNotifier.NotificationKind.Warning, 4)
+            StatusNotifier.ShowNotification(GetLabel1(), StringTable.GetString(-1870191085), StatusNotifier.NotificationKind.Warning, 4)
             Exit Sub
         End If
         If ModelAndAnalysis.Model.NumMATERIALS = 0 AndAlso ModelAndAnalysis.Model.NumSECTIONS >= 1 Then
-            StatusNotifier.ShowNotification(GetMessageLabel(), StringTable.GetString(-1870143601), StatusNotifier.NotificationKind.Warning, 4)
+            StatusNotifier.ShowNotification(GetLabel1(), StringTable.GetString(-1870143601), StatusNotifier.NotificationKind.Warning, 4)
             Exit Sub
         End If
         If ModelAndAnalysis.Model.NumSECTIONS = 0 AndAlso ModelAndAnalysis.Model.NumMATERIALS >= 1 Then
-            StatusNotifier.ShowNotification(GetMessageLabel(), StringTable.GetString(-1870143662), StatusNotifier.NotificationKind.Warning, 4)
+            StatusNotifier.ShowNotification(GetLabel1(), StringTable.GetString(-1870143662), StatusNotifier.NotificationKind.Warning, 4)
             Exit Sub
         End If
 
@@ -223,7 +225,7 @@ Partial Public Class frmMain
         Call SetMainFormText()
     End Sub
 
-    Private Sub SaveCurrentFileClick(sender As Object, e As EventArgs)
+    Private Sub SaveCurrentFileClick(sender As Object, e As EventArgs) Handles MenuItem04.Click, ToolButton03.Click
         Call SaveCurrentFile()
     End Sub
 
@@ -277,7 +279,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub StartNewFileClick(sender As Object, e As EventArgs)
+    Private Sub StartNewFileClick(sender As Object, e As EventArgs) Handles MenuItem02.Click, ToolButton01.Click
         Call StartNewFile()
     End Sub
 
@@ -287,10 +289,10 @@ Partial Public Class frmMain
                    AppState.Title
     End Sub
 
-    Private Sub ShowSectionsDialog(sender As Object, e As EventArgs)
+    Private Sub ShowSectionsDialog(sender As Object, e As EventArgs) Handles MenuItem13.Click, ToolButton13.Click
         ' This dialog is gated on the node count, not on the number of sections.
         If ModelAndAnalysis.Model.GetNodeCount() = 0 Then
-            StatusNotifier.ShowNotification(GetMessageLabel(), _
+            StatusNotifier.ShowNotification(GetLabel1(), _
                             "There are no Nodes in the model. " & vbCrLf & _
                             "You must create one or more Nodes to display Node information. ", _
                             StatusNotifier.NotificationKind.Warning, 4)
@@ -301,9 +303,9 @@ Partial Public Class frmMain
         MyInstances.GetForms().GetSectionsForm().ShowDialog()
     End Sub
 
-    Private Sub ShowElementsDialog(sender As Object, e As EventArgs)
+    Private Sub ShowElementsDialog(sender As Object, e As EventArgs) Handles MenuItem14.Click, ToolButton14.Click
         If ModelAndAnalysis.Model.NumELEMENTS = 0 Then
-            StatusNotifier.ShowNotification(GetMessageLabel(), _
+            StatusNotifier.ShowNotification(GetLabel1(), _
                             "There are no Nodes in the model. " & vbCrLf & _
                             "You must create one or more Nodes and corresponding Elements before you can edit Element information. ", _
                             StatusNotifier.NotificationKind.Warning, 4)
@@ -351,7 +353,7 @@ Partial Public Class frmMain
     ''' Only the label colour and the check box change here; this method never writes the setting
     ''' itself.
     ''' </summary>
-    Private Sub ToggleAxesMenu(sender As Object, e As EventArgs)
+    Private Sub ToggleAxesMenu(sender As Object, e As EventArgs) Handles GetStatusLabel1.Click
         If ProjectSettingsModule.Settings.DrawGeneral_ShowAxes Then
             GetStatusLabel1().ForeColor = SystemColors.InactiveCaption
             GetCheckBox1().Checked = False
@@ -361,7 +363,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ToggleGridMenu(sender As Object, e As EventArgs)
+    Private Sub ToggleGridMenu(sender As Object, e As EventArgs) Handles GetStatusLabel2.Click
         If ProjectSettingsModule.Settings.DrawGeneral_ShowGrid Then
             GetStatusLabel2().ForeColor = SystemColors.InactiveCaption
             GetCheckBox2().Checked = False
@@ -371,7 +373,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ToggleSnapModeMenu(sender As Object, e As EventArgs)
+    Private Sub ToggleSnapModeMenu(sender As Object, e As EventArgs) Handles GetStatusLabel3.Click
         If ProjectSettingsModule.Settings.DrawGeneral_SnapModeOption Then
             GetStatusLabel3().ForeColor = SystemColors.InactiveCaption
             GetCheckBox3().Checked = False
@@ -381,7 +383,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ToggleSnapToNodeMenu(sender As Object, e As EventArgs)
+    Private Sub ToggleSnapToNodeMenu(sender As Object, e As EventArgs) Handles GetStatusLabel4.Click
         If ProjectSettingsModule.Settings.DrawGeneral_SnapToNodeOption Then
             GetStatusLabel4().ForeColor = SystemColors.InactiveCaption
             GetCheckBox4().Checked = False
@@ -391,11 +393,11 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub GoToPreviousStateClick(sender As Object, e As EventArgs)
+    Private Sub GoToPreviousStateClick(sender As Object, e As EventArgs) Handles GetToolButton1.Click
         Call GoToPreviousState()
     End Sub
 
-    Private Sub GoToNextStateClick(sender As Object, e As EventArgs)
+    Private Sub GoToNextStateClick(sender As Object, e As EventArgs) Handles GetToolButton2.Click
         Call GoToNextState()
     End Sub
 
@@ -432,7 +434,7 @@ Partial Public Class frmMain
         Call SetToolStripItems()
     End Sub
 
-    Private Sub CopyImageClick(sender As Object, e As EventArgs)
+    Private Sub CopyImageClick(sender As Object, e As EventArgs) Handles GetMenuItem1.Click, ToolButton05.Click
         Call CopyImageToClipboard()
     End Sub
 
@@ -447,10 +449,10 @@ Partial Public Class frmMain
             ' example while another process holds it. The catch below reports that as a warning.
             Clipboard.SetImage(AppState.DrawBitmap)
 
-            StatusNotifier.ShowNotification(GetMessageLabel(), "Current MainView Drawing Copied to the Clipboard", StatusNotifier.NotificationKind.Info, 4)
+            StatusNotifier.ShowNotification(GetLabel1(), "Current MainView Drawing Copied to the Clipboard", StatusNotifier.NotificationKind.Info, 4)
 
         Catch ExternExcep As Runtime.InteropServices.ExternalException
-            StatusNotifier.ShowNotification(GetMessageLabel(), StringTable.GetString(-1870180667) & ExternExcep.Message, StatusNotifier.NotificationKind.Warning, 4)
+            StatusNotifier.ShowNotification(GetLabel1(), StringTable.GetString(-1870180667) & ExternExcep.Message, StatusNotifier.NotificationKind.Warning, 4)
         End Try
 
         ' Disposed outside the Try, so this runs whether or not the clipboard call failed.
@@ -461,7 +463,7 @@ Partial Public Class frmMain
 #Region "PicturePrinting"
 
     Private Sub PrintPage(ByVal sender As Object, _
-        ByVal e As Printing.PrintPageEventArgs)
+        ByVal e As Printing.PrintPageEventArgs) Handles PrintDocument01.PrintPage
         'Draw to an OFFSCREEN HIDDEN bitmap
         ModelRenderer.CreateFrameBuffer(GetPictureBox1(), AppState.View, AppState.ExportSettings)
 
@@ -473,22 +475,22 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Zoom"
-    Private Sub SetViewAll(sender As Object, e As EventArgs)
+    Private Sub SetViewAll(sender As Object, e As EventArgs) Handles MenuItem17.Click, ToolButton15.Click, GetMenuItem9.Click
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Sub SetViewMode3(sender As Object, e As EventArgs)
+    Private Sub SetViewMode3(sender As Object, e As EventArgs) Handles MenuItem20.Click, ToolButton18.Click
         AppState.ExportSettings = AppState.ExportOptions.BendingMoment
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Sub SetViewMode2(sender As Object, e As EventArgs)
+    Private Sub SetViewMode2(sender As Object, e As EventArgs) Handles MenuItem19.Click, ToolButton17.Click
         AppState.ExportSettings = AppState.ExportOptions.ShearForce
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Sub SetViewMode1(sender As Object, e As EventArgs)
+    Private Sub SetViewMode1(sender As Object, e As EventArgs) Handles MenuItem18.Click, ToolButton16.Click
         AppState.ExportSettings = AppState.ExportOptions.AxialForce
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
@@ -497,7 +499,7 @@ Partial Public Class frmMain
     ''' Zooms the diagram of the current view, not the model geometry. The button name sets the
     ''' direction; any other name leaves the step at 0.
     ''' </summary>
-    Private Sub AdjustViewByButton(sender As Object, e As EventArgs)
+    Private Sub AdjustViewByButton(sender As Object, e As EventArgs) Handles Button01.Click, Button02.Click
         Dim StartValue As Double
         Dim MaxMoment As Double
         Dim MaxAxial As Double
@@ -530,42 +532,42 @@ Partial Public Class frmMain
             Case AppState.ExportOptions.WholeModel, AppState.ExportOptions.Ruler
                 ' The load symbol scale changes by 30 / OriginalSize per click, never below 0.
                 ' With OriginalSize 10 the step is 3.
-                AppState.View.DiagramScales.LoadScale = Max(0, AppState.View.DiagramScales.LoadScale + StartValue * 30 / AppState.View.PictureScale.OriginalSize)
+                AppState.View.Results.SymbolSize = Max(0, AppState.View.Results.SymbolSize + StartValue * 30 / AppState.View.Transform.Scale)
             Case AppState.ExportOptions.AxialForce
                 ' A zero peak is skipped to avoid dividing by zero, and the scale is left as it
                 ' is.
-                If StartValue = 1 AndAlso MaxAxial <> 0 Then
+                If StartValue = -1 AndAlso MaxAxial <> 0 Then
                     ' The drawn peak is Max * OriginalSize * Scale, so a step of 15 / OriginalSize
                     ' / Max changes it by 15. With OriginalSize 2 and Max 50 the step is 0.15.
-                    AppState.View.DiagramScales.AxialScale = Max(0, AppState.View.DiagramScales.AxialScale + StartValue * 15 / AppState.View.PictureScale.OriginalSize / MaxAxial)
-                ElseIf StartValue = -1 AndAlso MaxAxial <> 0 Then
-                    ' While the drawn peak is smaller than the diagonal, zoom out steps down.
+                    AppState.View.Results.AxialScale = Max(0, AppState.View.Results.AxialScale + StartValue * 15 / AppState.View.Transform.Scale / MaxAxial)
+                ElseIf StartValue = 1 AndAlso MaxAxial <> 0 Then
+                    ' While the drawn peak is smaller than the diagonal, zoom in steps up.
                     ' Otherwise the scale is set so the peak equals the diagonal: 1000 / 2 / 50 =
                     ' 10.
-                    If MaxAxial * AppState.View.PictureScale.OriginalSize * AppState.View.DiagramScales.AxialScale < PictureDiagonal Then
-                        AppState.View.DiagramScales.AxialScale = Max(0, AppState.View.DiagramScales.AxialScale + StartValue * 15 / AppState.View.PictureScale.OriginalSize / MaxAxial)
+                    If MaxAxial * AppState.View.Transform.Scale * AppState.View.Results.AxialScale < PictureDiagonal Then
+                        AppState.View.Results.AxialScale = Max(0, AppState.View.Results.AxialScale + StartValue * 15 / AppState.View.Transform.Scale / MaxAxial)
                     Else
-                        AppState.View.DiagramScales.AxialScale = PictureDiagonal / AppState.View.PictureScale.OriginalSize / MaxAxial
+                        AppState.View.Results.AxialScale = PictureDiagonal / AppState.View.Transform.Scale / MaxAxial
                     End If
                 End If
             Case AppState.ExportOptions.ShearForce
-                If StartValue = 1 AndAlso MaxShear <> 0 Then
-                    AppState.View.DiagramScales.ShearScale = Max(0, AppState.View.DiagramScales.ShearScale + StartValue * 15 / AppState.View.PictureScale.OriginalSize / MaxShear)
-                ElseIf StartValue = -1 AndAlso MaxShear <> 0 Then
-                    If MaxShear * AppState.View.PictureScale.OriginalSize * AppState.View.DiagramScales.ShearScale < PictureDiagonal Then
-                        AppState.View.DiagramScales.ShearScale = Max(0, AppState.View.DiagramScales.ShearScale + StartValue * 15 / AppState.View.PictureScale.OriginalSize / MaxShear)
+                If StartValue = -1 AndAlso MaxShear <> 0 Then
+                    AppState.View.Results.ShearScale = Max(0, AppState.View.Results.ShearScale + StartValue * 15 / AppState.View.Transform.Scale / MaxShear)
+                ElseIf StartValue = 1 AndAlso MaxShear <> 0 Then
+                    If MaxShear * AppState.View.Transform.Scale * AppState.View.Results.ShearScale < PictureDiagonal Then
+                        AppState.View.Results.ShearScale = Max(0, AppState.View.Results.ShearScale + StartValue * 15 / AppState.View.Transform.Scale / MaxShear)
                     Else
-                        AppState.View.DiagramScales.ShearScale = PictureDiagonal / AppState.View.PictureScale.OriginalSize / MaxShear
+                        AppState.View.Results.ShearScale = PictureDiagonal / AppState.View.Transform.Scale / MaxShear
                     End If
                 End If
             Case AppState.ExportOptions.BendingMoment
-                If StartValue = 1 AndAlso MaxMoment <> 0 Then
-                    AppState.View.DiagramScales.MomentScale = Max(0, AppState.View.DiagramScales.MomentScale + StartValue * 15 / AppState.View.PictureScale.OriginalSize / MaxMoment)
-                ElseIf StartValue = -1 AndAlso MaxMoment <> 0 Then
-                    If MaxMoment * AppState.View.PictureScale.OriginalSize * AppState.View.DiagramScales.MomentScale < PictureDiagonal Then
-                        AppState.View.DiagramScales.MomentScale = Max(0, AppState.View.DiagramScales.MomentScale + StartValue * 15 / AppState.View.PictureScale.OriginalSize / MaxMoment)
+                If StartValue = -1 AndAlso MaxMoment <> 0 Then
+                    AppState.View.Results.MomentScale = Max(0, AppState.View.Results.MomentScale + StartValue * 15 / AppState.View.Transform.Scale / MaxMoment)
+                ElseIf StartValue = 1 AndAlso MaxMoment <> 0 Then
+                    If MaxMoment * AppState.View.Transform.Scale * AppState.View.Results.MomentScale < PictureDiagonal Then
+                        AppState.View.Results.MomentScale = Max(0, AppState.View.Results.MomentScale + StartValue * 15 / AppState.View.Transform.Scale / MaxMoment)
                     Else
-                        AppState.View.DiagramScales.MomentScale = PictureDiagonal / AppState.View.PictureScale.OriginalSize / MaxMoment
+                        AppState.View.Results.MomentScale = PictureDiagonal / AppState.View.Transform.Scale / MaxMoment
                     End If
                 End If
             Case AppState.ExportOptions.DeformedStructure
@@ -573,38 +575,38 @@ Partial Public Class frmMain
                 ' maximum.
                 MaxDeflection = ModelAndAnalysis.Model.GetMaxDeflection()
                 If MaxDeflection <> 0 Then
-                    AppState.View.DiagramScales.DeflectionScale = Max(0, AppState.View.DiagramScales.DeflectionScale + StartValue * 15 / AppState.View.PictureScale.OriginalSize / MaxDeflection)
+                    AppState.View.Results.DeformationScale = Max(0, AppState.View.Results.DeformationScale + StartValue * 15 / AppState.View.Transform.Scale / MaxDeflection)
                 End If
         End Select
 
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Sub RedrawModel(sender As Object, e As EventArgs)
+    Private Sub RedrawModel(sender As Object, e As EventArgs) Handles MenuItem23.Click, ToolButton07.Click, GetMenuItem4.Click
         ModelRenderer.AnimateTransition(GetPictureBox1(), AppState.View, True, True, AppState.ExportSettings)
     End Sub
 
     ''' <summary>
     ''' Steps back through the stored view history; index 0 is the oldest entry and stays the floor.
     ''' </summary>
-    Private Sub UndoView(sender As Object, e As EventArgs)
+    Private Sub UndoView(sender As Object, e As EventArgs) Handles ToolButton08.Click, GetMenuItem5.Click
         If AppState.ElementCount = 0 Then Exit Sub
 
         AppState.ElementCount = AppState.ElementCount - 1
 
         ' Curve columns hold the scale, the X offset and the Y offset, in that order.
-        AppState.View.PictureScale.OriginalSize = AppState.Curve(AppState.ElementCount, 0)
-        AppState.View.PictureScale.XAdjustment = CInt(AppState.Curve(AppState.ElementCount, 1))
-        AppState.View.PictureScale.YAdjustment = CInt(AppState.Curve(AppState.ElementCount, 2))
+        AppState.View.Transform.Scale = AppState.Curve(AppState.ElementCount, 0)
+        AppState.View.Transform.OriginX = CInt(AppState.Curve(AppState.ElementCount, 1))
+        AppState.View.Transform.OriginY = CInt(AppState.Curve(AppState.ElementCount, 2))
 
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Sub ShowProjectSettings(sender As Object, e As EventArgs)
+    Private Sub ShowProjectSettings(sender As Object, e As EventArgs) Handles MenuItem09.Click, ToolButton09.Click
         MyInstances.GetForms().GetProjectSettingsForm().ShowDialog()
     End Sub
 
-    Private Sub RefreshCanvas(sender As Object, e As EventArgs)
+    Private Sub RefreshCanvas(sender As Object, e As EventArgs) Handles GetMenuItem6.Click
         ' Queues a repaint, which also clears highlights drawn earlier with CreateGraphics.
         GetPictureBox1().Invalidate()
     End Sub
@@ -619,16 +621,16 @@ Partial Public Class frmMain
         Return NumberFormatter.RoundToMultiple(Value, CDbl(ProjectSettingsModule.Settings.DrawGeneral_SnapSize))
     End Function
 
-    Private Sub ShowLoadCaseDialog(sender As Object, e As EventArgs)
+    Private Sub ShowLoadCaseDialog(sender As Object, e As EventArgs) Handles MenuItem11.Click, ToolButton11.Click
         ' Load cases need at least one material and one section; materials are checked first.
         If ModelAndAnalysis.Model.NumMATERIALS < 1 Then
-            StatusNotifier.ShowNotification(GetMessageLabel(), _
+            StatusNotifier.ShowNotification(GetLabel1(), _
                             "There are no Materials specified in the current model. " & vbCrLf & _
                             "You must create one or more Materials before you can specify Section properties.", _
                             StatusNotifier.NotificationKind.Warning, 4)
             Exit Sub
         ElseIf ModelAndAnalysis.Model.NumSECTIONS < 1 Then
-            StatusNotifier.ShowNotification(GetMessageLabel(), _
+            StatusNotifier.ShowNotification(GetLabel1(), _
                             "1There are no Sections specified in the current model. " & vbCrLf & _
                             "You must create one or more Sections before you can specify Section properties.", _
                             StatusNotifier.NotificationKind.Warning, 4)
@@ -642,11 +644,9 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Image"
-    Private Sub SaveImageAs(sender As Object, e As EventArgs)
+    Private Sub SaveImageAs(sender As Object, e As EventArgs) Handles MenuItem06.Click, ToolButton04.Click
         Dim ImageFilePath As String
         Dim NewSaveFileDialog As New SaveFileDialog
-
-        ModelRenderer.CreateFrameBuffer(GetPictureBox1(), AppState.View, AppState.ExportSettings)
 
         Try
             With NewSaveFileDialog
@@ -687,6 +687,8 @@ Partial Public Class frmMain
                 End If
 
                 'Save a copy of the current Drawing in the File System
+                ' Drawn after the dialog closes: a repaint while it was open frees the canvas frame.
+                ModelRenderer.CreateFrameBuffer(GetPictureBox1(), AppState.View, AppState.ExportSettings)
                 TempFileExtension = Path.GetExtension(ImageFilePath)
                 Select Case TempFileExtension
                     ' The extension is matched as returned by Path.GetExtension, including the
@@ -720,7 +722,7 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Toolbox"
-    Private Sub ToggleCursorMode(sender As Object, e As EventArgs)
+    Private Sub ToggleCursorMode(sender As Object, e As EventArgs) Handles GetMenuItem8.Click, GetToolButton3.Click
         ' Any mode other than ModelMode switches into ModelMode; only ModelMode switches back to
         ' IdleMode.
         If AppState.DisplaySettings <> AppState.DisplayOptions.ModelMode Then
@@ -728,7 +730,7 @@ Partial Public Class frmMain
 
             ' Loads the cursor from a resource embedded in the assembly of this form's type.
             GetPictureBox1().Cursor = New Cursor(Me.GetType(), "QuickInputShape.cur")
-            StatusNotifier.ShowNotification(GetMessageLabel(), StringTable.GetString(-1870144878), StatusNotifier.NotificationKind.Info, 4)
+            StatusNotifier.ShowNotification(GetLabel1(), StringTable.GetString(-1870144878), StatusNotifier.NotificationKind.Info, 4)
         Else
             AppState.DisplaySettings = AppState.DisplayOptions.IdleMode
             GetPictureBox1().Cursor = Cursors.Cross
@@ -737,7 +739,7 @@ Partial Public Class frmMain
     End Sub
 #End Region
 
-    Private Sub EditSelectedElement(sender As Object, e As EventArgs)
+    Private Sub EditSelectedElement(sender As Object, e As EventArgs) Handles ExitMenuItem.Click, EditMenuItem.Click, UndoMenuItem.Click
         ' Set before ShowDialog, so the value is in place while the modal dialog runs.
         AppState.StartTicks = _selectedElementIndex
         MyInstances.GetForms().GetEditorForm().ShowDialog()
@@ -750,7 +752,7 @@ Partial Public Class frmMain
         StatusNotifier.HideNotification()
     End Sub
 
-    Private Sub EditSelectedSection(sender As Object, e As EventArgs)
+    Private Sub EditSelectedSection(sender As Object, e As EventArgs) Handles SaveAsMenuItem.Click
         AppState.StartTicks = _selectedElementIndex
         MyInstances.GetForms().GetSectionsForm().ShowDialog()
     End Sub
@@ -762,34 +764,34 @@ Partial Public Class frmMain
         StatusNotifier.HideNotification()
     End Sub
 
-    Private Sub EditSelectedMaterial(sender As Object, e As EventArgs)
+    Private Sub EditSelectedMaterial(sender As Object, e As EventArgs) Handles ZoomMenuItem.Click, AboutMenuItem.Click
         AppState.EndTicks = _nearestElementIndex
         MyInstances.GetForms().GetMaterialSectionForm().ShowDialog()
     End Sub
 
-    Private Sub RemoveSelectedMaterial(sender As Object, e As EventArgs)
+    Private Sub RemoveSelectedMaterial(sender As Object, e As EventArgs) Handles ViewMenuItem.Click
         ModelAndAnalysis.Model.ReverseElement(_nearestElementIndex)
 
-        ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
+        StatusNotifier.UpdateDrawing()
         StatusNotifier.HideNotification()
     End Sub
 
-    Private Sub DeleteSelectedItem(sender As Object, e As EventArgs)
+    Private Sub DeleteSelectedItem(sender As Object, e As EventArgs) Handles FitMenuItem.Click
         ModelAndAnalysis.Model.RemoveElement(_nearestElementIndex)
 
-        ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
+        StatusNotifier.UpdateDrawing()
         StatusNotifier.HideNotification()
     End Sub
 
-    Private Sub EditSelectedLoad(sender As Object, e As EventArgs)
+    Private Sub EditSelectedLoad(sender As Object, e As EventArgs) Handles GridMenuItem.Click
         AppState.EndTicks = _nearestElementIndex
         MyInstances.GetForms().GetElementsForm().ShowDialog()
     End Sub
 
-    Private Sub RemoveSelectedLoad(sender As Object, e As EventArgs)
+    Private Sub RemoveSelectedLoad(sender As Object, e As EventArgs) Handles HelpMenuItem.Click
         ModelAndAnalysis.Model.ClearElementalLoad(_nearestElementIndex)
 
-        ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
+        StatusNotifier.UpdateDrawing()
         StatusNotifier.HideNotification()
     End Sub
 

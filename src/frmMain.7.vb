@@ -74,22 +74,22 @@ Partial Public Class frmMain
         ModelRenderer.AnimateTransition(GetPictureBox1, AppState.View, False, True, AppState.ExportSettings)
         ModelRenderer.RenderPicture(GetPictureBox1, AppState.View, AppState.ExportSettings)
     End Sub
-    Private Sub ClearAndResetTitle(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub ClearAndResetTitle(ByVal a As Object, ByVal b As EventArgs) Handles MenuItem05.Click
         ' The main window title is refreshed after the export call, so it reflects the state left
         ' by that call.
         BeamModelIO.ExportModelFile(String.Empty)
         ' Reset the main window title
         SetMainFormText()
     End Sub
-    Private Sub ShowAboutDialog(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub ShowAboutDialog(ByVal a As Object, ByVal b As EventArgs) Handles MenuItem24.Click
         ' Show returns at once and leaves the about window modeless.
         MyInstances.GetForms().AboutForm.Show()
     End Sub
-    Private Sub ShowHelpTopics(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub ShowHelpTopics(ByVal a As Object, ByVal b As EventArgs) Handles FileMenuItem.Click
         ' Opens the configured help file at its table of contents.
-        System.Windows.Forms.Help.ShowHelp(ParentForm, ProjectSettingsModule.Settings.App_HelpFile, System.Windows.Forms.HelpNavigator.TableOfContents, Nothing)
+        System.Windows.Forms.Help.ShowHelp(Me, ProjectSettingsModule.Settings.App_HelpFile, System.Windows.Forms.HelpNavigator.TableOfContents, Nothing)
     End Sub
-    Private Sub ShowOptionsDialog2(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub ShowOptionsDialog2(ByVal a As Object, ByVal b As EventArgs) Handles GetMenuItem3.Click
         ' Selection mode is set before the options dialog opens. ShowDialog blocks until the
         ' dialog closes, so the canvas is in selection mode throughout.
         AppState.ExportSettings = AppState.ExportOptions.dSelect
@@ -109,7 +109,7 @@ Partial Public Class frmMain
     ''' Display settings are restored to their default before the cross cursor is applied to the
     ''' canvas.
     ''' </summary>
-    Private Sub SetCrossCursorMode(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub SetCrossCursorMode(ByVal a As Object, ByVal b As EventArgs) Handles GetMenuItem7.Click
         AppState.DisplaySettings = AppState.DisplayOptions.[Default]
         GetPictureBox1.Cursor = System.Windows.Forms.Cursors.Cross
     End Sub
@@ -119,13 +119,13 @@ Partial Public Class frmMain
     Private Sub HandleNoOpAction2(ByVal a As Object, ByVal b As EventArgs)
         ' Do nothing
     End Sub
-    Private Sub SetModeFourAndRedraw(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub SetModeFourAndRedraw(ByVal a As Object, ByVal b As EventArgs) Handles MenuItem21.Click, ToolButton19.Click
         ' Change the user action to drawing mode
         AppState.ExportSettings = AppState.ExportOptions.dDrawNetwork
         ' Update the drawing
         ModelRenderer.RenderPicture(GetPictureBox1, AppState.View, AppState.ExportSettings)
     End Sub
-    Private Sub OpenOnlineResource(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub OpenOnlineResource(ByVal a As Object, ByVal b As EventArgs) Handles ContactMenuItem.Click
         ' Process.Start opens the text from the string table. No exception is caught here, so a
         ' failure reaches the caller.
         System.Diagnostics.Process.Start(StringTable.GetString(-1870179080))
@@ -140,7 +140,7 @@ Partial Public Class frmMain
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub SetModeFiveAndRedraw(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub SetModeFiveAndRedraw(ByVal a As Object, ByVal b As EventArgs) Handles GetMenuItem12.Click, ToolButton21.Click
         ' Redrawing straight after the mode change makes the canvas reflect the new mode.
         AppState.ExportSettings = AppState.ExportOptions.dModeFive
         ' Execute REDRAW
@@ -162,7 +162,7 @@ Partial Public Class frmMain
         ' re-draw
         ModelRenderer.RenderPicture(GetPictureBox1, AppState.View, AppState.ExportSettings)
     End Sub
-    Private Sub ToggleSecondPanel(ByVal a As Object, ByVal b As EventArgs)
+    Private Sub ToggleSecondPanel(ByVal a As Object, ByVal b As EventArgs) Handles MenuItem22.Click, GetButton6.Click
         ' Hides the bottom window (or shows it)
         GetSplitContainer1.Panel2Collapsed = Not GetSplitContainer1.Panel2Collapsed
         ' The refresh reads the collapsed state only after the toggle, so the icon matches the new

@@ -12,7 +12,7 @@ Partial Public Class frmMain
             GetCheckBox2().Checked = Settings.DrawGeneral_ShowGrid
             AutoSaveCheckBox().Checked = Settings.Program_AllowToCheckForUpdates
             GetTextBox1().Text = Settings.DrawGeneral_GridSize
-            SnapOnOffRadioButton_Tab1().Checked = Settings.DrawGeneral_SnapModeOption
+            GetCheckBox3().Checked = Settings.DrawGeneral_SnapModeOption
             GetTextBox2().Text = Settings.DrawGeneral_SnapSize
             GetCheckBox4().Checked = Settings.DrawGeneral_SnapToNodeOption
         End If
@@ -21,7 +21,7 @@ Partial Public Class frmMain
             GetCheckBox18().Checked = Settings.DrawModel_NodShowNodes
             GetCheckBox17().Checked = Settings.DrawModel_NodShowNum
             GetCheckBox16().Checked = Settings.DrawModel_NodShowConstraints
-            ShowCoordinatesCheckBox_Tab2().Checked = Settings.DrawModel_NodShowCoords
+            GetCheckBox15().Checked = Settings.DrawModel_NodShowCoords
             GetCheckBox14().Checked = Settings.DrawModel_NodShowSprings
             GetCheckBox13().Checked = Settings.DrawModel_NodShowSpringValues
             GetCheckBox12().Checked = Settings.DrawModel_EleShowLines
@@ -46,13 +46,13 @@ Partial Public Class frmMain
         If TabID = 3 OrElse TabID = 0 Then
             GetCheckBox22().Checked = Settings.DrawNVM_ShowNodalValues
             ShowGridCheckBox().Checked = Settings.DrawNVM_ShowMinMaxValues
-            ShowZeroValues_Tab3().Checked = Settings.DrawNVM_ShowZeroValues
+            ShowNodesCheckBox().Checked = Settings.DrawNVM_ShowZeroValues
             GetCheckBox21().Checked = Settings.DrawNVM_ShowIntermediateValues
             GetCheckBox20().Checked = Settings.DrawNVM_ShowIntermediateLines
             GetCheckBox19().Checked = Settings.DrawNVM_ShowFill
 
             GetRadioButton02().Checked = Settings.DrawNVM_ALLPositiveDirectionBottomFiber
-            AxialPositiveDirectionRadioButton2_Tab3().Checked = Not Settings.DrawNVM_ALLPositiveDirectionBottomFiber
+            GetRadioButton01().Checked = Not Settings.DrawNVM_ALLPositiveDirectionBottomFiber
             GetRadioButton08().Checked = Settings.DrawNVM_AxialPositiveInTension
             GetRadioButton07().Checked = Not Settings.DrawNVM_AxialPositiveInTension
             GetRadioButton06().Checked = Settings.DrawNVM_ShearPositiveClockwise
@@ -63,7 +63,7 @@ Partial Public Class frmMain
 
         If TabID = 4 OrElse TabID = 0 Then
             GetPicture10().BackColor = Settings.ColorsGeneral_Axes
-            ColorGridPictureBox_Tab4().BackColor = Settings.ColorsGeneral_Grid
+            GetPicture11().BackColor = Settings.ColorsGeneral_Grid
             GetPicture6().BackColor = Settings.ColorsGeneral_Background
             GetPictureBox08().BackColor = Settings.ColorsModel_Acceleration
             GetPicture4().BackColor = Settings.ColorsModel_ElementalLoads
@@ -71,13 +71,13 @@ Partial Public Class frmMain
             GetPicture3().BackColor = Settings.ColorsModel_NodalLoads
             GetPictureBox09().BackColor = Settings.ColorsModel_Nodes
             ScalePictureBox().BackColor = Settings.ColorsGUI_ActiveElement
-            ColorActiveNodePictureBox_Tab4().BackColor = Settings.ColorsGUI_ActiveNode
+            ExportPictureBox().BackColor = Settings.ColorsGUI_ActiveNode
             NotePictureBox().BackColor = Settings.ColorsGUI_CursorValues
             ResultPictureBox().BackColor = Settings.ColorsGUI_SnapRectangle
-            ColorZoomWindowPictureBox_Tab4().BackColor = Settings.ColorsGUI_ZoomWindow
+            AboutPictureBox().BackColor = Settings.ColorsGUI_ZoomWindow
             GetPictureBox05().BackColor = Settings.ColorsNVM_AxialForce
             GetPictureBox07().BackColor = Settings.ColorsNVM_BendingMoment
-            ColorShearForcesPictureBox_Tab4().BackColor = Settings.ColorsNVM_ShearForce
+            GetPictureBox06().BackColor = Settings.ColorsNVM_ShearForce
             ' NumericUpDown.Value throws ArgumentOutOfRangeException if the stored setting lies
             ' outside the control's Minimum and Maximum.
             GetNumericUpDown03().Value = Settings.ColorsNVM_FillTransparencyAxialForce
@@ -94,7 +94,7 @@ Partial Public Class frmMain
             GetNumeric21().Value = Settings.Decimals_Length
             GetNumeric24().Value = Settings.Decimals_Displacement
             GetNumeric25().Value = Settings.Decimals_Rotation
-            ForceDecimalsNumericUpDown().Value = Settings.Decimals_Force
+            GetNumeric23().Value = Settings.Decimals_Force
             GetNumeric26().Value = Settings.Decimals_Moment
         End If
 
@@ -104,13 +104,13 @@ Partial Public Class frmMain
             GetNumeric37().Value = Settings.FontSize_Nodes
             GetNumeric40().Value = Settings.FontSize_Elements
             GetNumeric46().Value = Settings.FontSize_NodalLoads
-            ElementalLoadsNumericUpDown().Value = Settings.FontSize_ElementalLoads
+            GetNumeric43().Value = Settings.FontSize_ElementalLoads
             GetNumeric41().Value = Settings.FontSize_Acceleration
             GetNumeric34().Value = Settings.FontSize_NVMNodalValues
-            NVMIntermediateValuesNumericUpDown().Value = Settings.FontSize_NVMIntermediateValues
+            GetNumeric59().Value = Settings.FontSize_NVMIntermediateValues
             LoadUpDown().Value = CDec(Settings.FontSize_NVMDFCursorPositions)
             GetNumeric61().Value = Settings.FontSize_NVMDFCursorValues
-            FSupportReactionsNumericUpDown().Value = Settings.FontSize_FSupportReactions
+            LengthUpDown().Value = Settings.FontSize_FSupportReactions
             SupportUpDown().Value = CDec(Settings.FontSize_FElementEndForces)
             WidthUpDown().Value = Settings.FontSize_FEquilibriumCalculations
         End If
@@ -125,14 +125,14 @@ Partial Public Class frmMain
         DoNotUpdateSettingsFromControls = False
     End Sub
 
-    Private Overloads Sub RestoreGeneralDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Overloads Sub RestoreGeneralDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton8.Click
         ' Tab number 1 matches the General group numbering in ApplySettingsToControls. The picture
         ' is redrawn afterwards so the defaults show at once.
         Call RestoreDefaultSettings(1)
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         Call SetStatusBarItems()
     End Sub
-    Private Overloads Sub GeneralCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Overloads Sub GeneralCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCheckBox1.CheckedChanged, GetCheckBox2.CheckedChanged, GetCheckBox3.CheckedChanged, GetCheckBox4.CheckedChanged, AutoSaveCheckBox.CheckedChanged
         If DoNotUpdateSettingsFromControls Then Exit Sub
         With CType(sender, CheckBox)
             ' Cases match the control's Name string, so renaming a control in the designer stops
@@ -140,7 +140,7 @@ Partial Public Class frmMain
             Select Case .Name
                 Case "ShowAxesCheckBox_tab1" : Settings.DrawGeneral_ShowAxes = GetCheckBox1().Checked
                 Case "ShowGridCheckBox_Tab1" : Settings.DrawGeneral_ShowGrid = GetCheckBox2().Checked
-                Case "SnapOnOffRadioButton_Tab1" : Settings.DrawGeneral_SnapModeOption = SnapOnOffRadioButton_Tab1().Checked
+                Case "SnapOnOffRadioButton_Tab1" : Settings.DrawGeneral_SnapModeOption = GetCheckBox3().Checked
                 Case "SnapToNodeCheckBox_Tab1" : Settings.DrawGeneral_SnapToNodeOption = GetCheckBox4().Checked
                 Case "DoCheckForUpdatesAtStartupCheckBox" : Settings.Program_AllowToCheckForUpdates = AutoSaveCheckBox().Checked
             End Select
@@ -154,7 +154,7 @@ Partial Public Class frmMain
     ''' comma first makes it read as 1.5. The caret is restored because assigning Text resets it.
     ''' One character replaces one, so the old position still fits the text.
     ''' </summary>
-    Private Sub NormalizeDecimalSeparator(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NormalizeDecimalSeparator(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetTextBox1.TextChanged, GetTextBox2.TextChanged
         Dim pos As Integer
         With CType(sender, TextBox)
             If .Text.Contains(",") Then
@@ -168,7 +168,7 @@ Partial Public Class frmMain
     ''' If the box is still marked with a validation error, the first key press wipes the text,
     ''' clears the mark and is swallowed. The user then starts over on an empty box.
     ''' </summary>
-    Private Sub ClearInvalidInputOnKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ClearInvalidInputOnKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GetTextBox1.KeyDown, GetTextBox2.KeyDown
         With CType(sender, TextBox)
             If GetErrorProvider1().GetError(CType(sender, Control)) <> String.Empty Then
                 .Text = String.Empty
@@ -186,7 +186,7 @@ Partial Public Class frmMain
             End If
         End With
     End Sub
-    Private Sub ValidatePositiveNumberInput(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub ValidatePositiveNumberInput(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles GetTextBox1.Validating, GetTextBox2.Validating
         With CType(sender, TextBox)
             ' Accepted range is 0.00001 to 100000 inclusive. For example, "0" and "-2" are
             ' rejected, "0.5" is accepted and "200000" is rejected. Non-numeric text fails
@@ -212,7 +212,7 @@ Partial Public Class frmMain
             End If
         End With
     End Sub
-    Private Sub ApplyGeneralTextValue(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ApplyGeneralTextValue(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetTextBox1.Validated, GetTextBox2.Validated
         With CType(sender, TextBox)
             ' Clears the error mark and colour left by an earlier failed check before storing the
             ' new value.
@@ -220,27 +220,27 @@ Partial Public Class frmMain
             .BackColor = SystemColors.Window
             Select Case .Name
                 ' The status message shows the value as stored after Val, not the raw text typed.
-                Case "GridSizeTextBox_Tab1" : Settings.DrawGeneral_GridSize = Val(GetTextBox1().Text) : Call StatusNotifier.ShowStatusBarMessage(StatusMessageLabel(), msg.ShowStatusBarMessage_Item03_GridSize & Settings.DrawGeneral_GridSize, StatusNotifier.NotificationKind.Info, 4.0F)
-                Case "SnapSizeTextBox_Tab1" : Settings.DrawGeneral_SnapSize = Val(GetTextBox2().Text) : Call StatusNotifier.ShowStatusBarMessage(StatusMessageLabel(), msg.ShowStatusBarMessage_Item04_SnapSize & Settings.DrawGeneral_SnapSize, StatusNotifier.NotificationKind.Info, 4.0F)
+                Case "GridSizeTextBox_Tab1" : Settings.DrawGeneral_GridSize = Val(GetTextBox1().Text) : Call StatusNotifier.ShowStatusBarMessage(GetLabel1(), msg.ShowStatusBarMessage_Item03_GridSize & Settings.DrawGeneral_GridSize, StatusNotifier.NotificationKind.Info, 4.0F)
+                Case "SnapSizeTextBox_Tab1" : Settings.DrawGeneral_SnapSize = Val(GetTextBox2().Text) : Call StatusNotifier.ShowStatusBarMessage(GetLabel1(), msg.ShowStatusBarMessage_Item04_SnapSize & Settings.DrawGeneral_SnapSize, StatusNotifier.NotificationKind.Info, 4.0F)
             End Select
         End With
         Call ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Overloads Sub RestoreModelDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Overloads Sub RestoreModelDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton10.Click
         ' Tab number 2 matches the Model group in ApplySettingsToControls.
         Call RestoreDefaultSettings(2)
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         Call SetStatusBarItems()
     End Sub
-    Private Overloads Sub ModelCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Overloads Sub ModelCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCheckBox18.CheckedChanged, GetCheckBox17.CheckedChanged, GetCheckBox16.CheckedChanged, GetCheckBox15.CheckedChanged, GetCheckBox14.CheckedChanged, GetCheckBox13.CheckedChanged, GetCheckBox12.CheckedChanged, GetCheckBox11.CheckedChanged, GetCheckBox10.CheckedChanged, GetCheckBox09.CheckedChanged, GetCheckBox08.CheckedChanged, GetCheckBox07.CheckedChanged, GetCheckBox06.CheckedChanged, GetCheckBox05.CheckedChanged, GetCheckBox03.CheckedChanged, GetCheckBox04.CheckedChanged, GetCheckBox02.CheckedChanged, GetCheckBox01.CheckedChanged, GetCheckBox5.CheckedChanged
         If DoNotUpdateSettingsFromControls Then Exit Sub
         With CType(sender, CheckBox)
             Select Case .Name
                 Case "ShowNodesCheckBox_Tab2" : Settings.DrawModel_NodShowNodes = GetCheckBox18().Checked
                 Case "ShowNumbersCheckBox_Tab2" : Settings.DrawModel_NodShowNum = GetCheckBox17().Checked
                 Case "ShowConstraintsCheckBox_Tab2" : Settings.DrawModel_NodShowConstraints = GetCheckBox16().Checked
-                Case "ShowCoordinatesCheckBox_Tab2" : Settings.DrawModel_NodShowCoords = ShowCoordinatesCheckBox_Tab2().Checked
+                Case "ShowCoordinatesCheckBox_Tab2" : Settings.DrawModel_NodShowCoords = GetCheckBox15().Checked
                 Case "ShowSpringsCheckBox_Tab2" : Settings.DrawModel_NodShowSprings = GetCheckBox14().Checked
                 Case "ShowSpringValuesCheckBox_Tab2" : Settings.DrawModel_NodShowSpringValues = GetCheckBox13().Checked
                 'Elements
@@ -263,7 +263,7 @@ Partial Public Class frmMain
         End With
         Call ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
-    Private Overloads Sub ResultantForcesChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Overloads Sub ResultantForcesChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetRadioButton1.CheckedChanged, GetRadioButton2.CheckedChanged
         If DoNotUpdateSettingsFromControls Then Exit Sub
         ' Only the first button is read, so a change from either button of the pair stores the
         ' same value.
@@ -271,19 +271,19 @@ Partial Public Class frmMain
         Call ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Overloads Sub RestoreNvmDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Overloads Sub RestoreNvmDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton01.Click
         ' Tab number 3 matches the NVM diagram group in ApplySettingsToControls.
         Call RestoreDefaultSettings(3)
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         Call SetStatusBarItems()
     End Sub
-    Private Overloads Sub NvmCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Overloads Sub NvmCheckBoxChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetCheckBox22.CheckedChanged, ShowGridCheckBox.CheckedChanged, ShowNodesCheckBox.CheckedChanged, GetCheckBox21.CheckedChanged, GetCheckBox20.CheckedChanged, GetCheckBox19.CheckedChanged
         If DoNotUpdateSettingsFromControls Then Exit Sub
         With CType(sender, CheckBox)
             Select Case .Name
                 Case "NodalValuesCheckBox_Tab3" : Settings.DrawNVM_ShowNodalValues = GetCheckBox22().Checked
                 Case "ShowMinMaxCheckBox_Tab3" : Settings.DrawNVM_ShowMinMaxValues = ShowGridCheckBox().Checked
-                Case "ShowZeroValues_Tab3" : Settings.DrawNVM_ShowZeroValues = ShowZeroValues_Tab3().Checked
+                Case "ShowZeroValues_Tab3" : Settings.DrawNVM_ShowZeroValues = ShowNodesCheckBox().Checked
                 Case "IntermediateValuesCheckBox_Tab3" : Settings.DrawNVM_ShowIntermediateValues = GetCheckBox21().Checked
                 Case "IntermediateLinesCheckBox_Tab3" : Settings.DrawNVM_ShowIntermediateLines = GetCheckBox20().Checked
                 Case "FillCheckBox_Tab3" : Settings.DrawNVM_ShowFill = GetCheckBox19().Checked
@@ -297,7 +297,7 @@ Partial Public Class frmMain
     ''' Index - 1. For example, bottom-fibre moment gives 5, which is ToolImages(4). The axial
     ''' direction pair uses IconImages 0/1, and the other pairs use ToolImages 0/1, 2/3 and 4/5.
     ''' </summary>
-    Private Overloads Sub NvmRadioButtonChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Overloads Sub NvmRadioButtonChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetRadioButton01.CheckedChanged, GetRadioButton02.CheckedChanged, GetRadioButton03.CheckedChanged, GetRadioButton04.CheckedChanged, GetRadioButton05.CheckedChanged, GetRadioButton06.CheckedChanged, GetRadioButton07.CheckedChanged, GetRadioButton08.CheckedChanged
         With CType(sender, RadioButton)
             Dim Index As Int32
             Select Case .Name
@@ -329,13 +329,13 @@ Partial Public Class frmMain
         Call ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Overloads Sub RestoreColorDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Overloads Sub RestoreColorDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton03.Click
         ' Tab number 4 matches the colour group in ApplySettingsToControls.
         Call RestoreDefaultSettings(4)
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         Call SetStatusBarItems()
     End Sub
-    Private Sub PickColorClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PickColorClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetPicture6.Click, GetPicture10.Click, GetPicture11.Click, GetPictureBox09.Click, GetPicture2.Click, GetPicture3.Click, GetPicture4.Click, GetPictureBox08.Click, GetPictureBox05.Click, GetPictureBox06.Click, GetPictureBox07.Click, DiagramPictureBox.Click, TitlePictureBox.Click, OutputChartBox.Click, OutputPictureBox.Click, ExportPictureBox.Click, ScalePictureBox.Click, ResultPictureBox.Click, AboutPictureBox.Click, NotePictureBox.Click
         Dim cd As ColorDialog
         With CType(sender, PictureBox)
             cd = New ColorDialog()

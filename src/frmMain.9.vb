@@ -9,7 +9,7 @@ Partial Public Class frmMain
 
 #Region "Options Tab"
 #Region "'NodalValuesVectorMaximumMagnitude' from 'numColorsNVM_FillTransparencyAxialForce' 'numColorsNVM_FillTransparencyShearForce and 'numColorsNVM_FillTransparencyBendingMoment'"
-    Private Sub ColorsNumericKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ColorsNumericKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GetNumericUpDown01.KeyDown, GetNumericUpDown02.KeyDown, GetNumericUpDown03.KeyDown
         Dim numeric As NumericUpDown = sender
         If e.KeyCode = Keys.Return Then
             ' Return is swallowed so the control does not receive it as a keypress. A substitute
@@ -18,7 +18,7 @@ Partial Public Class frmMain
             SendKeys.Send(StringTable.hu(-1870180840))
         End If
     End Sub
-    Private Sub ColorsNumericLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ColorsNumericLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetNumericUpDown01.Leave, GetNumericUpDown02.Leave, GetNumericUpDown03.Leave
         Dim numeric As NumericUpDown = sender
         ' An emptied box shows no text but keeps its old Value. Setting Value to Minimum fires
         ' ValueChanged when the old value differed, so the stored setting follows.
@@ -27,7 +27,7 @@ Partial Public Class frmMain
             numeric.Value = numeric.Minimum
         End If
     End Sub
-    Private Sub ColorsNumericValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ColorsNumericValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetNumericUpDown01.ValueChanged, GetNumericUpDown02.ValueChanged, GetNumericUpDown03.ValueChanged
         Dim numeric As NumericUpDown = sender
         ' Checked before the Select so that no setting is written and no redraw happens while
         ' controls are loaded.
@@ -47,7 +47,7 @@ Partial Public Class frmMain
     End Sub
 #End Region
 
-    Private Sub ResetColorsToDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetColorsToDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton12.Click
         ' RestoreDefaultSettings(4) runs first. The explicit assignments below then override
         ' whatever it set for these keys.
         RestoreDefaultSettings(4)
@@ -83,7 +83,7 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Precision Tab"
-    Private Sub ResetPreferencesAndStatusBar(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetPreferencesAndStatusBar(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton15.Click
         RestoreDefaultSettings(5)
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         ' The status bar is refreshed after the restore so it reflects the restored values.
@@ -91,7 +91,7 @@ Partial Public Class frmMain
     End Sub
 
 #Region "'Decimals_Coordinate','Decimals_Length','Decimals_Displacement','Decimals_Rotation','Decimals_Force','Decimals_Moment' from 'numPrecision_Coordinate','numPrecision_Length','numPrecision_Displacement','numPrecision_Rotation','numPrecision_Force','numPrecision_Moment'"
-    Private Sub DecimalsNumericKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DecimalsNumericKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GetNumeric21.KeyDown, GetNumeric22.KeyDown, GetNumeric23.KeyDown, GetNumeric24.KeyDown, GetNumeric25.KeyDown, GetNumeric26.KeyDown
         Dim numeric As NumericUpDown = sender
         If e.KeyCode = Keys.Return Then
             e.SuppressKeyPress = True
@@ -101,14 +101,14 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Same rule as ColorsNumericLeave: an empty box falls back to its Minimum.
     ''' </summary>
-    Private Sub DecimalsNumericLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DecimalsNumericLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetNumeric21.Leave, GetNumeric22.Leave, GetNumeric23.Leave, GetNumeric24.Leave, GetNumeric25.Leave, GetNumeric26.Leave
         Dim numeric As NumericUpDown = sender
         If numeric.Text = String.Empty Then
             numeric.Text = numeric.Minimum
             numeric.Value = numeric.Minimum
         End If
     End Sub
-    Private Sub DecimalsNumericValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DecimalsNumericValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetNumeric21.ValueChanged, GetNumeric22.ValueChanged, GetNumeric23.ValueChanged, GetNumeric24.ValueChanged, GetNumeric25.ValueChanged, GetNumeric26.ValueChanged
         Dim numeric As NumericUpDown = sender
         If DoNotUpdateSettingsFromControls Then Exit Sub
         Select Case numeric.Name
@@ -129,7 +129,7 @@ Partial Public Class frmMain
     End Sub
 #End Region
 
-    Private Sub ResetDecimalsDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetDecimalsDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton47.Click
         RestoreDefaultSettings(6)
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         ' This follows the same order as the reset above: restore, redraw, then refresh the status
@@ -141,7 +141,7 @@ Partial Public Class frmMain
 
 #Region "Fonts Tab"
 #Region "'FontSize_PictureTitle','FontSize_Axes','FontSize_Nodes','FontSize_Elements','FontSize_NodalLoads','FontSize_ElementalLoads','FontSize_Acceleration','FontSize_NVMNodalValues','FontSize_NVMIntermediateValues','FontSize_NVMDFCursorPositions','FontSize_NVMDFCursorValues','FontSize_FSupportReactions','FontSize_FElementEndForces' from 'numFonts_PictureTitle','numFonts_Axes','numFonts_Nodes','numFonts_Elements','numFonts_NodalLoads','numFonts_ElementalLoads','numFonts_Acceleration','numFonts_NVMNodalValues','numFonts_NVMIntermediateValues','numFonts_NVMDFCursorValues','numFonts_FSupportReactions','numFonts_FElementEndForces'"
-    Private Sub FontSizeNumericKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub FontSizeNumericKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GetNumeric32.KeyDown, GetNumeric31.KeyDown, GetNumeric37.KeyDown, GetNumeric40.KeyDown, GetNumeric46.KeyDown, GetNumeric43.KeyDown, GetNumeric41.KeyDown, GetNumeric34.KeyDown, GetNumeric59.KeyDown, LoadUpDown.KeyDown, GetNumeric61.KeyDown, LengthUpDown.KeyDown, SupportUpDown.KeyDown, WidthUpDown.KeyDown
         Dim numeric As NumericUpDown = sender
         If e.KeyCode = Keys.Return Then
             e.SuppressKeyPress = True
@@ -151,14 +151,14 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Same rule as ColorsNumericLeave: an empty box falls back to its Minimum.
     ''' </summary>
-    Private Sub FontSizeNumericLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FontSizeNumericLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetNumeric32.Leave, GetNumeric31.Leave, GetNumeric37.Leave, GetNumeric40.Leave, GetNumeric46.Leave, GetNumeric43.Leave, GetNumeric41.Leave, GetNumeric34.Leave, GetNumeric59.Leave, LoadUpDown.Leave, GetNumeric61.Leave, LengthUpDown.Leave, SupportUpDown.Leave, WidthUpDown.Leave
         Dim numeric As NumericUpDown = sender
         If numeric.Text = String.Empty Then
             numeric.Text = numeric.Minimum
             numeric.Value = numeric.Minimum
         End If
     End Sub
-    Private Sub FontSizeNumericValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FontSizeNumericValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GetNumeric32.ValueChanged, GetNumeric31.ValueChanged, GetNumeric37.ValueChanged, GetNumeric40.ValueChanged, GetNumeric46.ValueChanged, GetNumeric43.ValueChanged, GetNumeric41.ValueChanged, GetNumeric34.ValueChanged, GetNumeric59.ValueChanged, LoadUpDown.ValueChanged, GetNumeric61.ValueChanged, LengthUpDown.ValueChanged, SupportUpDown.ValueChanged, WidthUpDown.ValueChanged
         Dim numeric As NumericUpDown = sender
         If DoNotUpdateSettingsFromControls Then Exit Sub
         ' There are fourteen cases here, one for each FontSize setting. Adding a font control
@@ -197,7 +197,7 @@ Partial Public Class frmMain
     End Sub
 #End Region
 
-    Private Sub ResetFontSizesDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ResetFontSizesDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton49.Click
         RestoreDefaultSettings(7)
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         ' The font defaults are restored before the redraw so new text sizes take effect at once.
@@ -207,7 +207,7 @@ Partial Public Class frmMain
 
 #Region "Results Tab"
 
-    Private Sub ElementLocalForcesDiagramChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ElementLocalForcesDiagramChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetRadio56.CheckedChanged, GetRadio57.CheckedChanged
         If DoNotUpdateSettingsFromControls Then Exit Sub
         ' The setting is read from one button's Checked state, so the result is the same whichever
         ' button of the pair raised the event.
@@ -215,7 +215,7 @@ Partial Public Class frmMain
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Sub AnalysisReportColorsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AnalysisReportColorsChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetRadio52.CheckedChanged, GetRadio53.CheckedChanged
         If DoNotUpdateSettingsFromControls Then Exit Sub
         ' As above, only one button's state is stored, whichever button fired.
         My.Settings.Results_AnalysisReportUseColors = GetRadio52().Checked
@@ -226,7 +226,7 @@ Partial Public Class frmMain
     Private Sub NewModelAndAnalysis(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The model is replaced before status messages are cleared and the picture is redrawn, so
         ' nothing from the old model is shown.
-        ModelAndAnalysis.Model.NewModel()
+        ModelAndAnalysis.Model.ClearModel()
         StatusNotifier.ClearMessages()
         ' Export settings return to modelling mode before the redraw, so the new empty model is
         ' drawn as a modelling view and not with earlier result options.
@@ -234,7 +234,7 @@ Partial Public Class frmMain
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         ' A message from the string table is written to the status bar as information, with 8
         ' passed as the last argument.
-        StatusNotifier.WriteToStatusBar(GetStatusLabel(), StringTable.hu(-1870147530), StatusNotifier.NotificationKind.Information, 8)
+        StatusNotifier.WriteToStatusBar(GetLabel1(), StringTable.hu(-1870147530), StatusNotifier.NotificationKind.Information, 8)
     End Sub
 
     Private Sub ShowHiddenWindow(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
@@ -242,33 +242,33 @@ Partial Public Class frmMain
         GetPictureBox1().Visible = True
     End Sub
 
-    Private Sub ShowHelpTopic1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowHelpTopic1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton9.Click
         ' Each ShowHelpTopic handler opens the help file stored in settings at one topic, whose
         ' name comes from the string table.
-        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147113))
+        Help.ShowHelp(Me, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147113))
     End Sub
-    Private Sub ShowHelpTopic2(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147092))
+    Private Sub ShowHelpTopic2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton11.Click
+        Help.ShowHelp(Me, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147092))
     End Sub
-    Private Sub ShowHelpTopic3(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147197))
+    Private Sub ShowHelpTopic3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton02.Click
+        Help.ShowHelp(Me, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147197))
     End Sub
-    Private Sub ShowHelpTopic4(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147165))
+    Private Sub ShowHelpTopic4(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton13.Click
+        Help.ShowHelp(Me, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147165))
     End Sub
-    Private Sub ShowHelpTopic5(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147143))
+    Private Sub ShowHelpTopic5(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton16.Click
+        Help.ShowHelp(Me, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147143))
     End Sub
-    Private Sub ShowHelpTopic6(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147248))
+    Private Sub ShowHelpTopic6(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyButton.Click
+        Help.ShowHelp(Me, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147248))
     End Sub
-    Private Sub ShowHelpTopic7(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147212))
+    Private Sub ShowHelpTopic7(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton50.Click
+        Help.ShowHelp(Me, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147212))
     End Sub
 
-    Private Sub ShowModalDialog(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowModalDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetToolButton4.Click, GetMenuItem10.Click
         ' The dialog is modal, so this handler does not return until it is closed.
-        My.Forms.bql.ShowDialog()
+        My.Forms.FrmResults.ShowDialog()
     End Sub
 
     Private Sub DoNothing(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -9,6 +9,12 @@ Public Class frmSectionPropertiesCalculator
     ''' </summary>
     Public JustLoadedForm As Boolean = True
 
+    ''' <summary>
+    ''' The materials and sections dialog that opens the calculator sets this to itself; Apply and
+    ''' OK write A and I into its txtA and txtIyy.
+    ''' </summary>
+    Friend Form1 As frmMaterialsSections
+
 #Region "Forms Properties"
 
 
@@ -211,7 +217,7 @@ Public Class frmSectionPropertiesCalculator
             End Select
 
             For i As Integer = 0 To 8
-                m_FY1(i) = CStr(NumberFormatter.HZ(m_FY(i), q))
+                m_FY1(i) = NumberFormatter.HZ(m_FY(i), q).ToString(Globalization.CultureInfo.InvariantCulture)
             Next
         End If
 
@@ -219,15 +225,15 @@ Public Class frmSectionPropertiesCalculator
         ' index, so changing the order or count of these rows changes what is passed back.
         SectionGrid.RowCount = 0
         SectionGrid.TopLeftHeaderCell.Value = "P"
-        SectionGrid.Rows.Add("A", "Area", m_FY1(0))
-        SectionGrid.Rows.Add("Iyy", "Moment of Inertia Iyy", m_FY1(1))
-        SectionGrid.Rows.Add("WMinMajorAxis", "Minimum Section Modulus (Z)", m_FY1(2))
-        SectionGrid.Rows.Add("rMinMajorAxis", "Minimum Radius of Gyrationrmin", m_FY1(3))
-        SectionGrid.Rows.Add("Izz", "Moment of Inertia Izz", m_FY1(4))
-        SectionGrid.Rows.Add("yc", "yc", m_FY1(5))
-        SectionGrid.Rows.Add("zc", "zc", m_FY1(6))
-        SectionGrid.Rows.Add("WMinMinorAxis", "Minimum Section Modulus (Y)", m_FY1(7))
-        SectionGrid.Rows.Add("rMinMinorAxis", "Minimum Radius of Gyration rmin-minor", m_FY1(8))
+        SectionGrid.Rows.Add("zc", "Centroid zc", m_FY1(0))
+        SectionGrid.Rows.Add("yc", "Centroid yc", m_FY1(1))
+        SectionGrid.Rows.Add("A", "Area", m_FY1(2))
+        SectionGrid.Rows.Add("Iyy", "Moment of Inertia Iyy (horizontal axis)", m_FY1(3))
+        SectionGrid.Rows.Add("Izz", "Moment of Inertia Izz (vertical axis)", m_FY1(4))
+        SectionGrid.Rows.Add("zpl", "Plastic Neutral Axis zpl", m_FY1(5))
+        SectionGrid.Rows.Add("ypl", "Plastic Neutral Axis ypl", m_FY1(6))
+        SectionGrid.Rows.Add("Wpl,y", "Plastic Section Modulus Wpl,y", m_FY1(7))
+        SectionGrid.Rows.Add("Wpl,z", "Plastic Section Modulus Wpl,z", m_FY1(8))
 
         For i As Integer = 2 To 4
             For j As Integer = 0 To 2
@@ -368,7 +374,7 @@ Public Class frmSectionPropertiesCalculator
             ' Cells(2) is the Value column, and its text is already rounded to the chosen number
             ' of decimal places.
             Form1.txtA.Text = CStr(SectionGrid.Rows(2).Cells(2).Value)
-            Form1.txtIyy.Text = CStr(SectionGrid.Rows(4).Cells(2).Value)
+            Form1.txtIyy.Text = CStr(SectionGrid.Rows(3).Cells(2).Value)
             Me.Dispose()
         Else
             Call StatusNotifier.ShowToolTipOnTopRightCorner(StatusLabel, "Invalid Section Properties Setup.", StatusNotifier.NotificationKind.Warning, 4)

@@ -37,17 +37,18 @@ Partial Class FrmSettings
     ''' Settings are applied before the status bar is refreshed, so the status bar reads the new
     ''' values.
     ''' </summary>
-    Private Sub StatusBarSetting_Changed(sender As Object, e As EventArgs)
+    Private Sub StatusBarSetting_Changed(sender As Object, e As EventArgs) Handles drawShowAxes.KeyUp, drawShowGrid.KeyUp, drawSnapMode.KeyUp, drawSnapToPoint.KeyUp
         SettingsModule.ApplySettings()
         My.Forms.FrmMain.SetStatusBarItems()
     End Sub
 
-    Private Sub StatusBarSetting_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub StatusBarSetting_MouseUp(sender As Object, e As MouseEventArgs) Handles drawShowAxes.MouseUp, drawShowGrid.MouseUp, drawSnapMode.MouseUp, drawSnapToPoint.MouseUp
         SettingsModule.ApplySettings()
         My.Forms.FrmMain.SetStatusBarItems()
     End Sub
 
-    Private Sub ColorLabel_Click(sender As Object, e As EventArgs)
+    Private Sub ColorLabel_Click(sender As Object, e As EventArgs) Handles label38.Click, label33.Click, label35.Click, label44.Click, label2.Click, label83.Click,
+            label12.Click, label5.Click, label47.Click, label86.Click, label87.Click, label22.Click
         Dim colorDialog As ColorDialog
         Dim label As Label = CType(sender, Label)
         colorDialog = New ColorDialog()
@@ -55,30 +56,30 @@ Partial Class FrmSettings
         ' Every label wired to this handler needs a matching Case. Otherwise pictureBox stays
         ' Nothing and reading BackColor throws.
         Select Case label.Name
-            Case ""
-                pictureBox = picColor1
-            Case ""
-                pictureBox = picColor2
-            Case ""
-                pictureBox = picColor3
-            Case ""
-                pictureBox = picColor4
-            Case ""
-                pictureBox = picColor5
-            Case ""
-                pictureBox = picColor6
-            Case ""
-                pictureBox = picColor7
-            Case ""
-                pictureBox = picColor8
-            Case ""
-                pictureBox = picColor9
-            Case ""
-                pictureBox = picColor10
-            Case ""
-                pictureBox = picColor11
-            Case ""
-                pictureBox = picColor12
+            Case "label38"
+                pictureBox = pbDiagramLine
+            Case "label33"
+                pictureBox = pbDiagramFill
+            Case "label35"
+                pictureBox = pbDiagramBorder
+            Case "label44"
+                pictureBox = pictureBox1
+            Case "label2"
+                pictureBox = pbElements
+            Case "label83"
+                pictureBox = pbNodalLoads
+            Case "label12"
+                pictureBox = pbElementalLoad
+            Case "label5"
+                pictureBox = pbAcceleration
+            Case "label47"
+                pictureBox = pbBendingMoment
+            Case "label86"
+                pictureBox = pbShearForce
+            Case "label87"
+                pictureBox = pbAxialForce
+            Case "label22"
+                pictureBox = pbDeformation1
         End Select
         colorDialog.Color = pictureBox.BackColor
         If colorDialog.ShowDialog() = DialogResult.OK Then
@@ -88,7 +89,8 @@ Partial Class FrmSettings
         SettingsModule.ApplySettings()
     End Sub
 
-    Private Sub ColorPicture_Click(sender As Object, e As EventArgs)
+    Private Sub ColorPicture_Click(sender As Object, e As EventArgs) Handles pbDiagramLine.Click, pbDiagramFill.Click, pbDiagramBorder.Click, pictureBox1.Click,
+            pbElements.Click, pbNodalLoads.Click, pbElementalLoad.Click, pbAcceleration.Click, pbBendingMoment.Click, pbShearForce.Click, pbAxialForce.Click, pbDeformation1.Click
         Dim colorDialog As ColorDialog
         Dim pictureBox As PictureBox = CType(sender, PictureBox)
         colorDialog = New ColorDialog()
@@ -99,25 +101,25 @@ Partial Class FrmSettings
         SettingsModule.ApplySettings()
     End Sub
 
-    Private Sub DefaultColors_Click(sender As Object, e As EventArgs)
-        ' picColor1 and picColor9 share the same red, and picColor7 and picColor11 share the same
-        ' green.
-        picColor2.BackColor = Color.FromArgb(60, 60, 60)
-        picColor1.BackColor = Color.FromArgb(255, 50, 50)
-        picColor3.BackColor = Color.Gray
-        picColor5.BackColor = Color.White
-        picColor4.BackColor = Color.FromArgb(255, 255, 128)
-        picColor6.BackColor = Color.FromArgb(0, 255, 64)
-        picColor7.BackColor = Color.FromArgb(0, 215, 0)
-        picColor8.BackColor = Color.FromArgb(255, 255, 0)
-        picColor9.BackColor = Color.FromArgb(255, 50, 50)
-        picColor10.BackColor = Color.FromArgb(100, 100, 255)
-        picColor11.BackColor = Color.FromArgb(0, 215, 0)
-        picColor12.BackColor = Color.Coral
+    Private Sub DefaultColors_Click(sender As Object, e As EventArgs) Handles buttonDiagramBack.Click
+        ' pbDiagramLine and pbBendingMoment share the same red, and pbElementalLoad and pbAxialForce
+        ' share the same green.
+        pbDiagramFill.BackColor = Color.FromArgb(60, 60, 60)
+        pbDiagramLine.BackColor = Color.FromArgb(255, 50, 50)
+        pbDiagramBorder.BackColor = Color.Gray
+        pbElements.BackColor = Color.White
+        pictureBox1.BackColor = Color.FromArgb(255, 255, 128)
+        pbNodalLoads.BackColor = Color.FromArgb(0, 255, 64)
+        pbElementalLoad.BackColor = Color.FromArgb(0, 215, 0)
+        pbAcceleration.BackColor = Color.FromArgb(255, 255, 0)
+        pbBendingMoment.BackColor = Color.FromArgb(255, 50, 50)
+        pbShearForce.BackColor = Color.FromArgb(100, 100, 255)
+        pbAxialForce.BackColor = Color.FromArgb(0, 215, 0)
+        pbDeformation1.BackColor = Color.Coral
         ' Each of these controls needs Maximum of at least 80, or setting Value throws.
-        NumericUpDown14.Value = 80D
-        NumericUpDown15.Value = 80D
-        NumericUpDown16.Value = 80D
+        TransparencyAxialForce.Value = 80D
+        TransparencyShearForce.Value = 80D
+        TransparencyBendingMoment.Value = 80D
         SettingsModule.ApplySettings()
     End Sub
 
@@ -127,50 +129,50 @@ Partial Class FrmSettings
     ''' early and nothing is written back.
     ''' </summary>
     Private Sub LoadSettings()
-        rbAxialPositiveTension.Checked = My.Settings.Diagrams_AxialPositiveInTension
-        rbAxialPositiveCompression.Checked = Not My.Settings.Diagrams_AxialPositiveInTension
-        rbShearPositiveClockwise.Checked = My.Settings.Diagrams_ShearPositiveClockwise
-        rbShearPositiveCounterClockwise.Checked = Not My.Settings.Diagrams_ShearPositiveClockwise
-        rbMomentPositiveDown.Checked = My.Settings.Diagrams_MomentPositiveBottomFiberTension
-        rbMomentPositiveUp.Checked = Not My.Settings.Diagrams_MomentPositiveBottomFiberTension
-        rbPositiveDirectionDown.Checked = My.Settings.Diagrams_PositiveDirectionBottomFiber
-        rbPositiveDirectionUp.Checked = Not My.Settings.Diagrams_PositiveDirectionBottomFiber
-        rbResultDiagramsLocal.Checked = My.Settings.Results_ElementLocalForcesAsDiagrams
-        rbResultDiagramsCartesian.Checked = Not My.Settings.Results_ElementLocalForcesAsDiagrams
-        rbShowColoursYes.Checked = My.Settings.Results_AnalysisReportUseColors
-        rbShowColoursNo.Checked = Not My.Settings.Results_AnalysisReportUseColors
+        custom3.Checked = My.Settings.DrawNVM_AxialPositiveInTension
+        norm3.Checked = Not My.Settings.DrawNVM_AxialPositiveInTension
+        custom2.Checked = My.Settings.DrawNVM_ShearPositiveClockwise
+        norm2.Checked = Not My.Settings.DrawNVM_ShearPositiveClockwise
+        custom.Checked = My.Settings.DrawNVM_MomentPositiveBottomFiberTension
+        norm.Checked = Not My.Settings.DrawNVM_MomentPositiveBottomFiberTension
+        standard.Checked = My.Settings.DrawNVM_ALLPositiveDirectionBottomFiber
+        historyNext.Checked = Not My.Settings.DrawNVM_ALLPositiveDirectionBottomFiber
+        radioGravityY.Checked = My.Settings.Results_ElementLocalForcesAsDiagrams
+        radioGravityZ.Checked = Not My.Settings.Results_ElementLocalForcesAsDiagrams
+        radio3D.Checked = My.Settings.Results_AnalysisReportUseColors
+        radio2D.Checked = Not My.Settings.Results_AnalysisReportUseColors
         Dim imageNumber As Integer
-        If rbPositiveDirectionDown.Checked Then
+        If standard.Checked Then
             imageNumber = 1
         Else
             imageNumber = 2
         End If
-        ' ImageList indexes are zero-based, so imageNumber 1 gives Images(0). ilDrawDiagrams holds
+        ' ImageList indexes are zero-based, so imageNumber 1 gives Images(0). imgListHeader holds
         ' the two positive-direction pictures at 0 and 1.
-        picDisplayNVM_PositiveDirection.Image = ilDrawDiagrams.Images(imageNumber - 1)
-        If rbMomentPositiveDown.Checked Then
+        historyBack.Image = imgListHeader.Images(imageNumber - 1)
+        If custom.Checked Then
             imageNumber = 5
         Else
             imageNumber = 6
         End If
-        ' In ilDrawArrows, axial uses indices 0/1, shear uses 2/3 and moment uses 4/5. These
+        ' In imglistTileView, axial uses indices 0/1, shear uses 2/3 and moment uses 4/5. These
         ' numbers must match the ones in the CheckedChanged handlers below.
-        picDisplayNVM_MomentUpDown.Image = ilDrawArrows.Images(imageNumber - 1)
-        If rbShearPositiveClockwise.Checked Then
+        pictureBox2.Image = imglistTileView.Images(imageNumber - 1)
+        If custom2.Checked Then
             imageNumber = 3
         Else
             imageNumber = 4
         End If
-        picDisplayNVM_ShearCounterClockwiseClockwise.Image = ilDrawArrows.Images(imageNumber - 1)
-        If rbAxialPositiveTension.Checked Then
+        pictureBox3.Image = imglistTileView.Images(imageNumber - 1)
+        If custom3.Checked Then
             imageNumber = 1
         Else
             imageNumber = 2
         End If
-        picDisplayNVM_AxialPositiveNegative.Image = ilDrawArrows.Images(imageNumber - 1)
+        pictureBox4.Image = imglistTileView.Images(imageNumber - 1)
     End Sub
 
-    Private Sub DecimalTextBox_TextChanged(sender As Object, e As EventArgs)
+    Private Sub DecimalTextBox_TextChanged(sender As Object, e As EventArgs) Handles drawGridSize.TextChanged, drawSnapSize.TextChanged
         Dim selectionStart As Integer
         Dim textBox As TextBox = CType(sender, TextBox)
         If textBox.Text.Contains("") Then
@@ -183,13 +185,13 @@ Partial Class FrmSettings
         End If
     End Sub
 
-    Private Sub NumericTextBox_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub NumericTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles drawGridSize.KeyDown, drawSnapSize.KeyDown
         Dim textBox As TextBox = CType(sender, TextBox)
         ' After a rejected entry, the first key pressed clears the text, the error mark and the
         ' red background before any further typing.
-        If ErrorProvider1.GetError(textBox) <> String.Empty Then
+        If errorProvider.GetError(textBox) <> String.Empty Then
             textBox.Text = String.Empty
-            ErrorProvider1.SetError(textBox, String.Empty)
+            errorProvider.SetError(textBox, String.Empty)
             textBox.BackColor = SystemColors.Window
             e.Handled = True
         End If
@@ -200,7 +202,7 @@ Partial Class FrmSettings
         End If
     End Sub
 
-    Private Sub NumericTextBox_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub NumericTextBox_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles drawGridSize.Validating, drawSnapSize.Validating
         Dim textBox As TextBox = CType(sender, TextBox)
         ' Rejects text that is not numeric or is zero or negative, for example "0" or "-3".
         ' Setting e.Cancel keeps focus in the box until the input is fixed.
@@ -208,7 +210,7 @@ Partial Class FrmSettings
             e.Cancel = True
             ' All text is selected so the next keystroke replaces the rejected input.
             textBox.Select(0, textBox.Text.Length)
-            ErrorProvider1.SetError(textBox, "")
+            errorProvider.SetError(textBox, "")
             textBox.BackColor = Color.LightCoral
         End If
     End Sub
@@ -217,17 +219,17 @@ Partial Class FrmSettings
     ''' This runs only after Validating has passed, so the error mark and red background from an
     ''' earlier failure are removed here.
     ''' </summary>
-    Private Sub NumericTextBox_Validated(sender As Object, e As EventArgs)
+    Private Sub NumericTextBox_Validated(sender As Object, e As EventArgs) Handles drawGridSize.Validated, drawSnapSize.Validated
         Dim textBox As TextBox = CType(sender, TextBox)
-        ErrorProvider1.SetError(textBox, String.Empty)
+        errorProvider.SetError(textBox, String.Empty)
         textBox.BackColor = SystemColors.Window
         Select Case textBox.Name
-            Case ""
+            Case "drawGridSize"
                 ' The notification shows the value now held in My.Settings, not the raw text in
                 ' the box.
-                Messages.ShowNotification(GetMessageHost(), "" & My.Settings.DrawSettings_GridSize, Messages.NotificationType.Information, 4.0F)
-            Case ""
-                Messages.ShowNotification(GetMessageHost(), "" & My.Settings.DrawSettings_SnapSize, Messages.NotificationType.Information, 4.0F)
+                StatusNotifier.ShowNotification(GetMessageHost(), "" & My.Settings.DrawGeneral_GridSize, StatusNotifier.NotificationKind.Information, 4.0F)
+            Case "drawSnapSize"
+                StatusNotifier.ShowNotification(GetMessageHost(), "" & My.Settings.DrawGeneral_SnapSize, StatusNotifier.NotificationKind.Information, 4.0F)
         End Select
         SettingsModule.ApplySettings()
     End Sub
@@ -235,15 +237,27 @@ Partial Class FrmSettings
     ''' <summary>
     ''' Dispose releases the form and its controls. Any later use needs a new instance.
     ''' </summary>
-    Private Sub Close_Click(sender As Object, e As EventArgs)
+    Private Sub Close_Click(sender As Object, e As EventArgs) Handles btnRestoreProjectDim.Click
+        ' Closed first: under Mono, disposing a form shown with ShowDialog leaves its owner disabled.
+        Close()
         Dispose()
     End Sub
 
-    Private Sub Setting_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub Setting_KeyUp(sender As Object, e As KeyEventArgs) Handles nodesShow.KeyUp, nodesShowNumbers.KeyUp, nodesShowConstraints.KeyUp, nodesShowCoords.KeyUp,
+            nodesShowSprings.KeyUp, nodesShowSpringValues.KeyUp, elementsShowLine.KeyUp, elementsShowNumbers.KeyUp, elementsShowHinges.KeyUp,
+            elementsShowOrientation.KeyUp, elementsShowMaterials.KeyUp, elementsShowSections.KeyUp, elementsShowLength.KeyUp, loadsShowNodalLoads.KeyUp,
+            loadsShowNodalLoadValues.KeyUp, loadsShowElementalLoads.KeyUp, loadsShowElementalLoadValues.KeyUp, loadsShowAcceleration.KeyUp,
+            loadsShowValues.KeyUp, diagramsShowExtremumValues.KeyUp, diagramsShowIntermediateValues.KeyUp, diagramsShowIntermediateLines.KeyUp,
+            diagramsShowFill.KeyUp
         SettingsModule.ApplySettings()
     End Sub
 
-    Private Sub Setting_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub Setting_MouseUp(sender As Object, e As MouseEventArgs) Handles nodesShow.MouseUp, nodesShowNumbers.MouseUp, nodesShowConstraints.MouseUp, nodesShowCoords.MouseUp,
+            nodesShowSprings.MouseUp, nodesShowSpringValues.MouseUp, elementsShowLine.MouseUp, elementsShowNumbers.MouseUp, elementsShowHinges.MouseUp,
+            elementsShowOrientation.MouseUp, elementsShowMaterials.MouseUp, elementsShowSections.MouseUp, elementsShowLength.MouseUp, loadsShowNodalLoads.MouseUp,
+            loadsShowNodalLoadValues.MouseUp, loadsShowElementalLoads.MouseUp, loadsShowElementalLoadValues.MouseUp, loadsShowAcceleration.MouseUp,
+            loadsShowValues.MouseUp, diagramsShowExtremumValues.MouseUp, diagramsShowIntermediateValues.MouseUp, diagramsShowIntermediateLines.MouseUp,
+            diagramsShowFill.MouseUp
         SettingsModule.ApplySettings()
     End Sub
 
@@ -254,14 +268,18 @@ Partial Class FrmSettings
         End If
     End Sub
 
-    Private Sub Control_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub Control_KeyDown(sender As Object, e As KeyEventArgs) Handles TransparencyAxialForce.KeyDown, TransparencyShearForce.KeyDown,
+            TransparencyBendingMoment.KeyDown, diagramsCut.KeyDown, diagramsNormal.KeyDown, numDecimalsDisplacement.KeyDown,
+            numDecimalsRotation.KeyDown, btnLengthDec.KeyDown, numDecimalsMoment.KeyDown
         If e.KeyCode = Keys.Return Then
             e.SuppressKeyPress = True
             SendKeys.Send("")
         End If
     End Sub
 
-    Private Sub NumericUpDown_Leave(sender As Object, e As EventArgs)
+    Private Sub NumericUpDown_Leave(sender As Object, e As EventArgs) Handles TransparencyAxialForce.Leave, TransparencyShearForce.Leave,
+            TransparencyBendingMoment.Leave, diagramsCut.Leave, diagramsNormal.Leave, numDecimalsDisplacement.Leave,
+            numDecimalsRotation.Leave, btnLengthDec.Leave, numDecimalsMoment.Leave
         Dim numericUpDown As NumericUpDown = CType(sender, NumericUpDown)
         ' Controls(1) is the inner edit box of the NumericUpDown. If it is left blank, Value is
         ' forced to zero. Zero must lie between Minimum and Maximum, or setting Value throws.
@@ -271,69 +289,69 @@ Partial Class FrmSettings
         End If
     End Sub
 
-    Private Sub AxialDirection_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub AxialDirection_CheckedChanged(sender As Object, e As EventArgs) Handles norm3.CheckedChanged, custom3.CheckedChanged
         If JustLoadedForm Then
             Return
         End If
-        My.Settings.Diagrams_AxialPositiveInTension = rbAxialPositiveTension.Checked
+        My.Settings.DrawNVM_AxialPositiveInTension = custom3.Checked
         Dim imageNumber As Integer
-        If rbAxialPositiveTension.Checked Then
+        If custom3.Checked Then
             imageNumber = 1
         Else
             imageNumber = 2
         End If
-        picDisplayNVM_AxialPositiveNegative.Image = ilDrawArrows.Images(imageNumber - 1)
+        pictureBox4.Image = imglistTileView.Images(imageNumber - 1)
         SettingsModule.ApplySettings()
     End Sub
 
-    Private Sub ShearDirection_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ShearDirection_CheckedChanged(sender As Object, e As EventArgs) Handles norm2.CheckedChanged, custom2.CheckedChanged
         If JustLoadedForm Then
             Return
         End If
-        My.Settings.Diagrams_ShearPositiveClockwise = rbShearPositiveClockwise.Checked
+        My.Settings.DrawNVM_ShearPositiveClockwise = custom2.Checked
         Dim imageNumber As Integer
-        If rbShearPositiveClockwise.Checked Then
+        If custom2.Checked Then
             imageNumber = 3
         Else
             imageNumber = 4
         End If
-        picDisplayNVM_ShearCounterClockwiseClockwise.Image = ilDrawArrows.Images(imageNumber - 1)
+        pictureBox3.Image = imglistTileView.Images(imageNumber - 1)
         SettingsModule.ApplySettings()
     End Sub
 
     ''' <summary>
     ''' This handles both buttons of the pair, so it runs twice per switch. The value written always
-    ''' comes from rbMomentPositiveDown, so both runs store the same result.
+    ''' comes from custom, so both runs store the same result.
     ''' </summary>
-    Private Sub MomentDirection_CheckedChanged(sender As Object, e As EventArgs) Handles rbMomentPositiveUp.CheckedChanged, rbMomentPositiveDown.CheckedChanged
+    Private Sub MomentDirection_CheckedChanged(sender As Object, e As EventArgs) Handles norm.CheckedChanged, custom.CheckedChanged
         If JustLoadedForm Then
             Return
         End If
         ' The setting is saved before the preview image changes and before ApplySettings, so
         ' ApplySettings sees the new value.
-        My.Settings.Diagrams_MomentPositiveBottomFiberTension = rbMomentPositiveDown.Checked
+        My.Settings.DrawNVM_MomentPositiveBottomFiberTension = custom.Checked
         Dim imageNumber As Integer
-        If rbMomentPositiveDown.Checked Then
+        If custom.Checked Then
             imageNumber = 5
         Else
             imageNumber = 6
         End If
-        picDisplayNVM_MomentUpDown.Image = ilDrawArrows.Images(imageNumber - 1)
+        pictureBox2.Image = imglistTileView.Images(imageNumber - 1)
         SettingsModule.ApplySettings()
     End Sub
 
-    Private Sub PositiveDirection_CheckedChanged(sender As Object, e As EventArgs) Handles rbPositiveDirectionUp.CheckedChanged, rbPositiveDirectionDown.CheckedChanged
+    Private Sub PositiveDirection_CheckedChanged(sender As Object, e As EventArgs) Handles historyNext.CheckedChanged, standard.CheckedChanged
         If JustLoadedForm Then
             Return
         End If
-        My.Settings.Diagrams_PositiveDirectionBottomFiber = rbPositiveDirectionDown.Checked
+        My.Settings.DrawNVM_ALLPositiveDirectionBottomFiber = standard.Checked
         Dim imageNumber As Integer
-        If rbPositiveDirectionDown.Checked Then
+        If standard.Checked Then
             imageNumber = 1
         Else
             imageNumber = 2
         End If
-        picDisplayNVM_PositiveDirection.Image = ilDrawDiagrams.Images(imageNumber - 1)
+        historyBack.Image = imgListHeader.Images(imageNumber - 1)
         SettingsModule.ApplySettings()
     End Sub
 
@@ -346,19 +364,19 @@ Partial Class FrmSettings
         JustLoadedForm = False
     End Sub
 
-    Private Sub ResultDiagrams_CheckedChanged(sender As Object, e As EventArgs) Handles rbResultDiagramsLocal.CheckedChanged, rbResultDiagramsCartesian.CheckedChanged
+    Private Sub ResultDiagrams_CheckedChanged(sender As Object, e As EventArgs) Handles radioGravityY.CheckedChanged, radioGravityZ.CheckedChanged
         If JustLoadedForm Then
             Return
         End If
-        My.Settings.Results_ElementLocalForcesAsDiagrams = rbResultDiagramsLocal.Checked
+        My.Settings.Results_ElementLocalForcesAsDiagrams = radioGravityY.Checked
         SettingsModule.ApplySettings()
     End Sub
 
-    Private Sub ShowColours_CheckedChanged(sender As Object, e As EventArgs) Handles rbShowColoursYes.CheckedChanged, rbShowColoursNo.CheckedChanged
+    Private Sub ShowColours_CheckedChanged(sender As Object, e As EventArgs) Handles radio3D.CheckedChanged, radio2D.CheckedChanged
         If JustLoadedForm Then
             Return
         End If
-        My.Settings.Results_AnalysisReportUseColors = rbShowColoursYes.Checked
+        My.Settings.Results_AnalysisReportUseColors = radio3D.Checked
         SettingsModule.ApplySettings()
     End Sub
 
@@ -411,7 +429,7 @@ Partial Class FrmSettings
         RestoreDefaultsResults()
         SettingsModule.ApplySettings()
         My.Forms.FrmMain.SetStatusBarItems()
-        Messages.ShowNotification(GetMessageHost(), "", Messages.NotificationType.Information, 4.0F)
+        StatusNotifier.ShowNotification(GetMessageHost(), "", StatusNotifier.NotificationKind.Information, 4.0F)
     End Sub
 
     ''' <summary>
@@ -421,12 +439,12 @@ Partial Class FrmSettings
     Public Sub RestoreDefaultsGeneral()
         ' DefaultValue is the stored default, converted with CBool or CStr to match the type of
         ' each setting.
-        My.Settings.Show_Axes = CBool(My.Settings.Properties("").DefaultValue)
-        My.Settings.Show_Grid = CBool(My.Settings.Properties("").DefaultValue)
-        My.Settings.DrawSettings_GridSize = CStr(My.Settings.Properties("").DefaultValue)
-        My.Settings.DrawSettings_SnapMode = CBool(My.Settings.Properties("").DefaultValue)
-        My.Settings.DrawSettings_SnapToNode = CBool(My.Settings.Properties("").DefaultValue)
-        My.Settings.DrawSettings_SnapSize = CStr(My.Settings.Properties("").DefaultValue)
+        My.Settings.DrawGeneral_ShowAxes = CBool(My.Settings.Properties("").DefaultValue)
+        My.Settings.DrawGeneral_ShowGrid = CBool(My.Settings.Properties("").DefaultValue)
+        My.Settings.DrawGeneral_GridSize = CStr(My.Settings.Properties("").DefaultValue)
+        My.Settings.DrawGeneral_SnapModeOption = CBool(My.Settings.Properties("").DefaultValue)
+        My.Settings.DrawGeneral_SnapToNodeOption = CBool(My.Settings.Properties("").DefaultValue)
+        My.Settings.DrawGeneral_SnapSize = CStr(My.Settings.Properties("").DefaultValue)
         My.Settings.Program_AllowToCheckForUpdates = CBool(My.Settings.Properties("").DefaultValue)
     End Sub
 End Class

@@ -1195,3 +1195,19 @@ Namespace My
         End Sub
     End Class
 End Namespace
+
+Namespace My
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module ProjectSettingsModule
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.ZalroVio.My.MySettings
+            Get
+                Return Global.ZalroVio.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace

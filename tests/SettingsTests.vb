@@ -1,0 +1,59 @@
+Public Class SettingsTests
+
+    ''' <summary>
+    ''' The settings form as the main window's settings command opens it, shown and loaded; the main
+    ''' window exists before it, as in the program.
+    ''' </summary>
+    Private Shared Function OpenSettingsForm() As FrmSettings
+        Assert.NotNull(MyInstances.GetForms().MainForm)
+        Dim form As FrmSettings = MyInstances.GetForms().GetSettingsForm()
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub ShowGridCheckBoxChangesTheSetting()
+        Dim before As Boolean = ZalroVio.My.MySettings.Default.DrawGeneral_ShowGrid
+        Dim form As FrmSettings = OpenSettingsForm()
+        Try
+            form.drawShowGrid.Checked = Not before
+            Assert.Equal(Not before, ZalroVio.My.MySettings.Default.DrawGeneral_ShowGrid)
+        Finally
+            form.Dispose()
+            ZalroVio.My.MySettings.Default.DrawGeneral_ShowGrid = before
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ColourButtonSetsTheColoursAndTheMainWindowTakesThem()
+        Dim form As FrmSettings = OpenSettingsForm()
+        Try
+            form.mastertab.SelectedTab = form.tabdiagrams
+            Application.DoEvents()
+            form.buttonDiagramBack.PerformClick()
+            Assert.Equal(Color.FromArgb(60, 60, 60).ToArgb(), ZalroVio.My.MySettings.Default.ColorsGeneral_Background.ToArgb())
+            Assert.Equal(Color.FromArgb(60, 60, 60).ToArgb(), MyInstances.GetForms().MainForm.GetPicture6.BackColor.ToArgb())
+        Finally
+            form.Dispose()
+            ZalroVio.My.MySettings.Default.Reload()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DecimalsBoxChangesTheSettingAndTheMainWindow()
+        Dim before As Decimal = ZalroVio.My.MySettings.Default.Decimals_Length
+        Dim form As FrmSettings = OpenSettingsForm()
+        Try
+            form.mastertab.SelectedTab = form.tabdecimals
+            Application.DoEvents()
+            form.diagramsNormal.Value = before + 1D
+            Assert.Equal(before + 1D, ZalroVio.My.MySettings.Default.Decimals_Length)
+            Assert.Equal(before + 1D, MyInstances.GetForms().MainForm.GetNumeric21.Value)
+        Finally
+            form.Dispose()
+            ZalroVio.My.MySettings.Default.Decimals_Length = before
+        End Try
+    End Sub
+
+End Class
