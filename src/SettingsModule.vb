@@ -1,5 +1,5 @@
 ''' <summary>
-''' Stand-in for the settings module that FrmSettings calls (written from its calls): applying the
+''' The settings module that FrmSettings calls (written from its calls): applying the
 ''' current settings to the main window, and the per-group restores of the defaults, which the main
 ''' window's RestoreDefaultSettings does for its group numbers.
 ''' </summary>

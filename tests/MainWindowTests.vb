@@ -1,0 +1,117 @@
+Imports System.Reflection
+Imports ZalroVio.ModelAndAnalysis
+
+''' <summary>
+''' The main window's own handlers on the window the program creates (not shown: Load would open
+''' the test host's first argument as a model file), raised through the events they handle.
+''' </summary>
+Public Class MainWindowTests
+
+    ''' <summary>File, New, then a material and a section as the model dialogs add them.</summary>
+    Private Shared Function NewModelWithMaterialAndSection() As frmMain
+        Dim form As frmMain = MyInstances.GetForms().MainForm
+        Model.ClearModel()
+        AppState.DisplaySettings = AppState.DisplayOptions.Draw
+        form.MenuItem02.PerformClick()
+        Model.AddMaterial("Steel", 7850, 210000000000.0)
+        Model.AddSection("IPE 200", 0.00285, 0.0000194)
+        StatusNotifier.UpdateDrawing()
+        Return form
+    End Function
+
+    ''' <summary>Raises the canvas mouse event named (Move, Down, Up) at p.</summary>
+    Private Shared Sub Mouse(form As frmMain, action As String, button As MouseButtons, p As Point)
+        GetType(Control).GetMethod("OnMouse" & action, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form.GetPictureBox1, {New MouseEventArgs(button, 1, p.X, p.Y, 0)})
+    End Sub
+
+    ''' <summary>Hovers a, presses the left button, moves to b and releases it there.</summary>
+    Private Shared Sub DrawLine(form As frmMain, a As Point, b As Point)
+        Mouse(form, "Move", MouseButtons.None, a)
+        Mouse(form, "Down", MouseButtons.Left, a)
+        Mouse(form, "Move", MouseButtons.Left, b)
+        Mouse(form, "Up", MouseButtons.Left, b)
+    End Sub
+
+    ''' <summary>Where node i (0-based) is on the canvas.</summary>
+    Private Shared Function NodePoint(form As frmMain, i As Integer) As Point
+        Dim t As AppState.ScaleTransform = AppState.View.Transform
+        Return New Point(CInt(CanvasDrawing.ToDeviceUnits(Model.Node(i).X, t)), CInt(CanvasDrawing.ToDeviceY(Model.Node(i).Y, t, form.GetPictureBox1.Height)))
+    End Function
+
+    <Fact>
+    Public Sub DrawingAnElementAddsItAndUndoStepsBack()
+        Dim form As frmMain = NewModelWithMaterialAndSection()
+        Try
+            DrawLine(form, New Point(100, 100), New Point(220, 160))
+            Assert.Equal(2, CInt(Model.GetNodeCount()))
+            Assert.Equal(1, CInt(Model.NumELEMENTS))
+
+            form.GetToolButton1.PerformClick()
+            Assert.Equal(1, CInt(Model.GetNodeCount()))
+            Assert.Equal(0, CInt(Model.NumELEMENTS))
+        Finally
+            Model.ClearModel()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NodeMenuCyclesConstraintsAndElementMenuDeletesElement()
+        Dim form As frmMain = NewModelWithMaterialAndSection()
+        Try
+            DrawLine(form, New Point(100, 100), New Point(220, 100))
+            Dim node As Point = NodePoint(form, 0)
+            Mouse(form, "Move", MouseButtons.None, node)
+            Mouse(form, "Down", MouseButtons.Right, node)
+            form.SaveMenuItem.PerformClick()
+            Assert.True(Model.Constraint(0).DXCon AndAlso Not Model.Constraint(0).DYCon AndAlso Not Model.Constraint(0).RZCon)
+            form.SaveMenuItem.PerformClick()
+            Assert.True(Not Model.Constraint(0).DXCon AndAlso Model.Constraint(0).DYCon AndAlso Not Model.Constraint(0).RZCon)
+
+            Dim middle As New Point((node.X + NodePoint(form, 1).X) \ 2, (node.Y + NodePoint(form, 1).Y) \ 2)
+            Mouse(form, "Move", MouseButtons.None, middle)
+            Mouse(form, "Down", MouseButtons.Right, middle)
+            form.FitMenuItem.PerformClick()
+            Assert.Equal(0, CInt(Model.NumELEMENTS))
+            Assert.Equal(2, CInt(Model.GetNodeCount()))
+        Finally
+            Model.ClearModel()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GridCheckBoxOnGeneralTabChangesTheSetting()
+        Dim form As frmMain = MyInstances.GetForms().MainForm
+        Dim before As Boolean = ZalroVio.My.MySettings.Default.DrawGeneral_ShowGrid
+        Try
+            form.GetCheckBox2.Checked = before
+            form.GetCheckBox2.Checked = Not before
+            Assert.Equal(Not before, ZalroVio.My.MySettings.Default.DrawGeneral_ShowGrid)
+        Finally
+            form.GetCheckBox2.Checked = before
+            ZalroVio.My.MySettings.Default.DrawGeneral_ShowGrid = before
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithUnsavedChangesAndCancelKeepsTheWindow()
+        Dim form As frmMain = NewModelWithMaterialAndSection()
+        Dim closing As New FormClosingEventArgs(CloseReason.UserClosing, False)
+        ' Closing the save prompt (Yes/No/Cancel) answers Cancel, as its close box does.
+        Dim closer As New Timer With {.Interval = 200}
+        AddHandler closer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                        If f.Modal Then f.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        Try
+            GetType(Form).GetMethod("OnFormClosing", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, {closing})
+            Assert.True(closing.Cancel)
+            Assert.False(form.IsDisposed)
+        Finally
+            closer.Stop()
+            Model.ClearModel()
+        End Try
+    End Sub
+
+End Class
