@@ -180,8 +180,9 @@ Public Class FrmImportDXF
                         AppState.Curve(AppState.ElementCount, 1) = AppState.View.Transform.OriginX
                         AppState.Curve(AppState.ElementCount, 2) = AppState.View.Transform.OriginY
                         ' The dialog closes only after a complete import. On an error it stays
-                        ' open after the message.
-                        Me.Dispose()
+                        ' open after the message. Close (its FormClosing disposes it) rather
+                        ' than Dispose, which under Mono leaves the main window disabled.
+                        Me.Close()
                     End Using
 
                 Catch ex As Exception

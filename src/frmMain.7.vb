@@ -93,6 +93,11 @@ Partial Public Class frmMain
         ' Selection mode is set before the options dialog opens. ShowDialog blocks until the
         ' dialog closes, so the canvas is in selection mode throughout.
         AppState.ExportSettings = AppState.ExportOptions.dSelect
+        ' The imported elements take material 1 and section 1, so both must exist.
+        If ModelAndAnalysis.Model.NumMATERIALS < 1 OrElse ModelAndAnalysis.Model.NumSECTIONS < 1 Then
+            StatusNotifier.ShowNotification(GetLabel1(), "Imported elements take material 1 and section 1: create a material and a section first.", StatusNotifier.NotificationKind.Warning, 4)
+            Exit Sub
+        End If
         MyInstances.GetForms().OptionsForm.ShowDialog()
     End Sub
     ''' <summary>

@@ -29,6 +29,10 @@ Public Class frmModelTable
             Case TableKind.Nodes
                 Me.Text = "Nodes"
                 AddColumns(New String() {"X", "Y", "DX", "DY", "RZ", "kX", "kY", "kRZ"}, 2, 4)
+                ' A cell left empty shows and reads as its NullValue: a new node has no springs.
+                For c As Integer = 5 To 7
+                    ValuesGrid.Columns(c).DefaultCellStyle.NullValue = "0"
+                Next
                 For k As Long = 1 To m.GetNodeCount()
                     AddRow(k, m.Node(k - 1).X, m.Node(k - 1).Y, m.Constraint(k - 1).DXCon, m.Constraint(k - 1).DYCon, m.Constraint(k - 1).RZCon, _
                            m.Spring(k - 1).DXStif, m.Spring(k - 1).DYStif, m.Spring(k - 1).RZStif)
@@ -44,6 +48,8 @@ Public Class frmModelTable
             Case TableKind.Elements
                 Me.Text = "Elements"
                 AddColumns(New String() {"Material", "Section", "Node I", "Node J", "Hinge I", "Hinge J"}, 4, 5)
+                ValuesGrid.Columns(0).DefaultCellStyle.NullValue = "1"
+                ValuesGrid.Columns(1).DefaultCellStyle.NullValue = "1"
                 For k As Long = 1 To m.NumELEMENTS
                     AddRow(k, m.Element(k - 1).Material, m.Element(k - 1).Section, m.Element(k - 1).NodeI, m.Element(k - 1).NodeJ, _
                            m.Element(k - 1).HingeI, m.Element(k - 1).HingeJ)
@@ -78,6 +84,9 @@ Public Class frmModelTable
                 column = New DataGridViewCheckBoxColumn()
             Else
                 column = New DataGridViewTextBoxColumn()
+                ' Cells hold text (also the values AddRow puts in), so an edit is always kept and OK
+                ' sees and refuses what is not a number.
+                column.ValueType = GetType(String)
             End If
             column.HeaderText = headers(c)
             column.SortMode = DataGridViewColumnSortMode.NotSortable
@@ -87,23 +96,12 @@ Public Class frmModelTable
     End Sub
 
     Private Sub AddRow(ByVal k As Long, ByVal ParamArray values() As Object)
+        For i As Integer = 0 To values.Length - 1
+            If Not TypeOf values(i) Is Boolean Then values(i) = Convert.ToString(values(i))
+        Next
         Dim row As DataGridViewRow = ValuesGrid.Rows(ValuesGrid.Rows.Add(values))
         row.Tag = k
         row.HeaderCell.Value = CStr(k)
-    End Sub
-
-    ''' <summary>
-    ''' A new row starts without springs, or with the first material and section.
-    ''' </summary>
-    Private Sub ValuesGrid_DefaultValuesNeeded(ByVal sender As Object, ByVal e As DataGridViewRowEventArgs) Handles ValuesGrid.DefaultValuesNeeded
-        If _kind = TableKind.Nodes Then
-            For c As Integer = 5 To 7
-                e.Row.Cells(c).Value = "0"
-            Next
-        ElseIf _kind = TableKind.Elements Then
-            e.Row.Cells(0).Value = "1"
-            e.Row.Cells(1).Value = "1"
-        End If
     End Sub
 
     Private Sub DeleteButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteButton.Click
@@ -114,7 +112,7 @@ Public Class frmModelTable
 
     ''' <summary>
     ''' Every row's values (check boxes as 1 or 0), or Nothing after showing why a cell is refused:
-    ''' empty or not a number, or for elements no existing material, section or node.
+    ''' empty (without a NullValue) or not a number, or for elements no existing material, section or node.
     ''' </summary>
     Private Function ReadTable() As List(Of Double())
         Dim m As ModelAndAnalysis.ModelStructure = ModelAndAnalysis.Model
@@ -127,7 +125,9 @@ Public Class frmModelTable
                     values(c) = If(CBool(If(row.Cells(c).Value, False)), 1, 0)
                     Continue For
                 End If
-                Dim valid As Boolean = Double.TryParse(CStr(row.Cells(c).Value), values(c))
+                Dim value As Object = row.Cells(c).Value
+                If value Is Nothing OrElse IsDBNull(value) Then value = ValuesGrid.Columns(c).DefaultCellStyle.NullValue
+                Dim valid As Boolean = Double.TryParse(Convert.ToString(value), values(c))
                 If valid AndAlso _kind = TableKind.Elements Then
                     Dim last As Long = New Long() {m.NumMATERIALS, m.NumSECTIONS, m.GetNodeCount(), m.GetNodeCount()}(c)
                     valid = values(c) = Math.Floor(values(c)) AndAlso values(c) >= 1 AndAlso values(c) <= last
