@@ -1,4 +1,4 @@
-' Stand-in (issue 6): designer part of the materials and sections dialog frmMaterialsSections (not in
+' Designer part of the materials and sections dialog frmMaterialsSections (not in
 ' the first commit).
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMaterialsSections

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Stand-in (issue 6): the materials and sections dialog behind GetProjectSettingsForm, which the
+''' The materials and sections dialog behind GetProjectSettingsForm, which the
 ''' first commit opens but does not hold. Add, Modify and Remove act on the model at once; a
 ''' material or section that an element uses is not removed. txtA and txtIyy are the boxes that
 ''' frmSectionPropertiesCalculator fills through its Form1. On closing after a change the main

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Stand-in (issue 6): the grid dialog behind GetEditorForm (nodes), GetSectionsForm (nodal loads),
+''' The grid dialog behind GetEditorForm (nodes), GetSectionsForm (nodal loads),
 ''' GetMaterialSectionForm (elements) and GetElementsForm (element loads), which the first commit
 ''' opens but does not hold. One row per node or element, row k-1 holding number k. OK checks every
 ''' cell first and changes nothing if one is refused; then it writes the table into the model
