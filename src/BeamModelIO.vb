@@ -180,7 +180,7 @@ Module BeamModelIO
                         key = txtStream.ReadLine
                         ' The marker line may appear at any of these checkpoints. Reading stops
                         ' there and springs keep the default values from the ReDim above.
-                        If key = ProjectVersionHistory(35) Then GoTo EOF
+                        If key = ProjectVersionHistory(35) Then GoTo FitView
 
                         Dim p As Integer
                         For p = 1 To 3
@@ -188,13 +188,13 @@ Module BeamModelIO
                         Next
 
                         key = txtStream.ReadLine
-                        If key = ProjectVersionHistory(35) Then GoTo EOF
+                        If key = ProjectVersionHistory(35) Then GoTo FitView
                         key = txtStream.ReadLine
                         key = txtStream.ReadLine
-                        If key = ProjectVersionHistory(35) Then GoTo EOF
+                        If key = ProjectVersionHistory(35) Then GoTo FitView
                         key = txtStream.ReadLine
                         key = txtStream.ReadLine
-                        If key = ProjectVersionHistory(35) Then GoTo EOF
+                        If key = ProjectVersionHistory(35) Then GoTo FitView
                         key = txtStream.ReadLine
                         key = txtStream.ReadLine
                         key = txtStream.ReadLine
@@ -216,6 +216,7 @@ Module BeamModelIO
                         Next
                         ' Only the version 1 path resets export settings and redraws the model.
                         ' Version 2 imports leave the display to the caller.
+FitView:
                         AppState.ExportSettings = AppState.ExportOptions.None
                         ModelRenderer.AnimateTransition(My.Forms.frmMain.ModelPictureBox, AppState.View, False, True, AppState.ExportSettings)
 

@@ -468,6 +468,7 @@ Partial Class frmMain
         Me.GetSplitContainer1.Size = New System.Drawing.Size(1000, 626)
         Me.GetSplitContainer1.SplitterDistance = 407
         Me.GetPictureBox1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GetPictureBox1.Size = New System.Drawing.Size(1000, 626)
         Me.GetPictureBox1.Visible = False
         Me.GetLabel1.AutoSize = True
         Me.GetLabel1.BackColor = System.Drawing.SystemColors.Info

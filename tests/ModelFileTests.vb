@@ -80,7 +80,10 @@ Public Class ModelFileTests
 
         Dim opened As New ModelStructure
         opened.AccelerationY = 3
+        ModelAndAnalysis.Model = opened
+        AppState.View.Transform.Scale = 0
         Assert.True(BeamModelIO.ImportModelFile(opened, AppState.View, False, fileName))
+        Assert.True(AppState.View.Transform.Scale > 0)
 
         Dim expected As New ModelStructure
         expected.AddMaterial("", 0, 200000000)
@@ -92,6 +95,7 @@ Public Class ModelFileTests
         expected.AddElement(1, 1, 1, 2, False, True)
         expected.SetElementalLoad(1, 0, 0, -5, -5)
         Assert.True(opened = expected)
+        ModelAndAnalysis.Model.ClearModel()
         File.Delete(fileName)
     End Sub
 
