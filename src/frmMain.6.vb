@@ -603,6 +603,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ShowProjectSettings(sender As Object, e As EventArgs) Handles MenuItem09.Click, ToolButton09.Click
+        AppState.ExportSettings = AppState.ExportOptions.WholeModel
         MyInstances.GetForms().GetProjectSettingsForm().ShowDialog()
     End Sub
 
@@ -637,6 +638,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
+        AppState.ExportSettings = AppState.ExportOptions.WholeModel
         MyInstances.GetForms().GetLoadCaseForm().ShowDialog()
     End Sub
 

@@ -15,8 +15,11 @@ Public Class ModelDialogsTests
         Model.AddElement(1, 1, 1, 2, False, False)
     End Sub
 
-    ''' <summary>Shows the form modally, runs check once it is shown, then closes it if still open.</summary>
-    Private Shared Sub WithDialog(form As Form, check As Action)
+    ''' <summary>
+    ''' Shows the form modally (or through open, the main window's opener), runs check once it is
+    ''' shown, then closes it if still open.
+    ''' </summary>
+    Private Shared Sub WithDialog(form As Form, check As Action, Optional open As Action = Nothing)
         Dim failure As Exception = Nothing
         AddHandler form.Shown, Sub() form.BeginInvoke(Sub()
                                                           Try
@@ -26,7 +29,7 @@ Public Class ModelDialogsTests
                                                           End Try
                                                           If form.Visible Then form.Close()
                                                       End Sub)
-        form.ShowDialog()
+        If open Is Nothing Then form.ShowDialog() Else open()
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
@@ -61,6 +64,36 @@ Public Class ModelDialogsTests
         form.Dispose()
         Assert.Equal(1L, Model.NumMATERIALS)
         Assert.Equal(1L, Model.NumELEMENTS)
+    End Sub
+
+    <Fact>
+    Public Sub MaterialEditedInReactionsViewRedrawsTheModel()
+        Dim main As frmMain = MyInstances.GetForms().MainForm
+        Model.ClearModel()
+        main.MenuItem02.PerformClick()
+        OneElementModel()
+        Model.Constraint(0) = New ModelStructure.ConstraintStructure With {.DXCon = True, .DYCon = True}
+        Model.Constraint(1) = New ModelStructure.ConstraintStructure With {.DYCon = True}
+        Model.SetElementalLoad(1, 0, 0, -1000, -1000)
+        StatusNotifier.UpdateDrawing()
+        main.ToolButton20.PerformClick()
+        main.ToolButton21.PerformClick()
+        Assert.Equal(AppState.ExportOptions.Reactions, AppState.ExportSettings)
+
+        Dim form As frmMaterialsSections = MyInstances.GetForms().GetProjectSettingsForm()
+        Try
+            WithDialog(form, Sub()
+                                 form.MaterialsList.SelectedIndex = 0
+                                 form.txtE.Text = "200000000000"
+                                 form.ModifyMaterialButton.PerformClick()
+                                 form.Close()
+                             End Sub, Sub() main.ToolButton09.PerformClick())
+        Finally
+            form.Dispose()
+        End Try
+        Assert.Equal(200000000000.0, Model.Material(0).E)
+        Assert.Equal(AppState.ExportOptions.WholeModel, AppState.ExportSettings)
+        Model.ClearModel()
     End Sub
 
     <Theory>
