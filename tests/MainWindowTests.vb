@@ -46,6 +46,19 @@ Public Class MainWindowTests
             Assert.Equal(2, CInt(Model.GetNodeCount()))
             Assert.Equal(1, CInt(Model.NumELEMENTS))
 
+            ' Pinned and roller ends under a downward load: a quarter along from I the value under
+            ' the cursor in the shear view has the diagram's sign there, positive.
+            Model.Constraint(0) = New ModelStructure.ConstraintStructure With {.DXCon = True, .DYCon = True}
+            Model.Constraint(1) = New ModelStructure.ConstraintStructure With {.DYCon = True}
+            Model.SetElementalLoad(1, 0, 0, -1000, -1000)
+            form.ToolButton20.PerformClick()
+            form.ToolButton17.PerformClick()
+            Dim i As Point = NodePoint(form, 0), j As Point = NodePoint(form, 1)
+            Mouse(form, "Move", MouseButtons.None, New Point((3 * i.X + j.X) \ 4, (3 * i.Y + j.Y) \ 4))
+            Dim readOut As String = CStr(GetType(frmMain).GetField("_cursorValueText", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form))
+            Assert.True(CDbl(readOut) > 0, readOut)
+            AppState.ExportSettings = AppState.ExportOptions.WholeModel
+
             form.GetToolButton1.PerformClick()
             Assert.Equal(1, CInt(Model.GetNodeCount()))
             Assert.Equal(0, CInt(Model.NumELEMENTS))
