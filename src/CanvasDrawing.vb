@@ -267,9 +267,10 @@ Friend Module CanvasDrawing
         ' The height is read once, so the rotation point and the text position use the same value.
         Dim yPix As Integer = CInt(g.VisibleClipBounds.Height)
         Dim myMatrix As New System.Drawing.Drawing2D.Matrix
-        Dim sf As New StringFormat
+        Dim sf As StringFormat
         ' A caller's format is used as given; only a missing one gets near/near alignment.
         If format Is Nothing Then
+            sf = New StringFormat
             sf.LineAlignment = StringAlignment.Near
             sf.Alignment = StringAlignment.Near
         Else
@@ -301,6 +302,7 @@ Friend Module CanvasDrawing
         myMatrix.RotateAt(angle, ls)
         g.Transform = myMatrix
         myMatrix.Dispose()
+        If format Is Nothing Then sf.Dispose()
     End Sub
 
     ''' <summary>
@@ -322,8 +324,9 @@ Friend Module CanvasDrawing
         ' Pixel-unit twin of DrawRotatedText: position, rotation point and shifts get no scale
         ' conversion.
         Dim myMatrix As New System.Drawing.Drawing2D.Matrix
-        Dim sf As New StringFormat
+        Dim sf As StringFormat
         If format Is Nothing Then
+            sf = New StringFormat
             sf.LineAlignment = StringAlignment.Near
             sf.Alignment = StringAlignment.Near
         Else
@@ -342,6 +345,8 @@ Friend Module CanvasDrawing
         ' Resets the transform to identity, as in DrawRotatedText.
         myMatrix.RotateAt(angle, ls)
         g.Transform = myMatrix
+        myMatrix.Dispose()
+        If format Is Nothing Then sf.Dispose()
     End Sub
 
 
@@ -454,6 +459,8 @@ Friend Module CanvasDrawing
         ' The matrix has been rotated back to identity, within float rounding, before it is
         ' assigned.
         gr.Transform = myMatrix
+        myMatrix.Dispose()
+        arrowPath.Dispose()
     End Sub
 
     ''' <summary>
