@@ -112,7 +112,7 @@ Friend Module ComplexNumbers
             ' Str always writes a period and puts a leading space before non-negative values, so
             ' 1+2i gives "( 1 +2i)".
             Dim s As String = "(" + Str(a)
-            If b > 0 Then s += " +" & b & "i)"
+            If b > 0 OrElse Double.IsNaN(b) Then s += " +" & b & "i)"
             If b = 0 Then s += ")"
             ' The sign is written separately, followed by the magnitude of the imaginary part.
             If b < 0 Then s += " -" & Math.Abs(b) & "i)"
