@@ -28,11 +28,11 @@ Public Class FrmUnits
 
         dbUnitConvertorData(1).sUnit = Chr(165) & "m"
         dbUnitConvertorData(1).dValue = 100
-        dbUnitConvertorData(1).sDescript = "Kilo Lbs"
+        dbUnitConvertorData(1).sDescript = dbUnitConvertorData(1).sUnit
 
         dbUnitConvertorData(2).sUnit = "Kilometers"
-        dbUnitConvertorData(2).dValue = 1000
-        dbUnitConvertorData(2).sDescript = "KiloNewtons"
+        dbUnitConvertorData(2).dValue = 0.001
+        dbUnitConvertorData(2).sDescript = "Kilometers"
 
         dbUnitConvertorData(3).sUnit = "Inches"
         dbUnitConvertorData(3).dValue = 1 / (0.0254)
@@ -42,7 +42,7 @@ Public Class FrmUnits
         dbUnitConvertorData(4).dValue = 3.2808398950131235
 
         dbUnitConvertorData(5).sUnit = "Mils"
-        dbUnitConvertorData(5).dValue = 0.001
+        dbUnitConvertorData(5).dValue = 1 / (0.0000254)
 
         dbUnitConvertorData(6).sUnit = "Yards"
         dbUnitConvertorData(6).dValue = 1.0936132983377078
@@ -57,19 +57,19 @@ Public Class FrmUnits
         dbUnitConvertorData(8).sDescript = "nm"
 
         dbUnitConvertorData(9).sUnit = "Nanometers"
-        dbUnitConvertorData(9).dValue = 10000000000.0
+        dbUnitConvertorData(9).dValue = 1000000000.0
 
         ReDim dbUnitConvertorData2(5)
         dbUnitConvertorData2(0).sUnit = "Pascals"
         dbUnitConvertorData2(0).dValue = 1
         dbUnitConvertorData2(1).sUnit = "dyne/CM2"
-        dbUnitConvertorData2(1).dValue = 10000
+        dbUnitConvertorData2(1).dValue = 10
         dbUnitConvertorData2(2).sUnit = "MicroBar"
-        dbUnitConvertorData2(2).dValue = 1000000
+        dbUnitConvertorData2(2).dValue = 10
         dbUnitConvertorData2(3).sUnit = "mmh2o"
-        dbUnitConvertorData2(3).dValue = 1550.0031000062002
+        dbUnitConvertorData2(3).dValue = 0.10197162129779283
         dbUnitConvertorData2(4).sUnit = "PSF"
-        dbUnitConvertorData2(4).dValue = 10.763910416709724
+        dbUnitConvertorData2(4).dValue = 0.020885434233150126
         dbUnitConvertorData2(5).sUnit = "MegaPascals"
         dbUnitConvertorData2(5).dValue = 0.000001
 
@@ -77,15 +77,15 @@ Public Class FrmUnits
         dbUnitConvertorData3(0).sUnit = "Newtons"
         dbUnitConvertorData3(0).dValue = 1
         dbUnitConvertorData3(1).sUnit = "dynes"
-        dbUnitConvertorData3(1).dValue = 1000000
+        dbUnitConvertorData3(1).dValue = 100000
         dbUnitConvertorData3(2).sUnit = "KiloNewtons"
-        dbUnitConvertorData3(2).dValue = 1000000000
+        dbUnitConvertorData3(2).dValue = 0.001
         dbUnitConvertorData3(3).sUnit = "PoundsForce"
-        dbUnitConvertorData3(3).dValue = 61023.74409473229
+        dbUnitConvertorData3(3).dValue = 0.22480894309971047
         dbUnitConvertorData3(4).sUnit = "OuncesForce"
-        dbUnitConvertorData3(4).dValue = 35.31466672148859
+        dbUnitConvertorData3(4).dValue = 3.5969430895953675
         dbUnitConvertorData3(5).sUnit = "MilliNewtons"
-        dbUnitConvertorData3(5).dValue = 0.000000001
+        dbUnitConvertorData3(5).dValue = 1000
 
         ReDim dbUnitConvertorData4(18)
         dbUnitConvertorData4(0).sUnit = "Kilograms"
@@ -94,7 +94,7 @@ Public Class FrmUnits
         dbUnitConvertorData4(1).sUnit = "Grams"
         dbUnitConvertorData4(1).dValue = 1000
         dbUnitConvertorData4(2).sUnit = "MilliGrams"
-        dbUnitConvertorData4(2).dValue = 0.001
+        dbUnitConvertorData4(2).dValue = 1000000
         dbUnitConvertorData4(3).sUnit = "Decagrams"
         dbUnitConvertorData4(3).dValue = 0.10197162129779283
         dbUnitConvertorData4(4).sUnit = "Centigrams"
@@ -104,13 +104,13 @@ Public Class FrmUnits
         dbUnitConvertorData4(6).sUnit = "Slugs"
         dbUnitConvertorData4(6).dValue = 0.06852176585679175
         dbUnitConvertorData4(7).sUnit = "Ounces"
-        dbUnitConvertorData4(7).dValue = 0.005710147154732646
+        dbUnitConvertorData4(7).dValue = 1 / (0.028349523125)
         dbUnitConvertorData4(8).sUnit = "Pounds"
         dbUnitConvertorData4(8).dValue = 2.2046226218487757
         dbUnitConvertorData4(9).sUnit = "MegaGrams"
-        dbUnitConvertorData4(9).dValue = 1000000
+        dbUnitConvertorData4(9).dValue = 0.001
         dbUnitConvertorData4(10).sUnit = "MetricTons"
-        dbUnitConvertorData4(10).dValue = 1000000000
+        dbUnitConvertorData4(10).dValue = 0.001
         dbUnitConvertorData4(11).sUnit = "Hectograms"
         dbUnitConvertorData4(11).dValue = 100000
         dbUnitConvertorData4(12).sUnit = "Decagrams"
@@ -134,15 +134,15 @@ Public Class FrmUnits
         dbUnitConvertorData5(0).sUnit = "Meters"
         dbUnitConvertorData5(0).dValue = 1
         dbUnitConvertorData5(1).sUnit = "Centimeters"
-        dbUnitConvertorData5(1).dValue = 9.80665
+        dbUnitConvertorData5(1).dValue = 100
         dbUnitConvertorData5(2).sUnit = "Decimeters"
-        dbUnitConvertorData5(2).dValue = 980.665
+        dbUnitConvertorData5(2).dValue = 10
         dbUnitConvertorData5(3).sUnit = "Inches"
-        dbUnitConvertorData5(3).dValue = 9806.65
+        dbUnitConvertorData5(3).dValue = 1 / (0.0254)
         dbUnitConvertorData5(4).sUnit = "FeetPerSecondSquared"
-        dbUnitConvertorData5(4).dValue = 32.17404855643044
+        dbUnitConvertorData5(4).dValue = 3.2808398950131235
         dbUnitConvertorData5(5).sUnit = "Milimeters"
-        dbUnitConvertorData5(5).dValue = 386.08858267716533
+        dbUnitConvertorData5(5).dValue = 1000
 
 
         ReDim dbUnitConvertorData6(8)
@@ -150,11 +150,11 @@ Public Class FrmUnits
         dbUnitConvertorData6(0).sUnit = "Days"
         dbUnitConvertorData6(0).dValue = 1
         dbUnitConvertorData6(1).sUnit = "Hours"
-        dbUnitConvertorData6(1).dValue = 1 / 60
+        dbUnitConvertorData6(1).dValue = 24
         dbUnitConvertorData6(2).sUnit = "Minutes"
-        dbUnitConvertorData6(2).dValue = 1 / 3600
+        dbUnitConvertorData6(2).dValue = 1440
         dbUnitConvertorData6(3).sUnit = "Seconds"
-        dbUnitConvertorData6(3).dValue = 1 / 86400
+        dbUnitConvertorData6(3).dValue = 86400
         dbUnitConvertorData6(4).sUnit = "MilliSeconds"
         dbUnitConvertorData6(4).dValue = 1.6534391534391533E-06
         dbUnitConvertorData6(5).sUnit = "MicroSeconds"
@@ -178,7 +178,7 @@ Public Class FrmUnits
     ''' Esc also runs this, because the form's CancelButton is this button.
     ''' </summary>
     Private Sub CloseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseButton.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     ' Sub All:
