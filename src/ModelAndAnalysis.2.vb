@@ -697,6 +697,13 @@ DoAgain:
             Element(P - 1).HingeI = HingeJ
             Element(P - 1).HingeJ = HingeI
 
+            Dim qTemp As Double = ElementalLoad(P - 1).fXi
+            ElementalLoad(P - 1).fXi = ElementalLoad(P - 1).fXj
+            ElementalLoad(P - 1).fXj = qTemp
+            qTemp = ElementalLoad(P - 1).fYi
+            ElementalLoad(P - 1).fYi = ElementalLoad(P - 1).fYj
+            ElementalLoad(P - 1).fYj = qTemp
+
             Analyzed = False
 
         End Sub
