@@ -51,19 +51,23 @@ Public Module Utilities
             ' Buffer holding the data to encrypt
             Dim buf() As Byte
             ' Create a new encryptor 
-            Dim desEncrypt As ICryptoTransform = des.CreateEncryptor()
-            ' Buffer used to store encrypted data
-            Dim encrypted() As Byte
+            Using desEncrypt As ICryptoTransform = des.CreateEncryptor()
+                ' Buffer used to store encrypted data
+                Dim encrypted() As Byte
 
-            buf = System.Text.Encoding.ASCII.GetBytes(key)
-            ' Does the following line of code encrypt the data in key.
-            ' Convert to base 64 string to avoid data loss with null characters.
-            encrypted = desEncrypt.TransformFinalBlock(buf, 0, buf.Length)
-            [out] = Convert.ToBase64String(encrypted)
-            Return [out]
+                buf = System.Text.Encoding.ASCII.GetBytes(key)
+                ' Does the following line of code encrypt the data in key.
+                ' Convert to base 64 string to avoid data loss with null characters.
+                encrypted = desEncrypt.TransformFinalBlock(buf, 0, buf.Length)
+                [out] = Convert.ToBase64String(encrypted)
+                Return [out]
+            End Using
         Catch e As Exception
 
             Return Nothing
+        Finally
+            md5.Clear()
+            des.Clear()
         End Try
     End Function
 
@@ -88,18 +92,22 @@ Public Module Utilities
             des.Mode = CipherMode.ECB
 
             ' Create a new decryptor
-            Dim desdencrypt As ICryptoTransform = des.CreateDecryptor()
+            Using desdencrypt As ICryptoTransform = des.CreateDecryptor()
 
-            ' This is used to store the encrypted data
-            Dim encrypted() As Byte
-            encrypted = Convert.FromBase64String(key)
+                ' This is used to store the encrypted data
+                Dim encrypted() As Byte
+                encrypted = Convert.FromBase64String(key)
 
-            ' Does the following line of code decrypt the data in key.
-            [out] = System.Text.Encoding.ASCII.GetString(desdencrypt.TransformFinalBlock(encrypted, 0, encrypted.Length))
-            Return [out]
+                ' Does the following line of code decrypt the data in key.
+                [out] = System.Text.Encoding.ASCII.GetString(desdencrypt.TransformFinalBlock(encrypted, 0, encrypted.Length))
+                Return [out]
+            End Using
         Catch e As Exception
 
             Return Nothing
+        Finally
+            md5.Clear()
+            des.Clear()
         End Try
     End Function
 
@@ -185,13 +193,13 @@ Public Module Utilities
         UnitCatalog.UnitTables.ForceUnits(0).Factor = 1
 
         UnitCatalog.UnitTables.ForceUnits(1).Symbol = "kN"
-        UnitCatalog.UnitTables.ForceUnits(1).Factor = 0.000001
+        UnitCatalog.UnitTables.ForceUnits(1).Factor = 1000.0#
 
         UnitCatalog.UnitTables.ForceUnits(2).Symbol = "kgf"
-        UnitCatalog.UnitTables.ForceUnits(2).Factor = 0.001
+        UnitCatalog.UnitTables.ForceUnits(2).Factor = 9.80665
 
         UnitCatalog.UnitTables.ForceUnits(3).Symbol = "lbf"
-        UnitCatalog.UnitTables.ForceUnits(3).Factor = 0.000453592
+        UnitCatalog.UnitTables.ForceUnits(3).Factor = 4.4482216152605
 
     End Sub
 
