@@ -124,7 +124,8 @@ Partial Public Class frmMain
         ' The current cursor is saved and restored at the end, so the temporary cursor lasts only
         ' while this handler runs.
         DrawingWindowCursor = GetPictureBox1().Cursor
-        GetPictureBox1().Cursor = New Cursor(Me.GetType(), StringTable.GetString(-1870191901))
+        Dim TempCursor As Cursor = New Cursor(Me.GetType(), StringTable.GetString(-1870191901))
+        GetPictureBox1().Cursor = TempCursor
 
         ' Zooming happens only while the canvas holds focus. The Enter and Leave handlers set and
         ' clear that flag.
@@ -156,6 +157,7 @@ Partial Public Class frmMain
         Call StatusNotifier.UpdateMousePosition()
 
         GetPictureBox1().Cursor = DrawingWindowCursor
+        TempCursor.Dispose()
 
     End Sub
 
