@@ -137,8 +137,8 @@ Partial Public Class frmMain
     End Sub
     Private Sub OpenInstallFolder(ByVal a As Object, ByVal b As EventArgs)
         Try
-            ' CodeBase is a URI string, so this directory keeps the URI form.
-            Dim filePath As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly().CodeBase)
+            ' Location is a local file path, so this directory is a plain folder path.
+            Dim filePath As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location)
             ' The program and the path suffix come from the string table. Any failure to start is
             ' ignored, so nothing is shown to the user.
             System.Diagnostics.Process.Start(StringTable.GetString(-1870144932), filePath & StringTable.GetString(-1870144919))
