@@ -344,6 +344,7 @@ Partial Public Class frmMain
             If cd.ShowDialog() = DialogResult.OK Then
                 .BackColor = cd.Color
             End If
+            cd.Dispose()
             ' The setting is written even when the dialog is cancelled. In that case BackColor is
             ' unchanged and the setting keeps its value.
             Select Case .Name
