@@ -96,11 +96,11 @@ Public Class FrmUnits
         dbUnitConvertorData4(2).sUnit = "MilliGrams"
         dbUnitConvertorData4(2).dValue = 1000000
         dbUnitConvertorData4(3).sUnit = "Decagrams"
-        dbUnitConvertorData4(3).dValue = 0.10197162129779283
+        dbUnitConvertorData4(3).dValue = 100
         dbUnitConvertorData4(4).sUnit = "Centigrams"
-        dbUnitConvertorData4(4).dValue = 0.0010197162129779282
+        dbUnitConvertorData4(4).dValue = 100000
         dbUnitConvertorData4(5).sUnit = "Milligrams"
-        dbUnitConvertorData4(5).dValue = 0.00010197162129779283
+        dbUnitConvertorData4(5).dValue = 1000000
         dbUnitConvertorData4(6).sUnit = "Slugs"
         dbUnitConvertorData4(6).dValue = 0.06852176585679175
         dbUnitConvertorData4(7).sUnit = "Ounces"
@@ -112,19 +112,19 @@ Public Class FrmUnits
         dbUnitConvertorData4(10).sUnit = "MetricTons"
         dbUnitConvertorData4(10).dValue = 0.001
         dbUnitConvertorData4(11).sUnit = "Hectograms"
-        dbUnitConvertorData4(11).dValue = 100000
+        dbUnitConvertorData4(11).dValue = 10
         dbUnitConvertorData4(12).sUnit = "Decagrams"
-        dbUnitConvertorData4(12).dValue = 10000
+        dbUnitConvertorData4(12).dValue = 100
         dbUnitConvertorData4(13).sUnit = "ShortTon"
-        dbUnitConvertorData4(13).dValue = 5000
+        dbUnitConvertorData4(13).dValue = 0.001102311310924388
         dbUnitConvertorData4(14).sUnit = "LongTon"
-        dbUnitConvertorData4(14).dValue = 15432.35835294143
+        dbUnitConvertorData4(14).dValue = 0.0009842065276110606
         dbUnitConvertorData4(15).sUnit = "Stone"
-        dbUnitConvertorData4(15).dValue = 32.15074656862798
+        dbUnitConvertorData4(15).dValue = 1 / (6.35029318)
         dbUnitConvertorData4(16).sUnit = "TonForce"
         dbUnitConvertorData4(16).dValue = 0.001102311310924388
         dbUnitConvertorData4(17).sUnit = "KilogramsForce"
-        dbUnitConvertorData4(17).dValue = 0.0009842065276110606
+        dbUnitConvertorData4(17).dValue = 1
         dbUnitConvertorData4(18).sUnit = "OuncesForce"
         dbUnitConvertorData4(18).dValue = 35.273368606701936
 
@@ -156,15 +156,15 @@ Public Class FrmUnits
         dbUnitConvertorData6(3).sUnit = "Seconds"
         dbUnitConvertorData6(3).dValue = 86400
         dbUnitConvertorData6(4).sUnit = "MilliSeconds"
-        dbUnitConvertorData6(4).dValue = 1.6534391534391533E-06
+        dbUnitConvertorData6(4).dValue = 86400000
         dbUnitConvertorData6(5).sUnit = "MicroSeconds"
-        dbUnitConvertorData6(5).dValue = 3.168808781402895E-08
+        dbUnitConvertorData6(5).dValue = 86400000000.0
         dbUnitConvertorData6(6).sUnit = "NanoSeconds"
-        dbUnitConvertorData6(6).dValue = 1000
+        dbUnitConvertorData6(6).dValue = 86400000000000.0
         dbUnitConvertorData6(7).sUnit = "Weeks"
-        dbUnitConvertorData6(7).dValue = 1000000
+        dbUnitConvertorData6(7).dValue = 1 / 7
         dbUnitConvertorData6(8).sUnit = "Years"
-        dbUnitConvertorData6(8).dValue = 1000000000
+        dbUnitConvertorData6(8).dValue = 1 / 365.25
     End Sub
 
     Private Sub FrmUnits_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
