@@ -85,6 +85,7 @@ Partial Class FrmSettings
         If colorDialog.ShowDialog() = DialogResult.OK Then
             pictureBox.BackColor = colorDialog.Color
         End If
+        colorDialog.Dispose()
         ' ApplySettings runs whether the dialog was confirmed or cancelled.
         SettingsModule.ApplySettings()
     End Sub
@@ -98,6 +99,7 @@ Partial Class FrmSettings
         If colorDialog.ShowDialog() = DialogResult.OK Then
             pictureBox.BackColor = colorDialog.Color
         End If
+        colorDialog.Dispose()
         SettingsModule.ApplySettings()
     End Sub
 
