@@ -267,7 +267,7 @@ Public Class FrmUnits22
     ''' OkButton is also the form's CancelButton, so pressing Esc lands here too.
     ''' </summary>
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     ''' <summary>
