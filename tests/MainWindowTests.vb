@@ -68,7 +68,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub NodeMenuCyclesConstraintsAndElementMenuDeletesElement()
+    Public Sub NodeMenuCyclesConstraintsAndElementMenuReversesAndDeletesElement()
         Dim form As frmMain = NewModelWithMaterialAndSection()
         Try
             DrawLine(form, New Point(100, 100), New Point(220, 100))
@@ -83,6 +83,11 @@ Public Class MainWindowTests
             Dim middle As New Point((node.X + NodePoint(form, 1).X) \ 2, (node.Y + NodePoint(form, 1).Y) \ 2)
             Mouse(form, "Move", MouseButtons.None, middle)
             Mouse(form, "Down", MouseButtons.Right, middle)
+            ' Reversing keeps the load where it stood: the I-end value moves with node 1 to the J end.
+            Model.SetElementalLoad(1, 0, 0, -1, -3)
+            form.ViewMenuItem.PerformClick()
+            Assert.Equal({2, 1}, {CInt(Model.Element(0).NodeI), CInt(Model.Element(0).NodeJ)})
+            Assert.Equal({-3.0, -1.0}, {Model.ElementalLoad(0).fYi, Model.ElementalLoad(0).fYj})
             form.FitMenuItem.PerformClick()
             Assert.Equal(0, CInt(Model.NumELEMENTS))
             Assert.Equal(2, CInt(Model.GetNodeCount()))
