@@ -167,9 +167,9 @@ Public Class FrmImportDXF
                         Loop
 
                         If TextCheckBox.Checked Then
-                            ModelRenderer.AnimateTransition(MyInstances.GetForms().MainForm.ModelPictureBox, AppState.View, False, True, AppState.ExportSettings)
+                            ModelRenderer.AnimateTransition(My.Forms.frmMain.ModelPictureBox, AppState.View, False, True, AppState.ExportSettings)
                         End If
-                        ModelRenderer.RenderPicture(MyInstances.GetForms().MainForm.ModelPictureBox, AppState.View, AppState.ExportSettings)
+                        ModelRenderer.RenderPicture(My.Forms.frmMain.ModelPictureBox, AppState.View, AppState.ExportSettings)
                         objReader.Close()
 
                         ' ReDim (100, 2) gives 101 rows of 3 values. Row 0 holds the view's

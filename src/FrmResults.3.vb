@@ -500,7 +500,7 @@ Partial Public Class FrmResults
                 If TabControlMain.SelectedTab Is TabPageInternalForces Then ShowResultsTables()
         End Select
         ' Refresh the drawing
-        ModelRenderer.RenderPicture(MyInstances.GetForms().Form1.MyProjectDisplayCurrently, AppState.View, AppState.ExportSettings)
+        ModelRenderer.RenderPicture(My.Forms.frmMain.MyProjectDisplayCurrently, AppState.View, AppState.ExportSettings)
     End Sub
 
     ''' <summary>
@@ -515,7 +515,7 @@ Partial Public Class FrmResults
         ShowResultsTables()
 
         ' update the forms drawing
-        ModelRenderer.RenderPicture(MyInstances.GetForms().Form1.MyProjectDisplayCurrently, AppState.View, AppState.ExportSettings)
+        ModelRenderer.RenderPicture(My.Forms.frmMain.MyProjectDisplayCurrently, AppState.View, AppState.ExportSettings)
         If ModelAndAnalysis.Model.GetNodeCount() > 10 Then
             System.Diagnostics.Debugger.Break()
         End If

@@ -65,7 +65,7 @@ Partial Module ModelAndAnalysis
             If problem Is Nothing Then Return True
 
             Analyzed = False
-            StatusNotifier.ShowNotification(MyInstances.GetForms().MainForm.lblStatus, problem, StatusNotifier.NotificationKind.Error, messageSeconds)
+            StatusNotifier.ShowNotification(My.Forms.frmMain.lblStatus, problem, StatusNotifier.NotificationKind.Error, messageSeconds)
             Return False
         End Function
 
@@ -139,7 +139,7 @@ Partial Module ModelAndAnalysis
             Try
                 UnknownDisplacementsVEC = KffMAT.Solve(UnknownDisplacementsSolutionVEC)
             Catch ex As InvalidOperationException
-                StatusNotifier.ShowNotification(MyInstances.GetForms().MainForm.lblStatus, "The model is unstable: check its supports and hinges.", StatusNotifier.NotificationKind.Error, 4)
+                StatusNotifier.ShowNotification(My.Forms.frmMain.lblStatus, "The model is unstable: check its supports and hinges.", StatusNotifier.NotificationKind.Error, 4)
                 Exit Sub
             End Try
 

@@ -225,7 +225,7 @@ Friend Module ModelRenderer
         Dim SolBrushFill As New SolidBrush(ProjectSettingsModule.Settings().ColorsModel_Acceleration)
         SolBrushFill.Color = Color.FromArgb(180, SolBrush7.Color.R, SolBrush7.Color.G, SolBrush7.Color.B)
         Dim strAcc As String = String.Empty
-        Dim pt1 As Integer = MyInstances.GetForms().MainForm.picMdlScreen.Width - 40 - 18 - 75
+        Dim pt1 As Integer = My.Forms.frmMain.picMdlScreen.Width - 40 - 18 - 75
         Dim pt2 As Integer = 133
 
         If ModelAndAnalysis.Model.AccelerationX <> 0 OrElse ModelAndAnalysis.Model.AccelerationY <> 0 Then
@@ -549,7 +549,7 @@ Friend Module ModelRenderer
                             index = 8
                         End If
 
-                        Dim bmp As New Bitmap(MyInstances.GetForms().MainForm.imlBeamModel_24x24.Images(index - 1))
+                        Dim bmp As New Bitmap(My.Forms.frmMain.imlBeamModel_24x24.Images(index - 1))
 
                         ' −35 with a size of 71 centres the box on the node pixel: 35 px on each
                         ' side plus the centre pixel.
@@ -568,7 +568,7 @@ Friend Module ModelRenderer
                         ' so several springs at one node are stacked.
                         If ModelAndAnalysis.Model.Spring(CInt(i - 1)).DXStif <> 0 Then
                             index = 9
-                            Dim bmp2 As New Bitmap(MyInstances.GetForms().MainForm.imlBeamModel_24x24.Images(index - 1))
+                            Dim bmp2 As New Bitmap(My.Forms.frmMain.imlBeamModel_24x24.Images(index - 1))
                             Dim rect2 As New Rectangle(CInt(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(CInt(i - 1)).X, view.Transform) - 35), _
                                        CInt(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(CInt(i - 1)).Y, view.Transform, g_H) - 35), 71, 71)
                             g.DrawImage(bmp2, rect2, 0, 0, 71, 71, _
@@ -577,7 +577,7 @@ Friend Module ModelRenderer
 
                         If ModelAndAnalysis.Model.Spring(CInt(i - 1)).DYStif <> 0 Then
                             index = 10
-                            Dim bmp3 As New Bitmap(MyInstances.GetForms().MainForm.imlBeamModel_24x24.Images(index - 1))
+                            Dim bmp3 As New Bitmap(My.Forms.frmMain.imlBeamModel_24x24.Images(index - 1))
                             Dim rect3 As New Rectangle(CInt(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(CInt(i - 1)).X, view.Transform) - 35), _
                                        CInt(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(CInt(i - 1)).Y, view.Transform, g_H) - 35), 71, 71)
                             g.DrawImage(bmp3, rect3, 0, 0, 71, 71, _
@@ -586,7 +586,7 @@ Friend Module ModelRenderer
 
                         If ModelAndAnalysis.Model.Spring(CInt(i - 1)).RZStif <> 0 Then
                             index = 11
-                            Dim bmp4 As New Bitmap(MyInstances.GetForms().MainForm.imlBeamModel_24x24.Images(index - 1))
+                            Dim bmp4 As New Bitmap(My.Forms.frmMain.imlBeamModel_24x24.Images(index - 1))
                             Dim rect4 As New Rectangle(CInt(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(CInt(i - 1)).X, view.Transform) - 35), _
                                        CInt(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(CInt(i - 1)).Y, view.Transform, g_H) - 35), 71, 71)
                             g.DrawImage(bmp4, rect4, 0, 0, 71, 71, _
@@ -827,7 +827,7 @@ Friend Module ModelRenderer
 
             ' Below 15 px the grid is skipped and a warning shows for 4 s.
             If GridSize2 < 15 Then
-                StatusNotifier.Notify(MyInstances.GetForms().MainForm.lblStatus, StringTable.GetString(-1870176358), StatusNotifier.NotificationKind.Warning, 4.0F)
+                StatusNotifier.Notify(My.Forms.frmMain.lblStatus, StringTable.GetString(-1870176358), StatusNotifier.NotificationKind.Warning, 4.0F)
                 Return  'Do not draw
             End If
 

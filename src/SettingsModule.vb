@@ -9,29 +9,29 @@ Friend Module SettingsModule
     ''' The main window's option tabs take the current settings and its picture is redrawn with them.
     ''' </summary>
     Public Sub ApplySettings()
-        Dim main As frmMain = MyInstances.GetForms().MainForm
+        Dim main As frmMain = My.Forms.frmMain
         main.ApplySettingsToControls(0)
         ModelRenderer.RenderPicture(main.GetPictureBox1, AppState.View, AppState.ExportSettings)
     End Sub
 
     Public Sub RestoreDefaultsModel()
-        MyInstances.GetForms().MainForm.RestoreDefaultSettings(2)
+        My.Forms.frmMain.RestoreDefaultSettings(2)
     End Sub
 
     Public Sub RestoreDefaultsNVMDiagrams()
-        MyInstances.GetForms().MainForm.RestoreDefaultSettings(3)
+        My.Forms.frmMain.RestoreDefaultSettings(3)
     End Sub
 
     Public Sub RestoreDefaultsColors()
-        MyInstances.GetForms().MainForm.RestoreDefaultSettings(4)
+        My.Forms.frmMain.RestoreDefaultSettings(4)
     End Sub
 
     Public Sub RestoreDefaultsDecimals()
-        MyInstances.GetForms().MainForm.RestoreDefaultSettings(5)
+        My.Forms.frmMain.RestoreDefaultSettings(5)
     End Sub
 
     Public Sub RestoreDefaultsResults()
-        MyInstances.GetForms().MainForm.RestoreDefaultSettings(7)
+        My.Forms.frmMain.RestoreDefaultSettings(7)
     End Sub
 
 End Module

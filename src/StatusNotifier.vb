@@ -105,14 +105,14 @@ Public Module StatusNotifier
     ''' After a model edit: the main window records the history and redraws.
     ''' </summary>
     Public Sub UpdateDrawing()
-        MyInstances.GetForms().MainForm.UpdateDrawing()
+        My.Forms.frmMain.UpdateDrawing()
     End Sub
 
     ''' <summary>
     ''' The cursor coordinates in the main window's status bar.
     ''' </summary>
     Public Sub UpdateMousePosition()
-        MyInstances.GetForms().MainForm.UpdateMousePosition()
+        My.Forms.frmMain.UpdateMousePosition()
     End Sub
 
 End Module

@@ -15,7 +15,7 @@ Public Class frmBodyLoads
     ''' <summary>The main window, which opens this dialog.</summary>
     Private ReadOnly Property fmain As frmMain
         Get
-            Return MyInstances.GetForms().MainForm
+            Return My.Forms.frmMain
         End Get
     End Property
 

@@ -12,8 +12,8 @@ Partial Public Class frmMain
     Private Sub ValidateAndHighlightNodes(sender As Object, e As EventArgs) Handles MenuItem15.Click, ToolButton20.Click
         ' Disposes the project settings form, if one exists, before the model is checked and
         ' changed.
-        If MyInstances.GetForms().ProjectSettingsFormInstance IsNot Nothing Then
-            MyInstances.GetForms().GetProjectSettingsForm().Dispose()
+        If My.Forms.frmMaterialsSections IsNot Nothing Then
+            My.Forms.frmMaterialsSections.Dispose()
         End If
 
         'check Elements connectivity 
@@ -185,17 +185,17 @@ Partial Public Class frmMain
 
     Private Sub ShowEditorDialog(sender As Object, e As EventArgs) Handles MenuItem10.Click, ToolButton10.Click
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
-        MyInstances.GetForms().GetEditorForm().ShowDialog()
+        Call New frmModelTable(frmModelTable.TableKind.Nodes).ShowDialog()
     End Sub
 
     Private Sub ShowOptionsDialog(sender As Object, e As EventArgs) Handles OpenMenuItem.Click
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
-        MyInstances.GetForms().GetOptionsForm().ShowDialog()
+        My.Forms.FrmUnits22.ShowDialog()
     End Sub
 
     Private Sub ShowSettingsDialog(sender As Object, e As EventArgs) Handles MenuItem26.Click
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
-        MyInstances.GetForms().GetSettingsForm().ShowDialog()
+        My.Forms.FrmSettings.ShowDialog()
     End Sub
 #End Region
 
@@ -216,7 +216,7 @@ Partial Public Class frmMain
         End If
 
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
-        MyInstances.GetForms().GetMaterialSectionForm().ShowDialog()
+        Call New frmModelTable(frmModelTable.TableKind.Elements).ShowDialog()
     End Sub
 
     Private Sub SaveCurrentFile()
@@ -300,7 +300,7 @@ Partial Public Class frmMain
         End If
 
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
-        MyInstances.GetForms().GetSectionsForm().ShowDialog()
+        Call New frmModelTable(frmModelTable.TableKind.NodalLoads).ShowDialog()
     End Sub
 
     Private Sub ShowElementsDialog(sender As Object, e As EventArgs) Handles MenuItem14.Click, ToolButton14.Click
@@ -313,7 +313,7 @@ Partial Public Class frmMain
         End If
 
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
-        MyInstances.GetForms().GetElementsForm().ShowDialog()
+        Call New frmModelTable(frmModelTable.TableKind.ElementLoads).ShowDialog()
     End Sub
 
 
@@ -604,7 +604,7 @@ Partial Public Class frmMain
 
     Private Sub ShowProjectSettings(sender As Object, e As EventArgs) Handles MenuItem09.Click, ToolButton09.Click
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
-        MyInstances.GetForms().GetProjectSettingsForm().ShowDialog()
+        My.Forms.frmMaterialsSections.ShowDialog()
     End Sub
 
     Private Sub RefreshCanvas(sender As Object, e As EventArgs) Handles GetMenuItem6.Click
@@ -639,7 +639,7 @@ Partial Public Class frmMain
         End If
 
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
-        MyInstances.GetForms().GetLoadCaseForm().ShowDialog()
+        My.Forms.frmBodyLoads.ShowDialog()
     End Sub
 
 
@@ -744,7 +744,7 @@ Partial Public Class frmMain
     Private Sub EditSelectedElement(sender As Object, e As EventArgs) Handles ExitMenuItem.Click, EditMenuItem.Click, UndoMenuItem.Click
         ' Set before ShowDialog, so the value is in place while the modal dialog runs.
         AppState.StartTicks = _selectedElementIndex
-        MyInstances.GetForms().GetEditorForm().ShowDialog()
+        Call New frmModelTable(frmModelTable.TableKind.Nodes).ShowDialog()
     End Sub
 
     Private Sub DisableSelectedElement(sender As Object, e As EventArgs)
@@ -756,7 +756,7 @@ Partial Public Class frmMain
 
     Private Sub EditSelectedSection(sender As Object, e As EventArgs) Handles SaveAsMenuItem.Click
         AppState.StartTicks = _selectedElementIndex
-        MyInstances.GetForms().GetSectionsForm().ShowDialog()
+        Call New frmModelTable(frmModelTable.TableKind.NodalLoads).ShowDialog()
     End Sub
 
     Private Sub RemoveSelectedElement(sender As Object, e As EventArgs)
@@ -768,7 +768,7 @@ Partial Public Class frmMain
 
     Private Sub EditSelectedMaterial(sender As Object, e As EventArgs) Handles ZoomMenuItem.Click, AboutMenuItem.Click
         AppState.EndTicks = _nearestElementIndex
-        MyInstances.GetForms().GetMaterialSectionForm().ShowDialog()
+        Call New frmModelTable(frmModelTable.TableKind.Elements).ShowDialog()
     End Sub
 
     Private Sub RemoveSelectedMaterial(sender As Object, e As EventArgs) Handles ViewMenuItem.Click
@@ -787,7 +787,7 @@ Partial Public Class frmMain
 
     Private Sub EditSelectedLoad(sender As Object, e As EventArgs) Handles GridMenuItem.Click
         AppState.EndTicks = _nearestElementIndex
-        MyInstances.GetForms().GetElementsForm().ShowDialog()
+        Call New frmModelTable(frmModelTable.TableKind.ElementLoads).ShowDialog()
     End Sub
 
     Private Sub RemoveSelectedLoad(sender As Object, e As EventArgs) Handles HelpMenuItem.Click

@@ -83,7 +83,7 @@ Partial Public Class frmMain
     End Sub
     Private Sub ShowAboutDialog(ByVal a As Object, ByVal b As EventArgs) Handles MenuItem24.Click
         ' Show returns at once and leaves the about window modeless.
-        MyInstances.GetForms().AboutForm.Show()
+        My.Forms.frmAbout.Show()
     End Sub
     Private Sub ShowHelpTopics(ByVal a As Object, ByVal b As EventArgs) Handles FileMenuItem.Click
         ' Opens the configured help file at its table of contents.
@@ -98,7 +98,7 @@ Partial Public Class frmMain
             StatusNotifier.ShowNotification(GetLabel1(), "Imported elements take material 1 and section 1: create a material and a section first.", StatusNotifier.NotificationKind.Warning, 4)
             Exit Sub
         End If
-        MyInstances.GetForms().OptionsForm.ShowDialog()
+        My.Forms.FrmImportDXF.ShowDialog()
     End Sub
     ''' <summary>
     ''' Clearing the flag on Deactivate keeps the canvas from being treated as hovered after focus

@@ -131,7 +131,7 @@ Public Class AnalysisTests
         Assert.False(Model.ValidateModel())
         Model.RunAnalysis()
         Assert.False(Model.Analyzed)
-        Assert.False(String.IsNullOrEmpty(MyInstances.GetForms().MainForm.lblStatus.Text))
+        Assert.False(String.IsNullOrEmpty(ZalroVio.My.Forms.frmMain.lblStatus.Text))
     End Sub
 
     ''' <summary>Two elements both hinged at their shared free node: nothing holds its rotation.</summary>

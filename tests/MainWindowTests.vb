@@ -9,7 +9,7 @@ Public Class MainWindowTests
 
     ''' <summary>File, New, then a material and a section as the model dialogs add them.</summary>
     Private Shared Function NewModelWithMaterialAndSection() As frmMain
-        Dim form As frmMain = MyInstances.GetForms().MainForm
+        Dim form As frmMain = ZalroVio.My.Forms.frmMain
         Model.ClearModel()
         AppState.DisplaySettings = AppState.DisplayOptions.Draw
         form.MenuItem02.PerformClick()
@@ -98,7 +98,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub GridCheckBoxOnGeneralTabChangesTheSetting()
-        Dim form As frmMain = MyInstances.GetForms().MainForm
+        Dim form As frmMain = ZalroVio.My.Forms.frmMain
         Dim before As Boolean = ZalroVio.My.MySettings.Default.DrawGeneral_ShowGrid
         Try
             form.GetCheckBox2.Checked = before

@@ -38,7 +38,7 @@ Public Class ModelDialogsTests
         Model = New ModelStructure()
         AppState.Models = New ModelStructure() {DeepCopy(Of ModelStructure)(Model)}
         AppState.NodeCount = 0
-        Dim form As frmModelTable = MyInstances.GetForms().GetEditorForm()
+        Dim form As frmModelTable = New frmModelTable(frmModelTable.TableKind.Nodes)
         WithDialog(form, Sub()
                              form.ValuesGrid.Rows.Add("0", "0", True, True, True, "0", "0", "0")
                              form.ValuesGrid.Rows.Add("4", "0", False, True, False, "0", "0", "250")
@@ -55,7 +55,7 @@ Public Class ModelDialogsTests
     <Fact>
     Public Sub MaterialInUseIsNotRemoved()
         OneElementModel()
-        Dim form As frmMaterialsSections = MyInstances.GetForms().GetProjectSettingsForm()
+        Dim form As frmMaterialsSections = ZalroVio.My.Forms.frmMaterialsSections
         WithDialog(form, Sub()
                              form.MaterialsList.SelectedIndex = 0
                              form.RemoveMaterialButton.PerformClick()
@@ -68,7 +68,7 @@ Public Class ModelDialogsTests
 
     <Fact>
     Public Sub MaterialEditedInReactionsViewRedrawsTheModel()
-        Dim main As frmMain = MyInstances.GetForms().MainForm
+        Dim main As frmMain = ZalroVio.My.Forms.frmMain
         Model.ClearModel()
         main.MenuItem02.PerformClick()
         OneElementModel()
@@ -80,7 +80,7 @@ Public Class ModelDialogsTests
         main.ToolButton21.PerformClick()
         Assert.Equal(AppState.ExportOptions.Reactions, AppState.ExportSettings)
 
-        Dim form As frmMaterialsSections = MyInstances.GetForms().GetProjectSettingsForm()
+        Dim form As frmMaterialsSections = ZalroVio.My.Forms.frmMaterialsSections
         Try
             WithDialog(form, Sub()
                                  form.MaterialsList.SelectedIndex = 0
@@ -101,7 +101,7 @@ Public Class ModelDialogsTests
     <InlineData("3")>
     Public Sub ElementsDialogRefusesEmptyOrMissingNode(nodeJ As String)
         OneElementModel()
-        Dim form As frmModelTable = MyInstances.GetForms().GetMaterialSectionForm()
+        Dim form As frmModelTable = New frmModelTable(frmModelTable.TableKind.Elements)
         WithDialog(form, Sub()
                              form.ValuesGrid.Rows(0).Cells(4).Value = True
                              form.ValuesGrid.CurrentCell = form.ValuesGrid.Rows(0).Cells(3)

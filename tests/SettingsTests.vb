@@ -5,8 +5,8 @@ Public Class SettingsTests
     ''' window exists before it, as in the program.
     ''' </summary>
     Private Shared Function OpenSettingsForm() As FrmSettings
-        Assert.NotNull(MyInstances.GetForms().MainForm)
-        Dim form As FrmSettings = MyInstances.GetForms().GetSettingsForm()
+        Assert.NotNull(ZalroVio.My.Forms.frmMain)
+        Dim form As FrmSettings = ZalroVio.My.Forms.FrmSettings
         form.Show()
         Application.DoEvents()
         Return form
@@ -33,7 +33,7 @@ Public Class SettingsTests
             Application.DoEvents()
             form.buttonDiagramBack.PerformClick()
             Assert.Equal(Color.FromArgb(60, 60, 60).ToArgb(), ZalroVio.My.MySettings.Default.ColorsGeneral_Background.ToArgb())
-            Assert.Equal(Color.FromArgb(60, 60, 60).ToArgb(), MyInstances.GetForms().MainForm.GetPicture6.BackColor.ToArgb())
+            Assert.Equal(Color.FromArgb(60, 60, 60).ToArgb(), ZalroVio.My.Forms.frmMain.GetPicture6.BackColor.ToArgb())
         Finally
             form.Dispose()
             ZalroVio.My.MySettings.Default.Reload()
@@ -49,7 +49,7 @@ Public Class SettingsTests
             Application.DoEvents()
             form.diagramsNormal.Value = before + 1D
             Assert.Equal(before + 1D, ZalroVio.My.MySettings.Default.Decimals_Length)
-            Assert.Equal(before + 1D, MyInstances.GetForms().MainForm.GetNumeric21.Value)
+            Assert.Equal(before + 1D, ZalroVio.My.Forms.frmMain.GetNumeric21.Value)
         Finally
             form.Dispose()
             ZalroVio.My.MySettings.Default.Decimals_Length = before

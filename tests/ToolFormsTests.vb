@@ -2,14 +2,14 @@ Imports System.IO
 Imports ZalroVio.ModelAndAnalysis
 
 ''' <summary>
-''' The tool dialogs as the main window opens them (MyInstances.GetForms(), shown modally): body
+''' The tool dialogs as the main window opens them (My.Forms, shown modally): body
 ''' loads, the unit converter, DXF import, and the section properties calculator.
 ''' </summary>
 Public Class ToolFormsTests
 
     ''' <summary>The dialogs open over the main window, so each test starts with it shown.</summary>
     Public Sub New()
-        Dim main As frmMain = MyInstances.GetForms().MainForm
+        Dim main As frmMain = ZalroVio.My.Forms.frmMain
         If main.Visible Then Exit Sub
         ' Its first Load takes the test host's first argument for a model file and reports it missing.
         Dim closer As New Timer With {.Interval = 200}
@@ -81,7 +81,7 @@ Public Class ToolFormsTests
         Model.RunAnalysis()
         Assert.Equal(0, Model.RESULTSConstraintSpringReactionsMAT(0, 1), 6)
 
-        Dim form As frmBodyLoads = MyInstances.GetForms().GetLoadCaseForm()
+        Dim form As frmBodyLoads = ZalroVio.My.Forms.frmBodyLoads
         WhileShown(form, Sub()
                              form.AccelYTextBox.Text = "-9,81"
                              form.ValidateChildren()
@@ -95,7 +95,7 @@ Public Class ToolFormsTests
 
     <Fact>
     Public Sub ConverterTurnsMetresIntoCentimetresAndKilogramsIntoGrams()
-        Dim form As FrmUnits22 = MyInstances.GetForms().GetOptionsForm()
+        Dim form As FrmUnits22 = ZalroVio.My.Forms.FrmUnits22
         WhileShown(form, Sub()
                              form.LengthRadio.Checked = True
                              form.SourceUnitCombo.SelectedItem = "Meter [m]"
@@ -112,13 +112,13 @@ Public Class ToolFormsTests
     Private Shared Sub ImportDxf(dxf As String, newModel As Boolean)
         Dim fileName As String = Path.Combine(Path.GetTempPath(), "toolforms-test.dxf")
         File.WriteAllText(fileName, dxf.Replace("|", vbCrLf))
-        Dim form As FrmImportDXF = MyInstances.GetForms().OptionsForm
+        Dim form As FrmImportDXF = ZalroVio.My.Forms.FrmImportDXF
         WhileShown(form, Sub()
                              form.LineCheckBox.Checked = newModel
                              AnswerFileDialog(fileName)
                              form.BrowseButton.PerformClick()
                          End Sub)
-        Assert.True(MyInstances.GetForms().MainForm.Enabled)
+        Assert.True(ZalroVio.My.Forms.frmMain.Enabled)
     End Sub
 
     Private Const ThreeLines As String =
@@ -149,7 +149,7 @@ Public Class ToolFormsTests
     <Fact>
     Public Sub CalculatorPutsRectangleAreaAndInertiaIntoTheSectionsDialog()
         Model = New ModelStructure()
-        Dim sections As frmMaterialsSections = MyInstances.GetForms().GetProjectSettingsForm()
+        Dim sections As frmMaterialsSections = ZalroVio.My.Forms.frmMaterialsSections
         WhileShown(sections, Sub()
                                  Dim poll As New Timer With {.Interval = 200}
                                  AddHandler poll.Tick, Sub()

@@ -17,7 +17,7 @@ Public Class UpdateCheckTests
         free.Start()
         Dim port As Integer = CType(free.LocalEndpoint, IPEndPoint).Port
         free.Stop()
-        Dim installed As Version = MyInstances.GetApplication().Info.Version
+        Dim installed As Version = ZalroVio.My.Application.Info.Version
         Dim server As HttpListener = UpdateServer.Program.Start(port, {New Version(installed.Major, installed.Minor + 1, 0, 0).ToString()})
         Dim settings = Global.ZalroVio.My.MySettings.Default
         Dim rootUrl As String = settings.App_CompanyRootURL
