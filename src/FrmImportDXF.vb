@@ -193,6 +193,6 @@ Public Class FrmImportDXF
     End Sub
 
     Private Sub HelpButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpButton.Click
-        Help.ShowHelp(Me.ParentForm, ProjectSettingsModule.Settings.App_HelpFile, HelpNavigator.Topic, "shport_dxfmodel_data.html")
+        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, "shport_dxfmodel_data.html")
     End Sub
 End Class

@@ -74,9 +74,9 @@ Partial Public Class FrmResults
             If ModelAndAnalysis.Model.Element(IndElement - 1).HingeI = False Then
                 colortoshowhingeatjtext = fbcolor
             Else
-                colortoshowhingeatjtext = ProjectSettingsModule.Settings.App_ColorHingeDOF
+                colortoshowhingeatjtext = My.Settings.App_ColorHingeDOF
             End If
-            If ProjectSettingsModule.Settings.Results_AnalysisReportUseColors = False Then colortoshowhingeatjtext = fbcolor
+            If My.Settings.Results_AnalysisReportUseColors = False Then colortoshowhingeatjtext = fbcolor
             ColorText.AppendFormattedText(MyRichTextBox, Nibase.PadLeft(padding), fntCourNew10, fgcolor, colortoshowhingeatjtext, HorizontalAlignment.Left, False)
 
             linestrja = IndElement.ToString + ")"
@@ -88,9 +88,9 @@ Partial Public Class FrmResults
             If ModelAndAnalysis.Model.Element(IndElement - 1).HingeJ = False Then
                 colortoshowhingeatjtext = fbcolor
             Else
-                colortoshowhingeatjtext = ProjectSettingsModule.Settings.App_ColorHingeDOF
+                colortoshowhingeatjtext = My.Settings.App_ColorHingeDOF
             End If
-            If ProjectSettingsModule.Settings.Results_AnalysisReportUseColors = False Then colortoshowhingeatjtext = fbcolor
+            If My.Settings.Results_AnalysisReportUseColors = False Then colortoshowhingeatjtext = fbcolor
             ColorText.AppendFormattedText(MyRichTextBox, Mj.PadLeft(padding), fntCourNewUL10, fgcolor, colortoshowhingeatjtext, HorizontalAlignment.Left, False)
 
         Next IndElement
@@ -100,19 +100,19 @@ Partial Public Class FrmResults
 
         ' These notes describe the sign convention of the local diagrams as set in the Results
         ' tab. They are written only when diagrams are turned on.
-        If ProjectSettingsModule.Settings.Results_ElementLocalForcesAsDiagrams Then
+        If My.Settings.Results_ElementLocalForcesAsDiagrams Then
             ColorText.AppendFormattedText(MyRichTextBox, "Local diagrams in this document are in accordance with your Results tab preferences.", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
-            If ProjectSettingsModule.Settings.DrawNVM_AxialPositiveInTension Then
+            If My.Settings.DrawNVM_AxialPositiveInTension Then
                 ColorText.AppendFormattedText(MyRichTextBox, "Axial positive in tension.", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
             Else
                 ColorText.AppendFormattedText(MyRichTextBox, "Axial positive in compression.", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
             End If
-            If ProjectSettingsModule.Settings.DrawNVM_ShearPositiveClockwise Then
+            If My.Settings.DrawNVM_ShearPositiveClockwise Then
                 ColorText.AppendFormattedText(MyRichTextBox, "Shear positive clockwise.", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
             Else
                 ColorText.AppendFormattedText(MyRichTextBox, "Shear positive counter clockwise.", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
             End If
-            If ProjectSettingsModule.Settings.DrawNVM_MomentPositiveBottomFiberTension Then
+            If My.Settings.DrawNVM_MomentPositiveBottomFiberTension Then
                 ColorText.AppendFormattedText(MyRichTextBox, "Moment positive bottom fiber tension.", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
             Else
                 ColorText.AppendFormattedText(MyRichTextBox, "Moment positive top fiber tension.", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
@@ -123,16 +123,16 @@ Partial Public Class FrmResults
         End If
 
         ' The notes print the decimal settings in effect when the report was built.
-        ColorText.AppendFormattedText(MyRichTextBox, "Force decimals shown in this dialog box are set to " & ProjectSettingsModule.Settings.Decimals_Force & ".", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
+        ColorText.AppendFormattedText(MyRichTextBox, "Force decimals shown in this dialog box are set to " & My.Settings.Decimals_Force & ".", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
 
-        ColorText.AppendFormattedText(MyRichTextBox, "Moment decimals shown in this dialog box are set to " & ProjectSettingsModule.Settings.Decimals_Moment & ".", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
+        ColorText.AppendFormattedText(MyRichTextBox, "Moment decimals shown in this dialog box are set to " & My.Settings.Decimals_Moment & ".", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
 
-        If ProjectSettingsModule.Settings.Results_AnalysisReportUseColors = True Then
+        If My.Settings.Results_AnalysisReportUseColors = True Then
             ColorText.AppendFormattedText(MyRichTextBox, "Color printouts for this report are turned on.", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
             ' The legend shows the word hinge on the hinge color, the same background used on
             ' hinged element ends.
             ColorText.AppendFormattedText(MyRichTextBox, "Element hinge", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, False)
-            colortoshowhingeatjtext = ProjectSettingsModule.Settings.App_ColorHingeDOF
+            colortoshowhingeatjtext = My.Settings.App_ColorHingeDOF
             ColorText.AppendFormattedText(MyRichTextBox, "(hinge)", fntItali, fgcolor, colortoshowhingeatjtext, HorizontalAlignment.Left, False)
         End If
 
@@ -166,9 +166,9 @@ Partial Public Class FrmResults
         ' column 2 is rotation, and rotation uses its own decimal setting. This pass only
         ' measures the widest value so the header can be padded before any row.
         For i As Integer = 1 To ModelAndAnalysis.Model.GetNodeCount()
-            DxS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 0), ProjectSettingsModule.Settings.Decimals_Displacement)
-            DyS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 1), ProjectSettingsModule.Settings.Decimals_Displacement)
-            RzS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 2), ProjectSettingsModule.Settings.Decimals_Rotation)
+            DxS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 0), My.Settings.Decimals_Displacement)
+            DyS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 1), My.Settings.Decimals_Displacement)
+            RzS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 2), My.Settings.Decimals_Rotation)
             maxCharLen = Math.Max(Math.Max(DxS.Length, DyS.Length), maxCharLen)
             maxCharLen = Math.Max(RzS.Length, maxCharLen)
         Next i
@@ -182,9 +182,9 @@ Partial Public Class FrmResults
             Dim LineStr As String
 
             LineStr = i.ToString
-            DxS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 0), ProjectSettingsModule.Settings.Decimals_Displacement)
-            DyS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 1), ProjectSettingsModule.Settings.Decimals_Displacement)
-            RzS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 2), ProjectSettingsModule.Settings.Decimals_Rotation)
+            DxS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 0), My.Settings.Decimals_Displacement)
+            DyS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 1), My.Settings.Decimals_Displacement)
+            RzS = NumberFormatter.RoundOffString(ModelAndAnalysis.Model.RESULTSNodesDisplacementsMAT.Item(i - 1, 2), My.Settings.Decimals_Rotation)
 
             ColorText.AppendFormattedText(MyRichTextBox, LineStr.PadLeft(padding), fntCourNew10, fgcolor, fbcolor, HorizontalAlignment.Left, True)
 
@@ -195,39 +195,39 @@ Partial Public Class FrmResults
             If ModelAndAnalysis.Model.Spring(i - 1).DXStif = 0 AndAlso Not ModelAndAnalysis.Model.Constraint(i - 1).DXCon Then
                 ColorToShow = fbcolor
             ElseIf ModelAndAnalysis.Model.Constraint(i - 1).DXCon Then
-                ColorToShow = ProjectSettingsModule.Settings.App_ColorConstrainedDOF
+                ColorToShow = My.Settings.App_ColorConstrainedDOF
             Else
                 ' If there is nothing constrained and there is spring with simple support
                 If Not ModelAndAnalysis.Model.Spring(i - 1).DXStif = 0 Then
-                    ColorToShow = ProjectSettingsModule.Settings.App_ColorSpringDOF
+                    ColorToShow = My.Settings.App_ColorSpringDOF
                 End If
             End If
             ' This must follow the color choice so that turning colors off always wins.
-            If ProjectSettingsModule.Settings.Results_AnalysisReportUseColors = False Then ColorToShow = fbcolor
+            If My.Settings.Results_AnalysisReportUseColors = False Then ColorToShow = fbcolor
             ColorText.AppendFormattedText(MyRichTextBox, DxS.PadLeft(padding), fntCourNew10, fgcolor, ColorToShow, HorizontalAlignment.Left, False)
             If ModelAndAnalysis.Model.Spring(i - 1).DYStif = 0 AndAlso Not ModelAndAnalysis.Model.Constraint(i - 1).DYCon Then
                 ColorToShow = fbcolor
             ElseIf ModelAndAnalysis.Model.Constraint(i - 1).DYCon Then
-                ColorToShow = ProjectSettingsModule.Settings.App_ColorConstrainedDOF
+                ColorToShow = My.Settings.App_ColorConstrainedDOF
             Else
                 ' If there is nothing constrained and there is spring with simple support
                 If Not ModelAndAnalysis.Model.Spring(i - 1).DYStif = 0 Then
-                    ColorToShow = ProjectSettingsModule.Settings.App_ColorSpringDOF
+                    ColorToShow = My.Settings.App_ColorSpringDOF
                 End If
             End If
-            If ProjectSettingsModule.Settings.Results_AnalysisReportUseColors = False Then ColorToShow = fbcolor
+            If My.Settings.Results_AnalysisReportUseColors = False Then ColorToShow = fbcolor
             ColorText.AppendFormattedText(MyRichTextBox, DyS.PadLeft(padding), fntCourNew10, fgcolor, ColorToShow, HorizontalAlignment.Left, False)
             If ModelAndAnalysis.Model.Spring(i - 1).RZStif = 0 AndAlso Not ModelAndAnalysis.Model.Constraint(i - 1).RZCon Then
                 ColorToShow = fbcolor
             ElseIf ModelAndAnalysis.Model.Constraint(i - 1).RZCon Then
-                ColorToShow = ProjectSettingsModule.Settings.App_ColorConstrainedDOF
+                ColorToShow = My.Settings.App_ColorConstrainedDOF
             Else
                 ' If there is nothing constrained and there is spring with simple support
                 If Not ModelAndAnalysis.Model.Spring(i - 1).RZStif = 0 Then
-                    ColorToShow = ProjectSettingsModule.Settings.App_ColorSpringDOF
+                    ColorToShow = My.Settings.App_ColorSpringDOF
                 End If
             End If
-            If ProjectSettingsModule.Settings.Results_AnalysisReportUseColors = False Then ColorToShow = fbcolor
+            If My.Settings.Results_AnalysisReportUseColors = False Then ColorToShow = fbcolor
             ColorText.AppendFormattedText(MyRichTextBox, RzS.PadLeft(padding), fntCourNew10, fgcolor, ColorToShow, HorizontalAlignment.Left, False)
 
         Next i
@@ -235,18 +235,18 @@ Partial Public Class FrmResults
         MyRichTextBox.AppendText(vbNewLine)
 
         ColorText.AppendFormattedText(MyRichTextBox, "Decimals shown for nodal displacements and rotations", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
-        ColorText.AppendFormattedText(MyRichTextBox, "Displacement decimals are set to " & ProjectSettingsModule.Settings.Decimals_Displacement & ".", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
-        ColorText.AppendFormattedText(MyRichTextBox, "Rotation decimals are set to " & ProjectSettingsModule.Settings.Decimals_Rotation & ".", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
+        ColorText.AppendFormattedText(MyRichTextBox, "Displacement decimals are set to " & My.Settings.Decimals_Displacement & ".", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
+        ColorText.AppendFormattedText(MyRichTextBox, "Rotation decimals are set to " & My.Settings.Decimals_Rotation & ".", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
 
-        If ProjectSettingsModule.Settings.Results_AnalysisReportUseColors = True Then
+        If My.Settings.Results_AnalysisReportUseColors = True Then
             ColorText.AppendFormattedText(MyRichTextBox, "Color printouts for this report are turned on.", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, True)
             ' Single spaces keep the legend entries apart, since each entry is appended
             ' without a new line.
             ColorText.AppendFormattedText(MyRichTextBox, " ", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, False)
-            ColorToShow = ProjectSettingsModule.Settings.App_ColorConstrainedDOF
+            ColorToShow = My.Settings.App_ColorConstrainedDOF
             ColorText.AppendFormattedText(MyRichTextBox, "(constrained)", fntItali, fgcolor, ColorToShow, HorizontalAlignment.Left, False)
             ColorText.AppendFormattedText(MyRichTextBox, " ", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, False)
-            ColorToShow = ProjectSettingsModule.Settings.App_ColorSpringDOF
+            ColorToShow = My.Settings.App_ColorSpringDOF
             ColorText.AppendFormattedText(MyRichTextBox, "(spring)", fntItali, fgcolor, ColorToShow, HorizontalAlignment.Left, False)
         End If
 
@@ -474,13 +474,13 @@ Partial Public Class FrmResults
         ' Settings.
         Select Case UpDownNumericControl.Name
             Case NumDecimalsDisplacement.Name
-                ProjectSettingsModule.Settings.Decimals_Displacement = NumDecimalsDisplacement.Value
+                My.Settings.Decimals_Displacement = NumDecimalsDisplacement.Value
             Case NumDecimalsRotation.Name
-                ProjectSettingsModule.Settings.Decimals_Rotation = NumDecimalsRotation.Value
+                My.Settings.Decimals_Rotation = NumDecimalsRotation.Value
             Case NumDecimalsForce.Name
-                ProjectSettingsModule.Settings.Decimals_Force = NumDecimalsForce.Value
+                My.Settings.Decimals_Force = NumDecimalsForce.Value
             Case NumDecimalsMoment.Name
-                ProjectSettingsModule.Settings.Decimals_Moment = NumDecimalsMoment.Value
+                My.Settings.Decimals_Moment = NumDecimalsMoment.Value
         End Select
 
         ' Only the tab that is selected now is rebuilt here. Displacement and rotation
@@ -563,7 +563,7 @@ Partial Public Class FrmResults
         If JustLoadedForm = True Then Exit Sub
 
         ' Store whether the report uses colors.
-        ProjectSettingsModule.Settings.Results_AnalysisReportUseColors = RadResultLoadCombinationInternalForces.Checked
+        My.Settings.Results_AnalysisReportUseColors = RadResultLoadCombinationInternalForces.Checked
 
         ' Rebuild the report
         BuildReport()
@@ -608,8 +608,8 @@ Partial Public Class FrmResults
     Private Sub OnElementForcesDiagramToggled(ByVal sender As Object, ByVal e As EventArgs) Handles RadSectionPropsActive.CheckedChanged
         If JustLoadedForm = True Then Exit Sub
 
-        ProjectSettingsModule.Settings.Results_ElementLocalForcesAsDiagrams = RadSectionPropsActive.Checked
-        If ProjectSettingsModule.Settings.Results_ElementLocalForcesAsDiagrams Then
+        My.Settings.Results_ElementLocalForcesAsDiagrams = RadSectionPropsActive.Checked
+        If My.Settings.Results_ElementLocalForcesAsDiagrams Then
             PnlCrossSectionPic.Visible = False
             PnlSection.Visible = True
             PnlSection.Refresh()
@@ -624,23 +624,23 @@ Partial Public Class FrmResults
     Private Sub ShowHelpOverview(ByVal sender As Object, ByVal e As EventArgs) Handles BtnInternalForcesColor.Click
         ' Help topics open from the help file named in the settings, with the parent form as
         ' owner.
-        Help.ShowHelp(Me.ParentForm, ProjectSettingsModule.Settings.App_HelpFile, HelpNavigator.Topic, "Results_Overview.htm")
+        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, "Results_Overview.htm")
     End Sub
 
     Private Sub ShowHelpDisplacements(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSelectMatColor.Click
-        Help.ShowHelp(Me.ParentForm, ProjectSettingsModule.Settings.App_HelpFile, HelpNavigator.Topic, "Results_Displacements.htm")
+        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, "Results_Displacements.htm")
     End Sub
 
     Private Sub ShowHelpEndForces(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSelectProfileColor.Click
-        Help.ShowHelp(Me.ParentForm, ProjectSettingsModule.Settings.App_HelpFile, HelpNavigator.Topic, "Results_EndForces.htm")
+        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, "Results_EndForces.htm")
     End Sub
 
     Private Sub ShowHelpReactions(ByVal sender As Object, ByVal e As EventArgs) Handles BtnShowNodalDispResults.Click
-        Help.ShowHelp(Me.ParentForm, ProjectSettingsModule.Settings.App_HelpFile, HelpNavigator.Topic, "Results_Reactions.htm")
+        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, "Results_Reactions.htm")
     End Sub
 
     Private Sub ShowHelpSettings(ByVal sender As Object, ByVal e As EventArgs) Handles BtnResultsDiagramsColor.Click
-        Help.ShowHelp(Me.ParentForm, ProjectSettingsModule.Settings.App_HelpFile, HelpNavigator.Topic, "Results_Settings.htm")
+        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, "Results_Settings.htm")
     End Sub
 
     Private Sub HandleGridCellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)

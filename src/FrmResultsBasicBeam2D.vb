@@ -186,18 +186,18 @@ Partial Public Class FrmResults
             SumInertiaM = SumInertiaM + __MIxOrigin + __MIyOrigin
 
 
-            DgvInternalForcesGlobal.Rows.Add(NumberFormatter.FormatDecimals(__Fx_Wi, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-                NumberFormatter.FormatDecimals(__Fx_Iow, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-                NumberFormatter.FormatDecimals(__Fx_i, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-                NumberFormatter.FormatDecimals(__Fx_j, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-                NumberFormatter.FormatDecimals(__Ftotalx, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-                NumberFormatter.FormatDecimals(__Fy_Wi, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-                NumberFormatter.FormatDecimals(__Fy_Iow, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-                NumberFormatter.FormatDecimals(__Fy_i, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-                NumberFormatter.FormatDecimals(__Fy_j, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-                NumberFormatter.FormatDecimals(__Ftotaly, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-                NumberFormatter.FormatDecimals(__MomentSumI, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment)),
-                NumberFormatter.FormatDecimals(__MomentSumJ, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment)))
+            DgvInternalForcesGlobal.Rows.Add(NumberFormatter.FormatDecimals(__Fx_Wi, Convert.ToInt32(My.Settings.Decimals_Force)),
+                NumberFormatter.FormatDecimals(__Fx_Iow, Convert.ToInt32(My.Settings.Decimals_Force)),
+                NumberFormatter.FormatDecimals(__Fx_i, Convert.ToInt32(My.Settings.Decimals_Force)),
+                NumberFormatter.FormatDecimals(__Fx_j, Convert.ToInt32(My.Settings.Decimals_Force)),
+                NumberFormatter.FormatDecimals(__Ftotalx, Convert.ToInt32(My.Settings.Decimals_Force)),
+                NumberFormatter.FormatDecimals(__Fy_Wi, Convert.ToInt32(My.Settings.Decimals_Force)),
+                NumberFormatter.FormatDecimals(__Fy_Iow, Convert.ToInt32(My.Settings.Decimals_Force)),
+                NumberFormatter.FormatDecimals(__Fy_i, Convert.ToInt32(My.Settings.Decimals_Force)),
+                NumberFormatter.FormatDecimals(__Fy_j, Convert.ToInt32(My.Settings.Decimals_Force)),
+                NumberFormatter.FormatDecimals(__Ftotaly, Convert.ToInt32(My.Settings.Decimals_Force)),
+                NumberFormatter.FormatDecimals(__MomentSumI, Convert.ToInt32(My.Settings.Decimals_Moment)),
+                NumberFormatter.FormatDecimals(__MomentSumJ, Convert.ToInt32(My.Settings.Decimals_Moment)))
 
 
             '############################################################################
@@ -227,21 +227,21 @@ Partial Public Class FrmResults
         DgvNodalDisp.Rows.Clear()
         ' The rows are added in the order nodal loads, element loads, inertia, reactions,
         ' total. The header captions set below at rows 0 to 4 depend on this order.
-        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumFXj, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-            NumberFormatter.FormatDecimals(SumFYj, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-            NumberFormatter.FormatDecimals(SumMZj, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment)))
-        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumFX, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-            NumberFormatter.FormatDecimals(SumFY, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-            NumberFormatter.FormatDecimals(SumM, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment)))
-        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumInertiaFX, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-            NumberFormatter.FormatDecimals(SumInertiaFY, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-            NumberFormatter.FormatDecimals(SumInertiaM, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment)))
-        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumFXi, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-            NumberFormatter.FormatDecimals(SumFYi, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-            NumberFormatter.FormatDecimals(SumMZi, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment)))
-        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumForceX, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-            NumberFormatter.FormatDecimals(SumForceY, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force)),
-            NumberFormatter.FormatDecimals(SumMoment, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment)))
+        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumFXj, Convert.ToInt32(My.Settings.Decimals_Force)),
+            NumberFormatter.FormatDecimals(SumFYj, Convert.ToInt32(My.Settings.Decimals_Force)),
+            NumberFormatter.FormatDecimals(SumMZj, Convert.ToInt32(My.Settings.Decimals_Moment)))
+        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumFX, Convert.ToInt32(My.Settings.Decimals_Force)),
+            NumberFormatter.FormatDecimals(SumFY, Convert.ToInt32(My.Settings.Decimals_Force)),
+            NumberFormatter.FormatDecimals(SumM, Convert.ToInt32(My.Settings.Decimals_Moment)))
+        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumInertiaFX, Convert.ToInt32(My.Settings.Decimals_Force)),
+            NumberFormatter.FormatDecimals(SumInertiaFY, Convert.ToInt32(My.Settings.Decimals_Force)),
+            NumberFormatter.FormatDecimals(SumInertiaM, Convert.ToInt32(My.Settings.Decimals_Moment)))
+        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumFXi, Convert.ToInt32(My.Settings.Decimals_Force)),
+            NumberFormatter.FormatDecimals(SumFYi, Convert.ToInt32(My.Settings.Decimals_Force)),
+            NumberFormatter.FormatDecimals(SumMZi, Convert.ToInt32(My.Settings.Decimals_Moment)))
+        DgvNodalDisp.Rows.Add(NumberFormatter.FormatDecimals(SumForceX, Convert.ToInt32(My.Settings.Decimals_Force)),
+            NumberFormatter.FormatDecimals(SumForceY, Convert.ToInt32(My.Settings.Decimals_Force)),
+            NumberFormatter.FormatDecimals(SumMoment, Convert.ToInt32(My.Settings.Decimals_Moment)))
         DgvNodalDisp.Rows(0).HeaderCell.Value = StringTable.GetString(-1870175724)
         DgvNodalDisp.Rows(1).HeaderCell.Value = StringTable.GetString(-1870183969)
         DgvNodalDisp.Rows(2).HeaderCell.Value = StringTable.GetString(-1870143444)
@@ -348,9 +348,9 @@ Partial Public Class FrmResults
         ' characters gives 16, and one of 15 gives 17.
         Dim MaxLength As Integer = 0
         For I = 1 To ModelAndAnalysis.Model.GetNodeCount()
-            Dim MyNodeViewString As String = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 0), Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force))
-            Dim MyNodeHtmlString2 As String = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 1), Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force))
-            Dim MyNodeHtmlString3 As String = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 2), Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment))
+            Dim MyNodeViewString As String = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 0), Convert.ToInt32(My.Settings.Decimals_Force))
+            Dim MyNodeHtmlString2 As String = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 1), Convert.ToInt32(My.Settings.Decimals_Force))
+            Dim MyNodeHtmlString3 As String = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 2), Convert.ToInt32(My.Settings.Decimals_Moment))
             MaxLength = Math.Max(MaxLength, Math.Max(MyNodeViewString.Length, MyNodeHtmlString2.Length))
             MaxLength = Math.Max(MyNodeHtmlString3.Length, MaxLength)
         Next
@@ -366,17 +366,17 @@ Partial Public Class FrmResults
             ' A DOF prints a value only if it is constrained or has nonzero spring stiffness.
             ' Otherwise the cell stays blank.
             If ModelAndAnalysis.Model.Constraint(I - 1).DXCon = True OrElse ModelAndAnalysis.Model.Spring(I - 1).DXStif <> 0 Then
-                __RXString = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 0), Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force))
+                __RXString = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 0), Convert.ToInt32(My.Settings.Decimals_Force))
             Else
                 __RXString = String.Empty
             End If
             If ModelAndAnalysis.Model.Constraint(I - 1).DYCon = True OrElse ModelAndAnalysis.Model.Spring(I - 1).DYStif <> 0 Then
-                __RYString = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 1), Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Force))
+                __RYString = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 1), Convert.ToInt32(My.Settings.Decimals_Force))
             Else
                 __RYString = String.Empty
             End If
             If ModelAndAnalysis.Model.Constraint(I - 1).RZCon = True OrElse ModelAndAnalysis.Model.Spring(I - 1).RZStif <> 0 Then
-                __RZString = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 2), Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Moment))
+                __RZString = NumberFormatter.FormatDecimals(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT(I - 1, 2), Convert.ToInt32(My.Settings.Decimals_Moment))
             Else
                 __RZString = String.Empty
             End If
@@ -395,15 +395,15 @@ Partial Public Class FrmResults
                 ColorValue = ForeColor
             Else
                 If ModelAndAnalysis.Model.Constraint(I - 1).DXCon = True Then
-                    ColorValue = ProjectSettingsModule.Settings.App_ColorConstrainedDOF
+                    ColorValue = My.Settings.App_ColorConstrainedDOF
                 ElseIf ModelAndAnalysis.Model.Spring(I - 1).DXStif <> 0 Then
-                    ColorValue = ProjectSettingsModule.Settings.App_ColorSpringDOF
+                    ColorValue = My.Settings.App_ColorSpringDOF
                 End If
 
             End If
             ' With colours turned off, every value falls back to the default fore colour,
             ' matching the legend being omitted below.
-            If Not ProjectSettingsModule.Settings.Results_AnalysisReportUseColors Then
+            If Not My.Settings.Results_AnalysisReportUseColors Then
                 ColorValue = ForeColor
             End If
             ColorText.AppendFormattedText(MyRichTextBox, __RXString.PadLeft(ColumnWidth), MyFontGeorgia, BackColor, ColorValue, System.Windows.Forms.HorizontalAlignment.Left, False)
@@ -411,13 +411,13 @@ Partial Public Class FrmResults
                 ColorValue = ForeColor
             Else
                 If ModelAndAnalysis.Model.Constraint(I - 1).DYCon = True Then
-                    ColorValue = ProjectSettingsModule.Settings.App_ColorConstrainedDOF
+                    ColorValue = My.Settings.App_ColorConstrainedDOF
                 ElseIf ModelAndAnalysis.Model.Spring(I - 1).DYStif <> 0 Then
-                    ColorValue = ProjectSettingsModule.Settings.App_ColorSpringDOF
+                    ColorValue = My.Settings.App_ColorSpringDOF
                 End If
 
             End If
-            If Not ProjectSettingsModule.Settings.Results_AnalysisReportUseColors Then
+            If Not My.Settings.Results_AnalysisReportUseColors Then
                 ColorValue = ForeColor
             End If
             ColorText.AppendFormattedText(MyRichTextBox, __RYString.PadLeft(ColumnWidth), MyFontGeorgia, BackColor, ColorValue, System.Windows.Forms.HorizontalAlignment.Left, False)
@@ -425,13 +425,13 @@ Partial Public Class FrmResults
                 ColorValue = ForeColor
             Else
                 If ModelAndAnalysis.Model.Constraint(I - 1).RZCon = True Then
-                    ColorValue = ProjectSettingsModule.Settings.App_ColorConstrainedDOF
+                    ColorValue = My.Settings.App_ColorConstrainedDOF
                 ElseIf ModelAndAnalysis.Model.Spring(I - 1).RZStif <> 0 Then
-                    ColorValue = ProjectSettingsModule.Settings.App_ColorSpringDOF
+                    ColorValue = My.Settings.App_ColorSpringDOF
                 End If
 
             End If
-            If Not ProjectSettingsModule.Settings.Results_AnalysisReportUseColors Then
+            If Not My.Settings.Results_AnalysisReportUseColors Then
                 ColorValue = ForeColor
             End If
             ColorText.AppendFormattedText(MyRichTextBox, __RZString.PadLeft(ColumnWidth), MyFontGeorgia, BackColor, ColorValue, System.Windows.Forms.HorizontalAlignment.Left, False)
@@ -442,18 +442,18 @@ Partial Public Class FrmResults
 
 
         ColorText.AppendFormattedText(MyRichTextBox, StringTable.GetString(-1870143089), NewFont, BackColor, ForeColor, System.Windows.Forms.HorizontalAlignment.Left, True)
-        ColorText.AppendFormattedText(MyRichTextBox, StringTable.GetString(-1870143162) & ProjectSettingsModule.Settings.Decimals_Force & StringTable.GetString(-1870143142), NewFont, BackColor, ForeColor, System.Windows.Forms.HorizontalAlignment.Left, True)
-        ColorText.AppendFormattedText(MyRichTextBox, StringTable.GetString(-1870143116) & ProjectSettingsModule.Settings.Decimals_Moment & StringTable.GetString(-1870143142), NewFont, BackColor, ForeColor, System.Windows.Forms.HorizontalAlignment.Left, True)
+        ColorText.AppendFormattedText(MyRichTextBox, StringTable.GetString(-1870143162) & My.Settings.Decimals_Force & StringTable.GetString(-1870143142), NewFont, BackColor, ForeColor, System.Windows.Forms.HorizontalAlignment.Left, True)
+        ColorText.AppendFormattedText(MyRichTextBox, StringTable.GetString(-1870143116) & My.Settings.Decimals_Moment & StringTable.GetString(-1870143142), NewFont, BackColor, ForeColor, System.Windows.Forms.HorizontalAlignment.Left, True)
 
         ' The colour legend is written only when the report uses colours, so it always matches
         ' the colouring of the table.
-        If ProjectSettingsModule.Settings.Results_AnalysisReportUseColors Then
+        If My.Settings.Results_AnalysisReportUseColors Then
             ColorText.AppendFormattedText(MyRichTextBox, StringTable.GetString(-1870143201), NewFont, BackColor, ForeColor, System.Windows.Forms.HorizontalAlignment.Left, True)
             ColorText.AppendFormattedText(MyRichTextBox, StringTable.GetString(-1870143182), NewFont, BackColor, ForeColor, System.Windows.Forms.HorizontalAlignment.Left, False)
-            ColorValue = ProjectSettingsModule.Settings.App_ColorConstrainedDOF
+            ColorValue = My.Settings.App_ColorConstrainedDOF
             ColorText.AppendFormattedText(MyRichTextBox, StringTable.GetString(-1870160178), NewFont, BackColor, ColorValue, System.Windows.Forms.HorizontalAlignment.Left, False)
             ColorText.AppendFormattedText(MyRichTextBox, StringTable.GetString(-1870160168), NewFont, BackColor, ForeColor, System.Windows.Forms.HorizontalAlignment.Left, False)
-            ColorValue = ProjectSettingsModule.Settings.App_ColorSpringDOF
+            ColorValue = My.Settings.App_ColorSpringDOF
             ColorText.AppendFormattedText(MyRichTextBox, StringTable.GetString(-1870160148), NewFont, BackColor, ColorValue, System.Windows.Forms.HorizontalAlignment.Left, False)
         End If
         If ModelAndAnalysis.Model.GetNodeCount() > 10 Then

@@ -42,7 +42,7 @@ Friend Module ModelRenderer
         End With
         ' A new bitmap starts fully transparent, so it is cleared to the background before any
         ' layer is drawn.
-        AppState.DrawSurface.Clear(ProjectSettingsModule.Settings().ColorsGeneral_Background)
+        AppState.DrawSurface.Clear(My.Settings().ColorsGeneral_Background)
         DrawLoadCase(AppState.DrawSurface, view, tool)
 
         ' The surface is released once the frame is complete; AppState.DrawBitmap keeps the image.
@@ -115,9 +115,9 @@ Friend Module ModelRenderer
     Public Sub DrawCaseTitle(g As Graphics, view As AppState.ViewState, tool As AppState.ExportOptions)
         'Draws the title with the name of current view
         Dim g_W As Integer = CInt(g.VisibleClipBounds.Width)
-        Dim fStrTitle As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_PictureTitle), _
+        Dim fStrTitle As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_PictureTitle), _
                                   FontStyle.Bold)
-        Dim SolBrushTitle As New SolidBrush(ProjectSettingsModule.Settings().ColorsModel_Elements)
+        Dim SolBrushTitle As New SolidBrush(My.Settings().ColorsModel_Elements)
         Dim strTitle As String = String.Empty
         Select Case tool
             Case AppState.ExportOptions.Model
@@ -146,13 +146,13 @@ Friend Module ModelRenderer
     Public Sub DrawAxes(g As Graphics, view As AppState.ViewState)
         'Draws the global X and Y axes at the origin of the model
         Dim g_H As Integer = CInt(g.VisibleClipBounds.Height)
-        Dim fStrAxes As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_Axes), FontStyle.Bold)
-        Dim SolBrushText As New SolidBrush(ProjectSettingsModule.Settings().ColorsGeneral_Axes)
-        Dim SolBrushFill As New SolidBrush(ProjectSettingsModule.Settings().ColorsGeneral_Axes)
+        Dim fStrAxes As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_Axes), FontStyle.Bold)
+        Dim SolBrushText As New SolidBrush(My.Settings().ColorsGeneral_Axes)
+        Dim SolBrushFill As New SolidBrush(My.Settings().ColorsGeneral_Axes)
         ' The arrowheads are filled with the axis colour at alpha 110.
         SolBrushFill.Color = Color.FromArgb(110, SolBrushText.Color.R, SolBrushText.Color.G, SolBrushText.Color.B)
-        Dim ArrowPen As New Pen(ProjectSettingsModule.Settings().ColorsGeneral_Axes)
-        Dim AxisPen As New Pen(ProjectSettingsModule.Settings().ColorsGeneral_Axes)
+        Dim ArrowPen As New Pen(My.Settings().ColorsGeneral_Axes)
+        Dim AxisPen As New Pen(My.Settings().ColorsGeneral_Axes)
         AxisPen.Width = 1.6F
         Dim AxisLength As Integer = 75
         Dim AxisTail As Integer = 10
@@ -160,7 +160,7 @@ Friend Module ModelRenderer
         Dim ArrowHalfWidth As Integer = 5
         Dim AxisTotal As Integer = AxisLength + ArrowLength
 
-        If ProjectSettingsModule.Settings().DrawGeneral_ShowAxes Then
+        If My.Settings().DrawGeneral_ShowAxes Then
             Dim ptsX(3) As PointF
             ' X head: tip at 90 px (75 shaft + 15 head), with the base 5 px to either side at 75
             ' px. ptsX(3) repeats the tip so DrawLines outlines the whole triangle.
@@ -220,9 +220,9 @@ Friend Module ModelRenderer
     ''' </summary>
     Public Sub DrawAcceleration(g As Graphics, view As AppState.ViewState)
         'Draws the acceleration arrow in the upper right corner of the drawing area
-        Dim fStrAcc As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_Acceleration), FontStyle.Bold)
-        Dim SolBrush7 As New SolidBrush(ProjectSettingsModule.Settings().ColorsModel_Acceleration)
-        Dim SolBrushFill As New SolidBrush(ProjectSettingsModule.Settings().ColorsModel_Acceleration)
+        Dim fStrAcc As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_Acceleration), FontStyle.Bold)
+        Dim SolBrush7 As New SolidBrush(My.Settings().ColorsModel_Acceleration)
+        Dim SolBrushFill As New SolidBrush(My.Settings().ColorsModel_Acceleration)
         SolBrushFill.Color = Color.FromArgb(180, SolBrush7.Color.R, SolBrush7.Color.G, SolBrush7.Color.B)
         Dim strAcc As String = String.Empty
         Dim pt1 As Integer = My.Forms.frmMain.picMdlScreen.Width - 40 - 18 - 75
@@ -259,8 +259,8 @@ Friend Module ModelRenderer
             Dim pointB As New Point(pt1 + 40 + 18, 0)
             ' The brush follows g.Transform, so the gradient runs along the arrow, from the
             ' background colour at the tail to the fill colour at the head.
-            Dim gradientBrush As New LinearGradientBrush(pointA, pointB, ProjectSettingsModule.Settings().ColorsGeneral_Background, SolBrushFill.Color)
-            If ProjectSettingsModule.Settings().DrawModel_AccelShowVectors Then
+            Dim gradientBrush As New LinearGradientBrush(pointA, pointB, My.Settings().ColorsGeneral_Background, SolBrushFill.Color)
+            If My.Settings().DrawModel_AccelShowVectors Then
                 g.FillPath(gradientBrush, myCurve)
             End If
 
@@ -276,7 +276,7 @@ Friend Module ModelRenderer
             ' with −vA, the text then sits beyond the tip.
             Dim New_Acc_point_text As TwoDPoint = RotatePoint(Point_text_acc, NumberFormatter.DegToRad(vA))
 
-            If ProjectSettingsModule.Settings().DrawModel_AccelShowValues Then
+            If My.Settings().DrawModel_AccelShowValues Then
                 ' The components are printed with ToString in the current culture, not with the
                 ' configured decimals.
                 strAcc = strAcc + StringTable.GetString(-1870176648) + ModelAndAnalysis.Model.AccelerationX.ToString() + StringTable.GetString(-1870176754)
@@ -298,12 +298,12 @@ Friend Module ModelRenderer
     Public Sub DrawSupportReactions(g As Graphics, view As AppState.ViewState)
         'Draws the reactions of constraints and springs with their values, and the equilibrium sums
         Dim ForcesFigScale As Single = 3.5F
-        Dim MomentPen As New Pen(ProjectSettingsModule.Settings().ColorsF_SupportReactions)
+        Dim MomentPen As New Pen(My.Settings().ColorsF_SupportReactions)
         MomentPen.Width = ForcesFigScale
-        Dim fStrValues As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_FSupportReactions), FontStyle.Regular)
-        Dim fStrEquilibrium As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_FEquilibriumCalculations), FontStyle.Regular)
-        Dim SolBrushValues As New SolidBrush(ProjectSettingsModule.Settings().ColorsF_SupportReactions)
-        Dim SolBrushEquilibrium As New SolidBrush(ProjectSettingsModule.Settings().ColorsF_EquilibriumCalculations)
+        Dim fStrValues As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_FSupportReactions), FontStyle.Regular)
+        Dim fStrEquilibrium As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_FEquilibriumCalculations), FontStyle.Regular)
+        Dim SolBrushValues As New SolidBrush(My.Settings().ColorsF_SupportReactions)
+        Dim SolBrushEquilibrium As New SolidBrush(My.Settings().ColorsF_EquilibriumCalculations)
 
         Dim LengthMaxForce As Integer = CInt(CanvasDrawing.ToDeviceLength(0.5 * view.Results.SymbolSize, view.Transform))
         Dim LengthNF As Integer = CInt(CanvasDrawing.ToDeviceLength(0.1 * view.Results.SymbolSize, view.Transform))
@@ -311,11 +311,11 @@ Friend Module ModelRenderer
         Dim LengthOI As Double = 3.0
         Dim LengthOF As Double = 2.0
 
-        Dim ForcePen As New Pen(ProjectSettingsModule.Settings().ColorsF_SupportReactions)
+        Dim ForcePen As New Pen(My.Settings().ColorsF_SupportReactions)
         ForcePen.Width = 3.5F
-        Dim fPenExtend As New Pen(ProjectSettingsModule.Settings().ColorsF_SupportReactions)
+        Dim fPenExtend As New Pen(My.Settings().ColorsF_SupportReactions)
         fPenExtend.Width = ForcePen.Width / 2
-        Dim SolBrush1 As New SolidBrush(ProjectSettingsModule.Settings().ColorsF_SupportReactions)
+        Dim SolBrush1 As New SolidBrush(My.Settings().ColorsF_SupportReactions)
         SolBrush1.Color = Color.FromArgb(160, SolBrush1.Color.R, SolBrush1.Color.G, SolBrush1.Color.B)
 
         Dim LengthActMoment As Double = CanvasDrawing.ToDeviceLength(0.14 * view.Results.SymbolSize, view.Transform)
@@ -354,14 +354,14 @@ Friend Module ModelRenderer
                     If LengthScaleVector < AppState.DecimalPlaces Then
                         LengthScaleVector = AppState.DecimalPlaces
                     End If
-                    If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodal Then
+                    If My.Settings().DrawModel_LoadsShowNodal Then
                         ' The extra 18 px draws the arrow farther out than DrawNodalLoads draws a
                         ' load of the same size.
                         CanvasDrawing.DrawTriangleSupport(g, view.Transform, ForcePen, fPenExtend, nodeX, nodeY, CInt(-LengthScaleVector - 18), 0, angle, _
                                                           CInt(LengthScaleVector), LengthNF, LengthNI, True, SolBrush1, True)
                     End If
-                    If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodalValues Then
-                        strForce = NumberFormatter.FormatValue(Math.Abs(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(i - 1, 0)), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
+                    If My.Settings().DrawModel_LoadsShowNodalValues Then
+                        strForce = NumberFormatter.FormatValue(Math.Abs(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(i - 1, 0)), Convert.ToInt32(My.Settings().Decimals_Force))
                         ' The value goes at the arrow's tail, beyond the same 18 px, aligned
                         ' toward that side with 180 + angle.
                         CanvasDrawing.DrawRotatedText(g, view.Transform, fStrValues, SolBrushValues, nodeX, nodeY, strForce, 0, pt_fm, GetAlignmentForAngle(180 + angle), _
@@ -382,12 +382,12 @@ Friend Module ModelRenderer
                     If LengthScaleVector < AppState.DecimalPlaces Then
                         LengthScaleVector = AppState.DecimalPlaces
                     End If
-                    If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodal Then
+                    If My.Settings().DrawModel_LoadsShowNodal Then
                         CanvasDrawing.DrawTriangleSupport(g, view.Transform, ForcePen, fPenExtend, nodeX, nodeY, CInt(-LengthScaleVector - 18), 0, angle, _
                                                           CInt(LengthScaleVector), LengthNF, LengthNI, True, SolBrush1, True)
                     End If
-                    If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodalValues Then
-                        strForce = NumberFormatter.FormatValue(Math.Abs(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(i - 1, 1)), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
+                    If My.Settings().DrawModel_LoadsShowNodalValues Then
+                        strForce = NumberFormatter.FormatValue(Math.Abs(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(i - 1, 1)), Convert.ToInt32(My.Settings().Decimals_Force))
                         CanvasDrawing.DrawRotatedText(g, view.Transform, fStrValues, SolBrushValues, nodeX, nodeY, strForce, 0, pt_fm, GetAlignmentForAngle(180 + angle), _
                                                       0, CInt(sign * (LengthScaleVector + 18)))
                     End If
@@ -409,7 +409,7 @@ Friend Module ModelRenderer
                     xc = PerpenVectorrot_M.X
                     yc = PerpenVectorrot_M.Y
 
-                    If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodal Then
+                    If My.Settings().DrawModel_LoadsShowNodal Then
                         CanvasDrawing.DrawArcDevice(g, view.Transform, MomentPen, nodeX, nodeY, CInt(LengthActMoment), 0, CSng(MomentAngle))
 
                         ' Draw moment arrow head
@@ -439,8 +439,8 @@ Friend Module ModelRenderer
                         CanvasDrawing.DrawLineWithOffsetPair(g, view.Transform, MomentPen, nodeX, nodeY, CInt(xc), CInt(yc), CInt(X2_J), CInt(Y2_J))
                     End If
 
-                    If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodalValues Then
-                        strForce = NumberFormatter.FormatValue(Math.Abs(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(i - 1, 2)), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Moment))
+                    If My.Settings().DrawModel_LoadsShowNodalValues Then
+                        strForce = NumberFormatter.FormatValue(Math.Abs(ModelAndAnalysis.Model.RESULTSConstraintSpringReactionsMAT.Item(i - 1, 2)), Convert.ToInt32(My.Settings().Decimals_Moment))
                         CanvasDrawing.DrawRotatedText(g, view.Transform, fStrValues, SolBrushValues, nodeX, nodeY, strForce, 0, pt_fm, _
                                                       GetAlignmentForAngle(MomentAngle + 90 * Math.Sign(MomentAngle)), CInt(xc), CInt(yc))
                     End If
@@ -451,9 +451,9 @@ Friend Module ModelRenderer
         'Equilibrium sums
         Dim sums As Double() = ModelAndAnalysis.Model.GetTotalResultants()
         strForce = StringTable.GetString(-1870176741)
-        strForce = strForce + StringTable.GetString(-1870176705) + NumberFormatter.FormatValue(sums(0), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force)) + StringTable.GetString(-1870176754)
-        strForce = strForce + StringTable.GetString(-1870176306) + NumberFormatter.FormatValue(sums(1), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force)) + StringTable.GetString(-1870176754)
-        strForce = strForce + StringTable.GetString(-1870176291) + NumberFormatter.FormatValue(sums(2), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Moment)) + StringTable.GetString(-1870176754)
+        strForce = strForce + StringTable.GetString(-1870176705) + NumberFormatter.FormatValue(sums(0), Convert.ToInt32(My.Settings().Decimals_Force)) + StringTable.GetString(-1870176754)
+        strForce = strForce + StringTable.GetString(-1870176306) + NumberFormatter.FormatValue(sums(1), Convert.ToInt32(My.Settings().Decimals_Force)) + StringTable.GetString(-1870176754)
+        strForce = strForce + StringTable.GetString(-1870176291) + NumberFormatter.FormatValue(sums(2), Convert.ToInt32(My.Settings().Decimals_Moment)) + StringTable.GetString(-1870176754)
         ' The sums are drawn at the fixed device point (20, 70). −45 makes the text start there
         ' and run right and down. Entries 0 and 1 use force decimals; entry 2 uses moment
         ' decimals.
@@ -470,12 +470,12 @@ Friend Module ModelRenderer
         Dim index As Integer
         Dim pt_fm As PointF
         Dim g_H As Integer = CInt(g.VisibleClipBounds.Height)
-        Dim color1 As Color = Color.FromArgb(ColorText.TransparencyToByte(transparency), ProjectSettingsModule.Settings().ColorsModel_Nodes.R, _
-                                             ProjectSettingsModule.Settings().ColorsModel_Nodes.G, ProjectSettingsModule.Settings().ColorsModel_Nodes.B)
+        Dim color1 As Color = Color.FromArgb(ColorText.TransparencyToByte(transparency), My.Settings().ColorsModel_Nodes.R, _
+                                             My.Settings().ColorsModel_Nodes.G, My.Settings().ColorsModel_Nodes.B)
         Dim SolBrush As New SolidBrush(color1)
-        Dim fStrNod As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_Nodes), FontStyle.Bold)
+        Dim fStrNod As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_Nodes), FontStyle.Bold)
         ' fStrNod2 is 85 % of the node font size.
-        Dim fStrNod2 As New Font(StringTable.GetString(-1870176573), CSng(0.85 * Convert.ToDouble(ProjectSettingsModule.Settings().FontSize_Nodes)))
+        Dim fStrNod2 As New Font(StringTable.GetString(-1870176573), CSng(0.85 * Convert.ToDouble(My.Settings().FontSize_Nodes)))
         Dim imgAtt As New Imaging.ImageAttributes()
         imgAtt.SetColorKey(Color.White, Color.White, Imaging.ColorAdjustType.Default) 'Color White becomes transparent
         'Construction of the color map
@@ -491,18 +491,18 @@ Friend Module ModelRenderer
         For i As Long = 1 To ModelAndAnalysis.Model.GetNodeCount()
 
             'Draws Nodes
-            If ProjectSettingsModule.Settings().DrawModel_NodShowNodes Then
+            If My.Settings().DrawModel_NodShowNodes Then
                 CanvasDrawing.FillCircleOffset(g, view.Transform, SolBrush, ModelAndAnalysis.Model.Node(CInt(i - 1)).X, ModelAndAnalysis.Model.Node(CInt(i - 1)).Y, 2)
             End If
             'Draws Number of Nodes
-            If ProjectSettingsModule.Settings().DrawModel_NodShowNum Then
+            If My.Settings().DrawModel_NodShowNum Then
                 CanvasDrawing.DrawRotatedText(g, view.Transform, fStrNod, SolBrush, ModelAndAnalysis.Model.Node(CInt(i - 1)).X, ModelAndAnalysis.Model.Node(CInt(i - 1)).Y, _
                                               CStr(i), 0, pt_fm, Nothing, 2, 2)
             End If
             'Draws Coordinates of Nodes
-            If ProjectSettingsModule.Settings().DrawModel_NodShowCoords Then
-                Dim xval As String = NumberFormatter.FormatValue(ModelAndAnalysis.Model.Node(CInt(i - 1)).X, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Coordinate))
-                Dim yval As String = NumberFormatter.FormatValue(ModelAndAnalysis.Model.Node(CInt(i - 1)).Y, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Coordinate))
+            If My.Settings().DrawModel_NodShowCoords Then
+                Dim xval As String = NumberFormatter.FormatValue(ModelAndAnalysis.Model.Node(CInt(i - 1)).X, Convert.ToInt32(My.Settings().Decimals_Coordinate))
+                Dim yval As String = NumberFormatter.FormatValue(ModelAndAnalysis.Model.Node(CInt(i - 1)).Y, Convert.ToInt32(My.Settings().Decimals_Coordinate))
                 strText = StringTable.GetString(-1870176276) + xval + StringTable.GetString(-1870176268) + yval + StringTable.GetString(-1870176696)
                 Dim size As New SizeF()
                 Dim area As New SizeF(100, 100)
@@ -516,7 +516,7 @@ Friend Module ModelRenderer
             If CheckNodalBCAndSprings Then
 
                 'Constraint images
-                If ProjectSettingsModule.Settings().DrawModel_NodShowConstraints Then
+                If My.Settings().DrawModel_NodShowConstraints Then
                     ' The outer test guarantees at least one restraint, so exactly one of the
                     ' seven combinations below sets index. Image numbers 2 to 8 are 1-based, hence
                     ' Images(index − 1).
@@ -562,7 +562,7 @@ Friend Module ModelRenderer
                 End If
 
                 'Spring images
-                If ProjectSettingsModule.Settings().DrawModel_NodShowSprings Then
+                If My.Settings().DrawModel_NodShowSprings Then
                     If ModelAndAnalysis.Model.Spring(CInt(i - 1)).DXStif <> 0 OrElse ModelAndAnalysis.Model.Spring(CInt(i - 1)).DYStif <> 0 OrElse ModelAndAnalysis.Model.Spring(CInt(i - 1)).RZStif <> 0 Then
                         ' Each nonzero stiffness adds its own image (9, 10 or 11) in the same box,
                         ' so several springs at one node are stacked.
@@ -603,7 +603,7 @@ Friend Module ModelRenderer
                 ' Each value sets both alignments before drawing, because sf is shared. X
                 ' stiffness goes up-left of the node, Y stiffness below-left, and rotational
                 ' stiffness up-right.
-                If ProjectSettingsModule.Settings().DrawModel_NodShowSpringValues Then
+                If My.Settings().DrawModel_NodShowSpringValues Then
                     If ModelAndAnalysis.Model.Spring(CInt(i - 1)).DXStif <> 0 OrElse ModelAndAnalysis.Model.Spring(CInt(i - 1)).DYStif <> 0 OrElse ModelAndAnalysis.Model.Spring(CInt(i - 1)).RZStif <> 0 Then
                         If ModelAndAnalysis.Model.Spring(CInt(i - 1)).DXStif <> 0 Then
                             strText = CStr(ModelAndAnalysis.Model.Spring(CInt(i - 1)).DXStif)
@@ -642,15 +642,15 @@ Friend Module ModelRenderer
     Public Sub DrawElements(g As Graphics, view As AppState.ViewState, transparency As Integer)
         ' Draws elements and hinges, according to the model, current zoom and draw options
         Dim g_H As Integer = CInt(g.VisibleClipBounds.Height)
-        Dim ElementPen As New Pen(ProjectSettingsModule.Settings().ColorsModel_Elements)
+        Dim ElementPen As New Pen(My.Settings().ColorsModel_Elements)
         ElementPen.Width = 2.0F
         ElementPen.Color = Color.FromArgb(ColorText.TransparencyToByte(transparency), ElementPen.Color.R, ElementPen.Color.G, ElementPen.Color.B)
-        Dim lx As New Pen(ProjectSettingsModule.Settings().ColorsModel_Elements)
+        Dim lx As New Pen(My.Settings().ColorsModel_Elements)
         lx.Color = Color.FromArgb(ColorText.TransparencyToByte(transparency), lx.Color.R, lx.Color.G, lx.Color.B)
-        Dim SolBrush As New SolidBrush(ProjectSettingsModule.Settings().ColorsModel_Elements)
+        Dim SolBrush As New SolidBrush(My.Settings().ColorsModel_Elements)
         SolBrush.Color = Color.FromArgb(ColorText.TransparencyToByte(transparency), SolBrush.Color.R, SolBrush.Color.G, SolBrush.Color.B)
-        Dim SolBrush5 As New SolidBrush(ProjectSettingsModule.Settings().ColorsGeneral_Background)
-        Dim fStrEle As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_Elements))
+        Dim SolBrush5 As New SolidBrush(My.Settings().ColorsGeneral_Background)
+        Dim fStrEle As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_Elements))
 
         Dim NodI, NodJ As Long
         Dim ptelementInitial, ptelementFin, ptElementString As TwoDPoint
@@ -677,7 +677,7 @@ Friend Module ModelRenderer
             Dim elementAngle As Single = CSng(NumberFormatter.RadToDeg(VEle.Argument()))
 
             'Draw Elements
-            If ProjectSettingsModule.Settings().DrawModel_EleShowLines Then
+            If My.Settings().DrawModel_EleShowLines Then
                 CanvasDrawing.DrawLineWorld(g, view.Transform, ElementPen, ptelementInitial.X, ptelementInitial.Y, ptelementFin.X, ptelementFin.Y)
             End If
 
@@ -690,10 +690,10 @@ Friend Module ModelRenderer
             secId = ModelAndAnalysis.Model.Section(seccNumeric - 1).Name
 
             'Draw ID texts
-            If ProjectSettingsModule.Settings().DrawModel_EleShowNum Then
+            If My.Settings().DrawModel_EleShowNum Then
                 strId = strId + CStr(i) + StringTable.GetString(-1870176754)
             End If
-            If ProjectSettingsModule.Settings().DrawModel_EleShowMaterials Then
+            If My.Settings().DrawModel_EleShowMaterials Then
                 ' An unnamed material or section is shown as a prefix plus its number.
                 If matId = String.Empty Then
                     strId = strId + StringTable.GetString(-1870176260) + CStr(matNumeric) + StringTable.GetString(-1870176754)
@@ -701,15 +701,15 @@ Friend Module ModelRenderer
                     strId = strId + matId + StringTable.GetString(-1870176754)
                 End If
             End If
-            If ProjectSettingsModule.Settings().DrawModel_EleShowSections Then
+            If My.Settings().DrawModel_EleShowSections Then
                 If secId = String.Empty Then
                     strId = strId + StringTable.GetString(-1870176384) + CStr(seccNumeric) + StringTable.GetString(-1870176754)
                 Else
                     strId = strId + secId + StringTable.GetString(-1870176754)
                 End If
             End If
-            If ProjectSettingsModule.Settings().DrawModel_EleShowLengths Then
-                strId = strId + StringTable.GetString(-1870176364) + NumberFormatter.FormatValue(el_length, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Length))
+            If My.Settings().DrawModel_EleShowLengths Then
+                strId = strId + StringTable.GetString(-1870176364) + NumberFormatter.FormatValue(el_length, Convert.ToInt32(My.Settings().Decimals_Length))
             End If
             sf = New StringFormat()
             sf.LineAlignment = StringAlignment.Near
@@ -718,7 +718,7 @@ Friend Module ModelRenderer
             'Draw identification strings
             CanvasDrawing.DrawRotatedText(g, view.Transform, fStrEle, SolBrush, ptElementString.X, ptElementString.Y, strId, elementAngle, CType(ptElementString, PointF), sf, 0, 0)
 
-            If ProjectSettingsModule.Settings().DrawModel_EleShowOrientation Then
+            If My.Settings().DrawModel_EleShowOrientation Then
                 Dim dX As Single = 8.0F
                 ' Two 8 px strokes from the 60 % point, symmetric about −VEle.Argument(), which is
                 ' the element direction in device coordinates.
@@ -734,7 +734,7 @@ Friend Module ModelRenderer
         Next
 
         'Drawing Hinges
-        If ProjectSettingsModule.Settings().DrawModel_EleShowHinges Then
+        If My.Settings().DrawModel_EleShowHinges Then
 
             For i As Long = 1 To ModelAndAnalysis.Model.NumELEMENTS
 
@@ -809,15 +809,15 @@ Friend Module ModelRenderer
     ''' </summary>
     Public Sub DrawGrid(g As Graphics, view As AppState.ViewState)
         'Draws a grid from current zoom point, with a separation of the grid size setting
-        Dim GridPen As New Pen(ProjectSettingsModule.Settings().ColorsGeneral_Grid)
+        Dim GridPen As New Pen(My.Settings().ColorsGeneral_Grid)
         GridPen.DashStyle = DashStyle.Custom
         GridPen.DashPattern = {2.0F, 3.0F}
         ' A grid size of zero or less draws no grid.
-        If CDbl(ProjectSettingsModule.Settings().DrawGeneral_GridSize) <= 0 Then       'Do not draw
+        If CDbl(My.Settings().DrawGeneral_GridSize) <= 0 Then       'Do not draw
             Return
         End If
-        If ProjectSettingsModule.Settings().DrawGeneral_ShowGrid Then
-            Dim GridSize2 As Double = CDbl(ProjectSettingsModule.Settings().DrawGeneral_GridSize) * view.Transform.Scale
+        If My.Settings().DrawGeneral_ShowGrid Then
+            Dim GridSize2 As Double = CDbl(My.Settings().DrawGeneral_GridSize) * view.Transform.Scale
             Dim xc, yc As Single
             ' Offset mod spacing gives the shift of the first line, so the lines move with the
             ' model while panning. Example: spacing 1 at Scale 40 is 40 px; OffsetX 100 gives
@@ -849,14 +849,14 @@ Friend Module ModelRenderer
 
     Public Sub DrawNodalLoads(g As Graphics, view As AppState.ViewState, tool As AppState.ExportOptions)
         'Draws forces and moments applied on nodes, with labels with values
-        Dim ForcePen As New Pen(ProjectSettingsModule.Settings().ColorsModel_NodalLoads)
+        Dim ForcePen As New Pen(My.Settings().ColorsModel_NodalLoads)
         ForcePen.Width = 3.5F
-        Dim fPenExtend As New Pen(ProjectSettingsModule.Settings().ColorsModel_NodalLoads)
+        Dim fPenExtend As New Pen(My.Settings().ColorsModel_NodalLoads)
         fPenExtend.Width = ForcePen.Width / 2
-        Dim SolBrush1 As New SolidBrush(ProjectSettingsModule.Settings().ColorsModel_NodalLoads)
+        Dim SolBrush1 As New SolidBrush(My.Settings().ColorsModel_NodalLoads)
         SolBrush1.Color = Color.FromArgb(160, SolBrush1.Color.R, SolBrush1.Color.G, SolBrush1.Color.B)
-        Dim fStrfValue_nod As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_NodalLoads))
-        Dim SolBrush2 As New SolidBrush(ProjectSettingsModule.Settings().ColorsModel_NodalLoads)
+        Dim fStrfValue_nod As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_NodalLoads))
+        Dim SolBrush2 As New SolidBrush(My.Settings().ColorsModel_NodalLoads)
         Dim pt_fm As PointF
 
         Dim LengthN_Q As Integer = CInt(CanvasDrawing.ToDeviceLength(0.5 * view.Results.SymbolSize, view.Transform))
@@ -900,7 +900,7 @@ Friend Module ModelRenderer
 
             ' False draws the X and Y components as separate arrows. True draws one arrow for
             ' their resultant.
-            Select Case ProjectSettingsModule.Settings().DrawModel_LoadsResultantForcesOption
+            Select Case My.Settings().DrawModel_LoadsResultantForcesOption
                 Case False
                     If ModelAndAnalysis.Model.NodalLoad(i - 1).FX <> 0 Then
                         sign = Math.Sign(ModelAndAnalysis.Model.NodalLoad(i - 1).FX)
@@ -916,12 +916,12 @@ Friend Module ModelRenderer
                         If LengthScaleVector < AppState.DecimalPlaces Then
                             LengthScaleVector = AppState.DecimalPlaces
                         End If
-                        If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodal Then
+                        If My.Settings().DrawModel_LoadsShowNodal Then
                             CanvasDrawing.DrawTriangleSupport(g, view.Transform, ForcePen, fPenExtend, nodeX, nodeY, CInt(-LengthScaleVector), 0, angle, _
                                                               CInt(LengthScaleVector), LengthNF, LengthNI, True, SolBrush1, True)
                         End If
-                        If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodalValues Then
-                            strForce = NumberFormatter.FormatValue(Math.Abs(ModelAndAnalysis.Model.NodalLoad(i - 1).FX), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
+                        If My.Settings().DrawModel_LoadsShowNodalValues Then
+                            strForce = NumberFormatter.FormatValue(Math.Abs(ModelAndAnalysis.Model.NodalLoad(i - 1).FX), Convert.ToInt32(My.Settings().Decimals_Force))
                             ' The value goes at the arrow's tail, against the arrow direction,
                             ' aligned toward that side with 180 + angle.
                             CanvasDrawing.DrawRotatedText(g, view.Transform, fStrfValue_nod, SolBrush2, nodeX, nodeY, strForce, 0, pt_fm, GetAlignmentForAngle(180 + angle), _
@@ -937,12 +937,12 @@ Friend Module ModelRenderer
                         Else
                             angle = 270
                         End If
-                        If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodal Then
+                        If My.Settings().DrawModel_LoadsShowNodal Then
                             CanvasDrawing.DrawTriangleSupport(g, view.Transform, ForcePen, fPenExtend, nodeX, nodeY, CInt(-LengthScaleVector), 0, angle, _
                                                               CInt(LengthScaleVector), LengthNF, LengthNI, True, SolBrush1, True)
                         End If
-                        If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodalValues Then
-                            strForce = NumberFormatter.FormatValue(Math.Abs(ModelAndAnalysis.Model.NodalLoad(i - 1).FY), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
+                        If My.Settings().DrawModel_LoadsShowNodalValues Then
+                            strForce = NumberFormatter.FormatValue(Math.Abs(ModelAndAnalysis.Model.NodalLoad(i - 1).FY), Convert.ToInt32(My.Settings().Decimals_Force))
                             CanvasDrawing.DrawRotatedText(g, view.Transform, fStrfValue_nod, SolBrush2, nodeX, nodeY, strForce, 0, pt_fm, GetAlignmentForAngle(180 + angle), _
                                                           0, CInt(sign * LengthScaleVector))
                         End If
@@ -962,12 +962,12 @@ Friend Module ModelRenderer
                         If LengthScaleVector < AppState.DecimalPlaces Then
                             LengthScaleVector = AppState.DecimalPlaces
                         End If
-                        If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodal Then
+                        If My.Settings().DrawModel_LoadsShowNodal Then
                             CanvasDrawing.DrawTriangleSupport(g, view.Transform, ForcePen, fPenExtend, nodeX, nodeY, CInt(-LengthScaleVector), 0, angle, _
                                                               CInt(LengthScaleVector), LengthNF, LengthNI, True, SolBrush1, True)
                         End If
-                        If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodalValues Then
-                            strForce = NumberFormatter.FormatValue(Magnitude, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
+                        If My.Settings().DrawModel_LoadsShowNodalValues Then
+                            strForce = NumberFormatter.FormatValue(Magnitude, Convert.ToInt32(My.Settings().Decimals_Force))
                             CanvasDrawing.DrawRotatedText(g, view.Transform, fStrfValue_nod, SolBrush2, nodeX, nodeY, strForce, 0, pt_fm, GetAlignmentForAngle(180 + angle), _
                                                           CInt(-LengthScaleVector * PerVector.Real / Magnitude), CInt(LengthScaleVector * PerVector.Imaginary / Magnitude))
                         End If
@@ -992,7 +992,7 @@ Friend Module ModelRenderer
                 xc = PerpenVectorrot_M.X
                 yc = PerpenVectorrot_M.Y
 
-                If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodal Then
+                If My.Settings().DrawModel_LoadsShowNodal Then
                     CanvasDrawing.DrawArcDevice(g, view.Transform, ForcePen, nodeX, nodeY, CInt(LengthActMoment), 0, CSng(MomentAngle))
 
                     ' Draw moment arrow head
@@ -1022,8 +1022,8 @@ Friend Module ModelRenderer
                     CanvasDrawing.DrawLineWithOffsetPair(g, view.Transform, ForcePen, nodeX, nodeY, CInt(xc), CInt(yc), CInt(X2_J), CInt(Y2_J))
                 End If
 
-                If ProjectSettingsModule.Settings().DrawModel_LoadsShowNodalValues Then
-                    strForce = NumberFormatter.FormatValue(Math.Abs(ModelAndAnalysis.Model.NodalLoad(i - 1).MZ), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Moment))
+                If My.Settings().DrawModel_LoadsShowNodalValues Then
+                    strForce = NumberFormatter.FormatValue(Math.Abs(ModelAndAnalysis.Model.NodalLoad(i - 1).MZ), Convert.ToInt32(My.Settings().Decimals_Moment))
                     ' Aligned 90° past the sweep angle, in the direction of its sign, so the text
                     ' sits off the arc end along its tangent.
                     CanvasDrawing.DrawRotatedText(g, view.Transform, fStrfValue_nod, SolBrush2, nodeX, nodeY, strForce, 0, pt_fm, _
@@ -1042,11 +1042,11 @@ Friend Module ModelRenderer
         'Draws distributed loads on elements as filled trapezoids with arrows and, optionally, their values
         Dim ptOrigin As PointF
         Dim g_H As Integer = CInt(g.VisibleClipBounds.Height)
-        Dim SolBrushText As New SolidBrush(ProjectSettingsModule.Settings().ColorsModel_ElementalLoads)
-        Dim SolBrushFill As New SolidBrush(ProjectSettingsModule.Settings().ColorsModel_ElementalLoads)
+        Dim SolBrushText As New SolidBrush(My.Settings().ColorsModel_ElementalLoads)
+        Dim SolBrushFill As New SolidBrush(My.Settings().ColorsModel_ElementalLoads)
         SolBrushFill.Color = Color.FromArgb(50, SolBrushText.Color.R, SolBrushText.Color.G, SolBrushText.Color.B)
-        Dim LoadPen As New Pen(ProjectSettingsModule.Settings().ColorsModel_ElementalLoads)
-        Dim fStrLoad As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_ElementalLoads))
+        Dim LoadPen As New Pen(My.Settings().ColorsModel_ElementalLoads)
+        Dim fStrLoad As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_ElementalLoads))
         Dim sfX As New StringFormat()
         sfX.LineAlignment = StringAlignment.Center
         Dim sfY As New StringFormat()
@@ -1116,11 +1116,11 @@ Friend Module ModelRenderer
                 offJ = -fXj / MaxLoad * LoadHeight
                 endI = x1 + offI
                 endJ = x2 + offJ
-                If ProjectSettingsModule.Settings().DrawModel_LoadsShowElementalValues Then
+                If My.Settings().DrawModel_LoadsShowElementalValues Then
                     ' Equal end values share one label at mid-element. Otherwise each end gets its
                     ' own label.
                     If fXi = fXj Then
-                        strLoad = NumberFormatter.FormatValue(Math.Abs(fXi), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
+                        strLoad = NumberFormatter.FormatValue(Math.Abs(fXi), Convert.ToInt32(My.Settings().Decimals_Force))
                         If fXi > 0 Then
                             ' Far makes a positive load's text end at the point, outside the block
                             ' on its left.
@@ -1130,14 +1130,14 @@ Friend Module ModelRenderer
                         End If
                         CanvasDrawing.DrawRotatedTextAt(g, fStrLoad, SolBrushText, (x1 + x2 + offI + offJ) / 2, (y1 + y2) / 2, strLoad, 0, ptOrigin, sfX, 0, 0)
                     Else
-                        strLoad = NumberFormatter.FormatValue(Math.Abs(fXi), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
+                        strLoad = NumberFormatter.FormatValue(Math.Abs(fXi), Convert.ToInt32(My.Settings().Decimals_Force))
                         If fXi > 0 Then
                             sfX.Alignment = StringAlignment.Far
                         Else
                             sfX.Alignment = StringAlignment.Near
                         End If
                         CanvasDrawing.DrawRotatedTextAt(g, fStrLoad, SolBrushText, x1 + offI, y1, strLoad, 0, ptOrigin, sfX, 0, 0)
-                        strLoad = NumberFormatter.FormatValue(Math.Abs(fXj), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
+                        strLoad = NumberFormatter.FormatValue(Math.Abs(fXj), Convert.ToInt32(My.Settings().Decimals_Force))
                         If fXj > 0 Then
                             sfX.Alignment = StringAlignment.Far
                         Else
@@ -1147,7 +1147,7 @@ Friend Module ModelRenderer
                     End If
                 End If
 
-                If ProjectSettingsModule.Settings().DrawModel_LoadsShowElemental Then
+                If My.Settings().DrawModel_LoadsShowElemental Then
                     pts = New PointF(3) {}
                     pts(0) = New PointF(CSng(x1), CSng(y1))
                     pts(1) = New PointF(CSng(endI), CSng(y1))
@@ -1185,9 +1185,9 @@ Friend Module ModelRenderer
                 offJ = fYj / MaxLoad * LoadHeight
                 endI = y1 + offI
                 endJ = y2 + offJ
-                If ProjectSettingsModule.Settings().DrawModel_LoadsShowElementalValues Then
+                If My.Settings().DrawModel_LoadsShowElementalValues Then
                     If fYi = fYj Then
-                        strLoad = NumberFormatter.FormatValue(Math.Abs(fYi), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
+                        strLoad = NumberFormatter.FormatValue(Math.Abs(fYi), Convert.ToInt32(My.Settings().Decimals_Force))
                         If fYi > 0 Then
                             ' Near for a positive Y load, whose block lies below the element, so
                             ' the text hangs below the outer edge.
@@ -1197,14 +1197,14 @@ Friend Module ModelRenderer
                         End If
                         CanvasDrawing.DrawRotatedTextAt(g, fStrLoad, SolBrushText, (x1 + x2) / 2, (y1 + offI + y2 + offJ) / 2, strLoad, 0, ptOrigin, sfY, 0, 0)
                     Else
-                        strLoad = NumberFormatter.FormatValue(Math.Abs(fYi), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
+                        strLoad = NumberFormatter.FormatValue(Math.Abs(fYi), Convert.ToInt32(My.Settings().Decimals_Force))
                         If fYi > 0 Then
                             sfY.LineAlignment = StringAlignment.Near
                         Else
                             sfY.LineAlignment = StringAlignment.Far
                         End If
                         CanvasDrawing.DrawRotatedTextAt(g, fStrLoad, SolBrushText, x1, y1 + offI, strLoad, 0, ptOrigin, sfY, 0, 0)
-                        strLoad = NumberFormatter.FormatValue(Math.Abs(fYj), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
+                        strLoad = NumberFormatter.FormatValue(Math.Abs(fYj), Convert.ToInt32(My.Settings().Decimals_Force))
                         If fYj > 0 Then
                             sfY.LineAlignment = StringAlignment.Near
                         Else
@@ -1214,7 +1214,7 @@ Friend Module ModelRenderer
                     End If
                 End If
 
-                If ProjectSettingsModule.Settings().DrawModel_LoadsShowElemental Then
+                If My.Settings().DrawModel_LoadsShowElemental Then
                     pts = New PointF(3) {}
                     pts(0) = New PointF(CSng(x1), CSng(y1))
                     pts(1) = New PointF(CSng(x1), CSng(endI))
@@ -1252,29 +1252,29 @@ Friend Module ModelRenderer
         'Draws the axial force diagram of every element
         Dim ptI, ptJ As PointF
         Dim g_H As Integer = CInt(g.VisibleClipBounds.Height)
-        Dim txtBrush As New SolidBrush(ProjectSettingsModule.Settings().ColorsNVM_AxialForce)
-        Dim fillBrush As New SolidBrush(ProjectSettingsModule.Settings().ColorsNVM_AxialForce)
+        Dim txtBrush As New SolidBrush(My.Settings().ColorsNVM_AxialForce)
+        Dim fillBrush As New SolidBrush(My.Settings().ColorsNVM_AxialForce)
         ' Fill alpha is 2.55 × (100 − transparency percent). 0 % gives 255 (opaque), 100 % gives 0
         ' (invisible), and 60 % gives 102.
-        fillBrush.Color = Color.FromArgb(CInt(2.55 * Convert.ToDouble(100 - ProjectSettingsModule.Settings().ColorsNVM_FillTransparencyAxialForce)), txtBrush.Color.R, txtBrush.Color.G, txtBrush.Color.B)
-        Dim dashPen As New Pen(ProjectSettingsModule.Settings().ColorsNVM_AxialForce)
+        fillBrush.Color = Color.FromArgb(CInt(2.55 * Convert.ToDouble(100 - My.Settings().ColorsNVM_FillTransparencyAxialForce)), txtBrush.Color.R, txtBrush.Color.G, txtBrush.Color.B)
+        Dim dashPen As New Pen(My.Settings().ColorsNVM_AxialForce)
         dashPen.DashStyle = DashStyle.Custom
         dashPen.DashPattern = {3.0F, 6.0F}
-        Dim outlinePen As New Pen(ProjectSettingsModule.Settings().ColorsNVM_AxialForce)
+        Dim outlinePen As New Pen(My.Settings().ColorsNVM_AxialForce)
         outlinePen.Width = 1.6F
-        Dim markerPen As New Pen(ProjectSettingsModule.Settings().ColorsNVM_AxialForce)
+        Dim markerPen As New Pen(My.Settings().ColorsNVM_AxialForce)
         markerPen.Width = 1.0F
         markerPen.EndCap = LineCap.RoundAnchor
-        Dim fontNodal As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_NVMNodalValues))
-        Dim fontInter As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_NVMIntermediateValues))
+        Dim fontNodal As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_NVMNodalValues))
+        Dim fontInter As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_NVMIntermediateValues))
         Dim sf As New StringFormat()
         Dim signConv, fiberSign As Double
-        If ProjectSettingsModule.Settings().DrawNVM_AxialPositiveInTension Then
+        If My.Settings().DrawNVM_AxialPositiveInTension Then
             signConv = 1
         Else
             signConv = -1
         End If
-        If ProjectSettingsModule.Settings().DrawNVM_ALLPositiveDirectionBottomFiber Then
+        If My.Settings().DrawNVM_ALLPositiveDirectionBottomFiber Then
             fiberSign = 1
         Else
             fiberSign = -1
@@ -1365,7 +1365,7 @@ Friend Module ModelRenderer
                 ptOffRot = CType(RotatePoint(CType(ptOff, TwoDPoint), -angleRad), PointF)
                 pts(k + 1).X = ptBase.X + ptOffRot.X
                 pts(k + 1).Y = ptBase.Y + ptOffRot.Y
-                strValue = NumberFormatter.FormatValue(-value * signConv, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
+                strValue = NumberFormatter.FormatValue(-value * signConv, Convert.ToInt32(My.Settings().Decimals_Force))
                 ptLabel = New PointF(ptBase.X + ptOffRot.X, ptBase.Y + ptOffRot.Y)
                 ' The label goes on the outer side of the curve. Far puts the text beyond a point
                 ' offset upward in the element frame, and Near does the same for a point offset
@@ -1377,22 +1377,22 @@ Friend Module ModelRenderer
                 End If
                 ' Station 0 and station nDiv are the ends. Only these two carry nodal values.
                 If k = 0 OrElse k = nDiv Then
-                    If ProjectSettingsModule.Settings().DrawNVM_ShowNodalValues Then
+                    If My.Settings().DrawNVM_ShowNodalValues Then
                         CanvasDrawing.DrawRotatedTextAt(g, fontNodal, txtBrush, ptLabel.X, ptLabel.Y, strValue, CSng(angleDeg), ptLabel, sf, 0, 0)
                     End If
                 End If
                 ' A dashed ordinate is drawn every second station. Intermediate values go every
                 ' fourth station, never at the ends, where the nodal values already sit.
-                If k Mod 2 = 0 AndAlso ProjectSettingsModule.Settings().DrawNVM_ShowIntermediateLines Then
+                If k Mod 2 = 0 AndAlso My.Settings().DrawNVM_ShowIntermediateLines Then
                     CanvasDrawing.DrawLineSpan(g, dashPen, CInt(ptBase.X), CInt(ptBase.Y), CInt(ptOffRot.X), CInt(ptOffRot.Y))
                 End If
-                If k Mod 4 = 0 AndAlso k <> 0 AndAlso k <> nDiv AndAlso ProjectSettingsModule.Settings().DrawNVM_ShowIntermediateValues Then
+                If k Mod 4 = 0 AndAlso k <> 0 AndAlso k <> nDiv AndAlso My.Settings().DrawNVM_ShowIntermediateValues Then
                     CanvasDrawing.DrawRotatedTextAt(g, fontInter, txtBrush, ptLabel.X, ptLabel.Y, strValue, CSng(angleDeg), ptLabel, sf, 0, 0)
                 End If
             Next
 
             'Positions of zero axial force
-            If ProjectSettingsModule.Settings().DrawNVM_ShowZeroValues Then
+            If My.Settings().DrawNVM_ShowZeroValues Then
                 ' Zero positions are looked up only when some distributed load, self weight
                 ' included, acts on the element. AxialZeroPositions takes the 1-based index c.
                 ' Only its first two entries are read, and NaN marks an unused entry.
@@ -1420,8 +1420,8 @@ Friend Module ModelRenderer
                                 Dim ptZero As New PointF(CSng(x1 + stepX), CSng(y1 + stepY))
                                 If pos <> 0 AndAlso pos <> L Then
                                     Dim ptZeroLabel As New PointF(ptZero.X, ptZero.Y)
-                                    Dim strZero As String = NumberFormatter.FormatValue(zValue * signConv, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force)) + _
-                                        StringTable.GetString(-1870176441) + NumberFormatter.FormatValue(CDbl(pos.ToString()), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Length))
+                                    Dim strZero As String = NumberFormatter.FormatValue(zValue * signConv, Convert.ToInt32(My.Settings().Decimals_Force)) + _
+                                        StringTable.GetString(-1870176441) + NumberFormatter.FormatValue(CDbl(pos.ToString()), Convert.ToInt32(My.Settings().Decimals_Length))
                                     CanvasDrawing.DrawRotatedTextAt(g, fontNodal, txtBrush, ptZeroLabel.X, ptZeroLabel.Y, strZero, CSng(angleDeg), ptZeroLabel, sf, 0, 0)
                                 End If
                             End If
@@ -1431,7 +1431,7 @@ Friend Module ModelRenderer
             End If
 
             'Position of the extreme axial force
-            If ProjectSettingsModule.Settings().DrawNVM_ShowMinMaxValues Then
+            If My.Settings().DrawNVM_ShowMinMaxValues Then
                 ' A NaN position draws nothing. The marker line and the label appear only strictly
                 ' inside the element.
                 Dim posMax As Double = ModelAndAnalysis.Model.FindZeroShearLocation(c)
@@ -1452,8 +1452,8 @@ Friend Module ModelRenderer
                     If posMax <> 0 AndAlso posMax <> L Then
                         CanvasDrawing.DrawLineSpan(g, markerPen, CInt(ptMax.X), CInt(ptMax.Y), CInt(ptMaxOffRot.X), CInt(ptMaxOffRot.Y))
                         Dim ptMaxLabel As New PointF(ptMax.X + ptMaxOffRot.X, ptMax.Y + ptMaxOffRot.Y)
-                        Dim strMax As String = NumberFormatter.FormatValue(-maxValue * signConv, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force)) + _
-                            StringTable.GetString(-1870176441) + NumberFormatter.FormatValue(CDbl(posMax.ToString()), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Length))
+                        Dim strMax As String = NumberFormatter.FormatValue(-maxValue * signConv, Convert.ToInt32(MySettingsProperty.Settings().Decimals_Force)) + _
+                            StringTable.GetString(-1870176441) + NumberFormatter.FormatValue(CDbl(posMax.ToString()), Convert.ToInt32(MySettingsProperty.Settings().Decimals_Length))
                         CanvasDrawing.DrawRotatedTextAt(g, fontNodal, txtBrush, ptMaxLabel.X, ptMaxLabel.Y, strMax, CSng(angleDeg), ptMaxLabel, sf, 0, 0)
                     End If
                 End If
@@ -1464,7 +1464,7 @@ Friend Module ModelRenderer
             path = New GraphicsPath(FillMode.Alternate)
             path.AddLines(pts)
             path.CloseFigure()
-            If ProjectSettingsModule.Settings().DrawNVM_ShowFill Then
+            If My.Settings().DrawNVM_ShowFill Then
                 g.FillPath(fillBrush, path)
             End If
             g.DrawLines(outlinePen, pts)
@@ -1483,27 +1483,27 @@ Friend Module ModelRenderer
         'Draws the shear force diagram of every element
         Dim ptI, ptJ As PointF
         Dim g_H As Integer = CInt(g.VisibleClipBounds.Height)
-        Dim txtBrush As New SolidBrush(ProjectSettingsModule.Settings().ColorsNVM_ShearForce)
-        Dim fillBrush As New SolidBrush(ProjectSettingsModule.Settings().ColorsNVM_ShearForce)
-        fillBrush.Color = Color.FromArgb(CInt(2.55 * Convert.ToDouble(100 - ProjectSettingsModule.Settings().ColorsNVM_FillTransparencyShearForce)), txtBrush.Color.R, txtBrush.Color.G, txtBrush.Color.B)
-        Dim dashPen As New Pen(ProjectSettingsModule.Settings().ColorsNVM_ShearForce)
+        Dim txtBrush As New SolidBrush(My.Settings().ColorsNVM_ShearForce)
+        Dim fillBrush As New SolidBrush(My.Settings().ColorsNVM_ShearForce)
+        fillBrush.Color = Color.FromArgb(CInt(2.55 * Convert.ToDouble(100 - My.Settings().ColorsNVM_FillTransparencyShearForce)), txtBrush.Color.R, txtBrush.Color.G, txtBrush.Color.B)
+        Dim dashPen As New Pen(My.Settings().ColorsNVM_ShearForce)
         dashPen.DashStyle = DashStyle.Custom
         dashPen.DashPattern = {3.0F, 6.0F}
-        Dim outlinePen As New Pen(ProjectSettingsModule.Settings().ColorsNVM_ShearForce)
+        Dim outlinePen As New Pen(My.Settings().ColorsNVM_ShearForce)
         outlinePen.Width = 1.6F
-        Dim markerPen As New Pen(ProjectSettingsModule.Settings().ColorsNVM_ShearForce)
+        Dim markerPen As New Pen(My.Settings().ColorsNVM_ShearForce)
         markerPen.Width = 1.0F
         markerPen.EndCap = LineCap.RoundAnchor
-        Dim fontNodal As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_NVMNodalValues))
-        Dim fontInter As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_NVMIntermediateValues))
+        Dim fontNodal As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_NVMNodalValues))
+        Dim fontInter As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_NVMIntermediateValues))
         Dim sf As New StringFormat()
         Dim signConv, fiberSign As Double
-        If ProjectSettingsModule.Settings().DrawNVM_ShearPositiveClockwise Then
+        If My.Settings().DrawNVM_ShearPositiveClockwise Then
             signConv = 1
         Else
             signConv = -1
         End If
-        If ProjectSettingsModule.Settings().DrawNVM_ALLPositiveDirectionBottomFiber Then
+        If My.Settings().DrawNVM_ALLPositiveDirectionBottomFiber Then
             fiberSign = 1
         Else
             fiberSign = -1
@@ -1584,7 +1584,7 @@ Friend Module ModelRenderer
                 value = -BeamFormulas.AccumulateMoment(VI, qxi, qxj, qyi, qyj, posX, posY, L, posL)
                 ptOff = New PointF(0, CSng(-diagScale * value * signConv * fiberSign))
                 ptOffRot = CType(RotatePoint(CType(ptOff, TwoDPoint), -angleRad), PointF)
-                strValue = NumberFormatter.FormatValue(-value * signConv, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force))
+                strValue = NumberFormatter.FormatValue(-value * signConv, Convert.ToInt32(My.Settings().Decimals_Force))
                 ptLabel = New PointF(ptBase.X + ptOffRot.X, ptBase.Y + ptOffRot.Y)
                 If value * signConv * fiberSign >= 0 Then
                     sf.LineAlignment = StringAlignment.Far
@@ -1594,14 +1594,14 @@ Friend Module ModelRenderer
                 pts(k + 1).X = ptBase.X + ptOffRot.X
                 pts(k + 1).Y = ptBase.Y + ptOffRot.Y
                 If k = 0 OrElse k = nDiv Then
-                    If ProjectSettingsModule.Settings().DrawNVM_ShowNodalValues Then
+                    If My.Settings().DrawNVM_ShowNodalValues Then
                         CanvasDrawing.DrawRotatedTextAt(g, fontNodal, txtBrush, ptLabel.X, ptLabel.Y, strValue, CSng(angleDeg), ptLabel, sf, 0, 0)
                     End If
                 End If
-                If k Mod 2 = 0 AndAlso ProjectSettingsModule.Settings().DrawNVM_ShowIntermediateLines Then
+                If k Mod 2 = 0 AndAlso My.Settings().DrawNVM_ShowIntermediateLines Then
                     CanvasDrawing.DrawLineSpan(g, dashPen, CInt(ptBase.X), CInt(ptBase.Y), CInt(ptOffRot.X), CInt(ptOffRot.Y))
                 End If
-                If k Mod 4 = 0 AndAlso k <> 0 AndAlso k <> nDiv AndAlso ProjectSettingsModule.Settings().DrawNVM_ShowIntermediateValues Then
+                If k Mod 4 = 0 AndAlso k <> 0 AndAlso k <> nDiv AndAlso My.Settings().DrawNVM_ShowIntermediateValues Then
                     CanvasDrawing.DrawRotatedTextAt(g, fontInter, txtBrush, ptLabel.X, ptLabel.Y, strValue, CSng(angleDeg), ptLabel, sf, 0, 0)
                 End If
             Next
@@ -1628,10 +1628,10 @@ Friend Module ModelRenderer
                             Dim zValue As Double = BeamFormulas.AccumulateMoment(VI, qxi, qxj, qyi, qyj, zx, zy, L, pos)
                             sf.LineAlignment = StringAlignment.Far
                             Dim ptZero As New PointF(CSng(x1 + stepX), CSng(y1 + stepY))
-                            If ProjectSettingsModule.Settings().DrawNVM_ShowNodalValues AndAlso pos <> 0 AndAlso pos <> L Then
+                            If My.Settings().DrawNVM_ShowNodalValues AndAlso pos <> 0 AndAlso pos <> L Then
                                 Dim ptZeroLabel As New PointF(ptZero.X, ptZero.Y)
-                                Dim strZero As String = NumberFormatter.FormatValue(zValue * signConv, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force)) + _
-                                    StringTable.GetString(-1870176441) + NumberFormatter.FormatValue(CDbl(pos.ToString()), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Length))
+                                Dim strZero As String = NumberFormatter.FormatValue(zValue * signConv, Convert.ToInt32(My.Settings().Decimals_Force)) + _
+                                    StringTable.GetString(-1870176441) + NumberFormatter.FormatValue(CDbl(pos.ToString()), Convert.ToInt32(My.Settings().Decimals_Length))
                                 CanvasDrawing.DrawRotatedTextAt(g, fontNodal, txtBrush, ptZeroLabel.X, ptZeroLabel.Y, strZero, CSng(angleDeg), ptZeroLabel, sf, 0, 0)
                             End If
                         End If
@@ -1657,11 +1657,11 @@ Friend Module ModelRenderer
                 Dim ptMax As New PointF(CSng(x1 + mdx), CSng(y1 + mdy))
                 Dim ptMaxOff As New PointF(0, CSng(-diagScale * maxValue * signConv * fiberSign))
                 Dim ptMaxOffRot As PointF = CType(RotatePoint(CType(ptMaxOff, TwoDPoint), -angleRad), PointF)
-                If ProjectSettingsModule.Settings().DrawNVM_ShowNodalValues AndAlso posMax <> 0 AndAlso posMax <> L Then
+                If MySettingsProperty.Settings().DrawNVM_ShowNodalValues AndAlso posMax <> 0 AndAlso posMax <> L Then
                     CanvasDrawing.DrawLineSpan(g, markerPen, CInt(ptMax.X), CInt(ptMax.Y), CInt(ptMaxOffRot.X), CInt(ptMaxOffRot.Y))
                     Dim ptMaxLabel As New PointF(ptMax.X + ptMaxOffRot.X, ptMax.Y + ptMaxOffRot.Y)
-                    Dim strMax As String = NumberFormatter.FormatValue(-maxValue * signConv, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Force)) + _
-                        StringTable.GetString(-1870176441) + NumberFormatter.FormatValue(CDbl(posMax.ToString()), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Length))
+                    Dim strMax As String = NumberFormatter.FormatValue(-maxValue * signConv, Convert.ToInt32(MySettingsProperty.Settings().Decimals_Force)) + _
+                        StringTable.GetString(-1870176441) + NumberFormatter.FormatValue(CDbl(posMax.ToString()), Convert.ToInt32(MySettingsProperty.Settings().Decimals_Length))
                     CanvasDrawing.DrawRotatedTextAt(g, fontNodal, txtBrush, ptMaxLabel.X, ptMaxLabel.Y, strMax, CSng(angleDeg), ptMaxLabel, sf, 0, 0)
                 End If
             End If
@@ -1669,7 +1669,7 @@ Friend Module ModelRenderer
             path = New GraphicsPath(FillMode.Alternate)
             path.AddLines(pts)
             path.CloseFigure()
-            If ProjectSettingsModule.Settings().DrawNVM_ShowFill Then
+            If My.Settings().DrawNVM_ShowFill Then
                 g.FillPath(fillBrush, path)
             End If
             g.DrawLines(outlinePen, pts)
@@ -1688,27 +1688,27 @@ Friend Module ModelRenderer
         'Draws the bending moment diagram of every element
         Dim ptI, ptJ As PointF
         Dim g_H As Integer = CInt(g.VisibleClipBounds.Height)
-        Dim txtBrush As New SolidBrush(ProjectSettingsModule.Settings().ColorsNVM_BendingMoment)
-        Dim fillBrush As New SolidBrush(ProjectSettingsModule.Settings().ColorsNVM_BendingMoment)
-        fillBrush.Color = Color.FromArgb(CInt(2.55 * Convert.ToDouble(100 - ProjectSettingsModule.Settings().ColorsNVM_FillTransparencyBendingMoment)), txtBrush.Color.R, txtBrush.Color.G, txtBrush.Color.B)
-        Dim dashPen As New Pen(ProjectSettingsModule.Settings().ColorsNVM_BendingMoment)
+        Dim txtBrush As New SolidBrush(My.Settings().ColorsNVM_BendingMoment)
+        Dim fillBrush As New SolidBrush(My.Settings().ColorsNVM_BendingMoment)
+        fillBrush.Color = Color.FromArgb(CInt(2.55 * Convert.ToDouble(100 - My.Settings().ColorsNVM_FillTransparencyBendingMoment)), txtBrush.Color.R, txtBrush.Color.G, txtBrush.Color.B)
+        Dim dashPen As New Pen(My.Settings().ColorsNVM_BendingMoment)
         dashPen.DashStyle = DashStyle.Custom
         dashPen.DashPattern = {3.0F, 6.0F}
-        Dim outlinePen As New Pen(ProjectSettingsModule.Settings().ColorsNVM_BendingMoment)
+        Dim outlinePen As New Pen(My.Settings().ColorsNVM_BendingMoment)
         outlinePen.Width = 1.6F
-        Dim markerPen As New Pen(ProjectSettingsModule.Settings().ColorsNVM_BendingMoment)
+        Dim markerPen As New Pen(My.Settings().ColorsNVM_BendingMoment)
         markerPen.Width = 1.0F
         markerPen.EndCap = LineCap.RoundAnchor
-        Dim fontNodal As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_NVMNodalValues))
-        Dim fontInter As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(ProjectSettingsModule.Settings().FontSize_NVMIntermediateValues))
+        Dim fontNodal As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_NVMNodalValues))
+        Dim fontInter As New Font(StringTable.GetString(-1870176573), Convert.ToSingle(My.Settings().FontSize_NVMIntermediateValues))
         Dim sf As New StringFormat()
         Dim signConv, fiberSign As Double
-        If ProjectSettingsModule.Settings().DrawNVM_MomentPositiveBottomFiberTension Then
+        If My.Settings().DrawNVM_MomentPositiveBottomFiberTension Then
             signConv = 1
         Else
             signConv = -1
         End If
-        If ProjectSettingsModule.Settings().DrawNVM_ALLPositiveDirectionBottomFiber Then
+        If My.Settings().DrawNVM_ALLPositiveDirectionBottomFiber Then
             fiberSign = 1
         Else
             fiberSign = -1
@@ -1793,27 +1793,27 @@ Friend Module ModelRenderer
                 pts(k + 1).X = ptBase.X + ptOffRot.X
                 pts(k + 1).Y = ptBase.Y + ptOffRot.Y
                 ptLabel = New PointF(ptBase.X + ptOffRot.X, ptBase.Y + ptOffRot.Y)
-                strValue = NumberFormatter.FormatValue(-value * signConv, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Moment))
+                strValue = NumberFormatter.FormatValue(-value * signConv, Convert.ToInt32(My.Settings().Decimals_Moment))
                 If value * signConv * fiberSign >= 0 Then
                     sf.LineAlignment = StringAlignment.Far
                 Else
                     sf.LineAlignment = StringAlignment.Near
                 End If
                 If k = 0 OrElse k = nDiv Then
-                    If ProjectSettingsModule.Settings().DrawNVM_ShowNodalValues Then
+                    If My.Settings().DrawNVM_ShowNodalValues Then
                         CanvasDrawing.DrawRotatedTextAt(g, fontNodal, txtBrush, ptLabel.X, ptLabel.Y, strValue, CSng(angleDeg), ptLabel, sf, 0, 0)
                     End If
                 End If
-                If k Mod 2 = 0 AndAlso ProjectSettingsModule.Settings().DrawNVM_ShowIntermediateLines Then
+                If k Mod 2 = 0 AndAlso My.Settings().DrawNVM_ShowIntermediateLines Then
                     CanvasDrawing.DrawLineSpan(g, dashPen, CInt(ptBase.X), CInt(ptBase.Y), CInt(ptOffRot.X), CInt(ptOffRot.Y))
                 End If
-                If k Mod 4 = 0 AndAlso k <> 0 AndAlso k <> nDiv AndAlso ProjectSettingsModule.Settings().DrawNVM_ShowIntermediateValues Then
+                If k Mod 4 = 0 AndAlso k <> 0 AndAlso k <> nDiv AndAlso My.Settings().DrawNVM_ShowIntermediateValues Then
                     CanvasDrawing.DrawRotatedTextAt(g, fontInter, txtBrush, ptLabel.X, ptLabel.Y, strValue, CSng(angleDeg), ptLabel, sf, 0, 0)
                 End If
             Next
 
             'Extreme moments, where the shear force is zero
-            If ProjectSettingsModule.Settings().DrawNVM_ShowMinMaxValues Then
+            If My.Settings().DrawNVM_ShowMinMaxValues Then
                 ' Moment extremes are sought where the shear is zero, since the slope of the
                 ' moment curve is the shear force. With no distributed load the shear is constant
                 ' along the element, so no interior extreme exists.
@@ -1847,8 +1847,8 @@ Friend Module ModelRenderer
                                 If pos <> 0 AndAlso pos <> L Then
                                     CanvasDrawing.DrawLineSpan(g, markerPen, CInt(ptMax.X), CInt(ptMax.Y), CInt(ptMaxOffRot.X), CInt(ptMaxOffRot.Y))
                                     Dim ptMaxLabel As New PointF(ptMax.X + ptMaxOffRot.X, ptMax.Y + ptMaxOffRot.Y)
-                                    Dim strMax As String = NumberFormatter.FormatValue(-maxValue * signConv, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Moment)) + _
-                                        StringTable.GetString(-1870176441) + NumberFormatter.FormatValue(CDbl(pos.ToString()), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Length))
+                                    Dim strMax As String = NumberFormatter.FormatValue(-maxValue * signConv, Convert.ToInt32(MySettingsProperty.Settings().Decimals_Moment)) + _
+                                        StringTable.GetString(-1870176441) + NumberFormatter.FormatValue(CDbl(pos.ToString()), Convert.ToInt32(MySettingsProperty.Settings().Decimals_Length))
                                     CanvasDrawing.DrawRotatedTextAt(g, fontNodal, txtBrush, ptMaxLabel.X, ptMaxLabel.Y, strMax, CSng(angleDeg), ptMaxLabel, sf, 0, 0)
                                 End If
                             End If
@@ -1858,7 +1858,7 @@ Friend Module ModelRenderer
             End If
 
             'Positions of zero bending moment
-            If ProjectSettingsModule.Settings().DrawNVM_ShowZeroValues Then
+            If My.Settings().DrawNVM_ShowZeroValues Then
                 ' MomentZeroPositions may return Nothing or any number of entries, and NaN entries
                 ' are skipped. Unlike the force diagrams, this list is read even with no
                 ' distributed load, because a straight moment line can cross zero inside the
@@ -1883,8 +1883,8 @@ Friend Module ModelRenderer
                             Dim ptZero As New PointF(CSng(x1 + stepX), CSng(y1 + stepY))
                             If pos <> 0 AndAlso pos <> L Then
                                 Dim ptZeroLabel As New PointF(ptZero.X, ptZero.Y)
-                                Dim strZero As String = NumberFormatter.FormatValue(-zValue * signConv, Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Moment)) + _
-                                    StringTable.GetString(-1870176441) + NumberFormatter.FormatValue(CDbl(pos.ToString()), Convert.ToInt32(ProjectSettingsModule.Settings().Decimals_Length))
+                                Dim strZero As String = NumberFormatter.FormatValue(-zValue * signConv, Convert.ToInt32(My.Settings().Decimals_Moment)) + _
+                                    StringTable.GetString(-1870176441) + NumberFormatter.FormatValue(CDbl(pos.ToString()), Convert.ToInt32(My.Settings().Decimals_Length))
                                 CanvasDrawing.DrawRotatedTextAt(g, fontNodal, txtBrush, ptZeroLabel.X, ptZeroLabel.Y, strZero, CSng(angleDeg), ptZeroLabel, sf, 0, 0)
                             End If
                         End If
@@ -1895,7 +1895,7 @@ Friend Module ModelRenderer
             path = New GraphicsPath(FillMode.Alternate)
             path.AddLines(pts)
             path.CloseFigure()
-            If ProjectSettingsModule.Settings().DrawNVM_ShowFill Then
+            If My.Settings().DrawNVM_ShowFill Then
                 g.FillPath(fillBrush, path)
             End If
             g.DrawLines(outlinePen, pts)
@@ -1912,7 +1912,7 @@ Friend Module ModelRenderer
     Public Sub DrawDeformedShape(g As Graphics, view As AppState.ViewState)
         'Draws the deformed shape of every element, scaled by the deformation scale
         Dim g_H As Integer = CInt(g.VisibleClipBounds.Height)
-        Dim DeformedPen As New Pen(ProjectSettingsModule.Settings().ColorsD_DeformedModel)
+        Dim DeformedPen As New Pen(My.Settings().ColorsD_DeformedModel)
         DeformedPen.Width = 3.0F
 
         Dim nodI, nodJ As Long

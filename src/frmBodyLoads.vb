@@ -57,7 +57,7 @@ Public Class frmBodyLoads
             ' Only the length is truncated to the configured decimals; the other four values are
             ' shown unrounded.
             Me.ValuesGrid.Rows.Add(dDensity.ToString, dArea.ToString, dValueAccelEffectX,
-                                   dValueAccelEffectY, NumberFormatter.TruncateDecimal(Ldist, Convert.ToInt32(ProjectSettingsModule.Settings.Decimals_Length)))
+                                   dValueAccelEffectY, NumberFormatter.TruncateDecimal(Ldist, Convert.ToInt32(My.Settings.Decimals_Length)))
 
             Me.ValuesGrid.Rows.Item(k - 1).HeaderCell.Value = CStr(k)
             Me.ValuesGrid.Rows.Item(k - 1).HeaderCell.Style.Font = New Font(DefaultFont, Drawing.FontStyle.Bold)  ' HeadersDefaultCellStyle Font
@@ -231,7 +231,7 @@ Public Class frmBodyLoads
     End Sub
     Private Sub ButtonHelp_Click(sender As Object, e As System.EventArgs) Handles HelpButton.Click
         'Help File
-        Help.ShowHelp(Me.ParentForm, ProjectSettingsModule.Settings.App_HelpFile, HelpNavigator.Topic, "Dialog_Interfaces.htm#Body_Loads")
+        Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, "Dialog_Interfaces.htm#Body_Loads")
     End Sub
 
 End Class

@@ -336,7 +336,7 @@ Partial Public Class frmMain
         Dim SnapUserY As Double
         ' SnapUserX/SnapUserY stay 0 when snapping is off. They are read only in the snap branch
         ' below.
-        If ProjectSettingsModule.Settings().DrawGeneral_SnapModeOption Then
+        If My.Settings().DrawGeneral_SnapModeOption Then
             SnapUserX = SnapValueToGrid(UserX)
             SnapUserY = SnapValueToGrid(UserY)
         End If
@@ -363,7 +363,7 @@ Partial Public Class frmMain
             Else
                 ' The screen start comes from _gridSnapX/_gridSnapY, which this handler never
                 ' updates. They must already hold the screen position of the snapped point.
-                If ProjectSettingsModule.Settings().DrawGeneral_SnapModeOption Then
+                If My.Settings().DrawGeneral_SnapModeOption Then
                     _dragStartX2 = _gridSnapX
                     _dragStartY2 = _gridSnapY
                     _dragStartModelX = SnapUserX

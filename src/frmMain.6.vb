@@ -75,8 +75,8 @@ Partial Public Class frmMain
             For j As Long = 1 To counter11
                 ' An alpha of 60 out of 255 gives a translucent fill, so the node symbol stays
                 ' visible under it.
-                Dim HighlightBrush As New SolidBrush(Color.FromArgb(60, ProjectSettingsModule.Settings.ColorsGUI_ActiveNode))
-                Dim HighlightPen As New Pen(ProjectSettingsModule.Settings.ColorsGUI_ActiveNode, 3)
+                Dim HighlightBrush As New SolidBrush(Color.FromArgb(60, My.Settings.ColorsGUI_ActiveNode))
+                Dim HighlightPen As New Pen(My.Settings.ColorsGUI_ActiveNode, 3)
                 ' Model.Node is indexed from zero here, so node number 5 is read from Node(4).
                 Dim NodeX As Integer = CInt(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(CInt(NotConnectedNodes(CInt(j - 1)) - 1)).X, AppState.View.Transform))
                 ' The Y conversion also takes the picture box height; the X conversion does not.
@@ -324,25 +324,25 @@ Partial Public Class frmMain
     ''' snap and snap to node.
     ''' </summary>
     Public Sub SetStatusBarItems()
-        If ProjectSettingsModule.Settings.DrawGeneral_ShowAxes Then
+        If My.Settings.DrawGeneral_ShowAxes Then
             GetStatusLabel1().ForeColor = SystemColors.ControlText
         Else
             GetStatusLabel1().ForeColor = SystemColors.InactiveCaption
         End If
 
-        If ProjectSettingsModule.Settings.DrawGeneral_ShowGrid Then
+        If My.Settings.DrawGeneral_ShowGrid Then
             GetStatusLabel2().ForeColor = SystemColors.ControlText
         Else
             GetStatusLabel2().ForeColor = SystemColors.InactiveCaption
         End If
 
-        If ProjectSettingsModule.Settings.DrawGeneral_SnapModeOption Then
+        If My.Settings.DrawGeneral_SnapModeOption Then
             GetStatusLabel3().ForeColor = SystemColors.ControlText
         Else
             GetStatusLabel3().ForeColor = SystemColors.InactiveCaption
         End If
 
-        If ProjectSettingsModule.Settings.DrawGeneral_SnapToNodeOption Then
+        If My.Settings.DrawGeneral_SnapToNodeOption Then
             GetStatusLabel4().ForeColor = SystemColors.ControlText
         Else
             GetStatusLabel4().ForeColor = SystemColors.InactiveCaption
@@ -354,7 +354,7 @@ Partial Public Class frmMain
     ''' itself.
     ''' </summary>
     Private Sub ToggleAxesMenu(sender As Object, e As EventArgs) Handles GetStatusLabel1.Click
-        If ProjectSettingsModule.Settings.DrawGeneral_ShowAxes Then
+        If My.Settings.DrawGeneral_ShowAxes Then
             GetStatusLabel1().ForeColor = SystemColors.InactiveCaption
             GetCheckBox1().Checked = False
         Else
@@ -364,7 +364,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToggleGridMenu(sender As Object, e As EventArgs) Handles GetStatusLabel2.Click
-        If ProjectSettingsModule.Settings.DrawGeneral_ShowGrid Then
+        If My.Settings.DrawGeneral_ShowGrid Then
             GetStatusLabel2().ForeColor = SystemColors.InactiveCaption
             GetCheckBox2().Checked = False
         Else
@@ -374,7 +374,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToggleSnapModeMenu(sender As Object, e As EventArgs) Handles GetStatusLabel3.Click
-        If ProjectSettingsModule.Settings.DrawGeneral_SnapModeOption Then
+        If My.Settings.DrawGeneral_SnapModeOption Then
             GetStatusLabel3().ForeColor = SystemColors.InactiveCaption
             GetCheckBox3().Checked = False
         Else
@@ -384,7 +384,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToggleSnapToNodeMenu(sender As Object, e As EventArgs) Handles GetStatusLabel4.Click
-        If ProjectSettingsModule.Settings.DrawGeneral_SnapToNodeOption Then
+        If My.Settings.DrawGeneral_SnapToNodeOption Then
             GetStatusLabel4().ForeColor = SystemColors.InactiveCaption
             GetCheckBox4().Checked = False
         Else
@@ -619,7 +619,7 @@ Partial Public Class frmMain
     ''' Returns Value rounded to a multiple of the snap size set in the project settings.
     ''' </summary>
     Private Function SnapValueToGrid(ByVal Value As Double) As Double
-        Return NumberFormatter.RoundToMultiple(Value, CDbl(ProjectSettingsModule.Settings.DrawGeneral_SnapSize))
+        Return NumberFormatter.RoundToMultiple(Value, CDbl(My.Settings.DrawGeneral_SnapSize))
     End Function
 
     Private Sub ShowLoadCaseDialog(sender As Object, e As EventArgs) Handles MenuItem11.Click, ToolButton11.Click

@@ -344,7 +344,7 @@ Partial Public Class frmMain
     ''' The zoom window color is read from the project settings once, when the field initializers
     ''' run at the start of construction and before InitializeComponent. The pen is 2 pixels wide.
     ''' </summary>
-    Private _zoomWindowPen As Pen = New Pen(ProjectSettingsModule.Settings().ColorsGUI_ZoomWindow, 2)
+    Private _zoomWindowPen As Pen = New Pen(My.Settings().ColorsGUI_ZoomWindow, 2)
     ''' <summary>
     ''' The formats, pens and brush here are created once per form instance and shared by every
     ''' paint.
@@ -353,7 +353,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' The snap rectangle color is likewise taken from the settings when the form is constructed.
     ''' </summary>
-    Private _snapPen As Pen = New Pen(ProjectSettingsModule.Settings().ColorsGUI_SnapRectangle)
+    Private _snapPen As Pen = New Pen(My.Settings().ColorsGUI_SnapRectangle)
     ''' <summary>
     ''' These pens and the brush use a fixed red rather than a settings color. The arrow and marker
     ''' pens are 3 pixels wide against 2 for the force pen.
