@@ -50,7 +50,7 @@ Module BeamModelIO
                     Dim SaveVersion As String = Work_String(1)
                 Else
                     MsgBox(ProjectVersionHistory(66), MsgBoxStyle.Critical, Nothing)
-                    Call StatusNotifier.AddToMessageLog(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(66), StatusNotifier.NotificationKind.Error, 4)
+                    Call StatusNotifier.ShowNotification(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(66), StatusNotifier.NotificationKind.Error, 4)
                     Return False
                 End If
 
@@ -396,14 +396,14 @@ EOF:
                 txtStream.Close()
             End Using
             AppState.FilePath = file
-            If PrintOutput = True Then Call StatusNotifier.AddToMessageLog(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(63) & Path.GetFileName(AppState.FilePath) & ProjectVersionHistory(29), StatusNotifier.NotificationKind.Success, 4)
+            If PrintOutput = True Then Call StatusNotifier.ShowNotification(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(63) & Path.GetFileName(AppState.FilePath) & ProjectVersionHistory(29), StatusNotifier.NotificationKind.Success, 4)
             ' The saved-state snapshot is taken from ModelAndAnalysis.Model and AppState.View, not
             ' from the InputModel and InputCalculationSetting arguments.
             RefreshModelCache()
             ImportModelFile = True
         Catch ex As Exception
             MsgBox(ProjectVersionHistory(78) & ex.Message, MsgBoxStyle.Critical, Nothing)
-            Call StatusNotifier.AddToMessageLog(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(78) & ex.Message, StatusNotifier.NotificationKind.Error, 4)
+            Call StatusNotifier.ShowNotification(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(78) & ex.Message, StatusNotifier.NotificationKind.Error, 4)
             ImportModelFile = False
         End Try
     End Function
@@ -545,14 +545,14 @@ EOF:
 
                 AppState.FilePath = file
 
-                Call StatusNotifier.AddToMessageLog(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(63) & Path.GetFileName(AppState.FilePath) & ProjectVersionHistory(73), StatusNotifier.NotificationKind.Success, 4)
+                Call StatusNotifier.ShowNotification(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(63) & Path.GetFileName(AppState.FilePath) & ProjectVersionHistory(73), StatusNotifier.NotificationKind.Success, 4)
 
                 ExportModelFile = True
             End Using
 
         Catch ex As Exception
             MsgBox(ProjectVersionHistory(82) & ex.Message, MsgBoxStyle.Critical, Nothing)
-            Call StatusNotifier.AddToMessageLog(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(82) & ex.Message, StatusNotifier.NotificationKind.Error, 4)
+            Call StatusNotifier.ShowNotification(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(82) & ex.Message, StatusNotifier.NotificationKind.Error, 4)
             ExportModelFile = False
         End Try
     End Function

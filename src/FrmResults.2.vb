@@ -52,9 +52,9 @@ Partial Public Class FrmResults
         If MyDgv.GetCellCount(DataGridViewElementStates.Selected) > 0 Then
             Try
                 Clipboard.SetDataObject(MyDgv.GetClipboardContent())
-                StatusNotifier.ShowNotification(Me.LblOutput, "Selected Data Copied to Clipboard !", StatusNotifier.NotificationKind.InfoMsg, 4)
+                StatusNotifier.ShowNotification(Me.LblOutput, "Selected Data Copied to Clipboard !", StatusNotifier.NotificationKind.Information, 4)
             Catch ex As System.Runtime.InteropServices.ExternalException
-                StatusNotifier.ShowNotification(Me.LblOutput, "The Clipboard could not be accessed. " + ex.Message, StatusNotifier.NotificationKind.ErrorMsg, 4)
+                StatusNotifier.ShowNotification(Me.LblOutput, "The Clipboard could not be accessed. " + ex.Message, StatusNotifier.NotificationKind.Error, 4)
             End Try
         End If
     End Sub

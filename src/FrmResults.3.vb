@@ -278,7 +278,7 @@ Partial Public Class FrmResults
         If JustLoadedForm = True Then Exit Sub
 
         Cursor.Current = Cursors.WaitCursor
-        StatusNotifier.ShowProgress(LblOutput, "Creating report", StatusNotifier.NotificationKind.Information, 4)
+        StatusNotifier.ShowNotification(LblOutput, "Creating report", StatusNotifier.NotificationKind.Information, 4)
         ' Refresh repaints the form now so the wait cursor and the progress text show before
         ' the long build, which runs on the UI thread.
         Me.Refresh()
@@ -545,10 +545,10 @@ Partial Public Class FrmResults
                 ' nothing is written to the report.
                 Try
                     RtbResults.SaveFile(SaveFileBox1.FileName)
-                    StatusNotifier.ShowProgress(LblOutput, "Saved " + System.IO.Path.GetFileName(J_filename) + " successfully.", StatusNotifier.NotificationKind.Information, 4)
+                    StatusNotifier.ShowNotification(LblOutput, "Saved " + System.IO.Path.GetFileName(J_filename) + " successfully.", StatusNotifier.NotificationKind.Information, 4)
                 Catch myerror As Exception
                     MsgBox("Cound not complete save." + myerror.Message, MsgBoxStyle.Critical)
-                    StatusNotifier.ShowProgress(LblOutput, "Cound not complete save." + myerror.Message, StatusNotifier.NotificationKind.Critical, 4)
+                    StatusNotifier.ShowNotification(LblOutput, "Cound not complete save." + myerror.Message, StatusNotifier.NotificationKind.Error, 4)
                 End Try
             End If ' SaveFileBox1.FileName.Length > 0
         End If

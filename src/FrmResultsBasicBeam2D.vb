@@ -273,7 +273,7 @@ Partial Public Class FrmResults
         If e.Control Then
             Select Case e.KeyCode
                 Case Keys.C
-                    StatusNotifier.ShowMessage(LblOutput, StringTable.GetString(-1870180068), StatusNotifier.NotificationKind.Information, 4)
+                    StatusNotifier.ShowNotification(LblOutput, StringTable.GetString(-1870180068), StatusNotifier.NotificationKind.Information, 4)
                 Case Keys.A
                     ' Select all the cells.
                     MyDataGridView.SelectAll()

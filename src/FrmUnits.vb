@@ -5,10 +5,10 @@ Public Class FrmUnits
     Private sUnitText As String
 
     ''' <summary>
-    ''' StatusNotifier.efClsMath runs before the form is disposed.
+    ''' StatusNotifier.HideNotification() runs before the form is disposed.
     ''' </summary>
     Private Sub FrmUnits_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        StatusNotifier.efClsMath()
+        StatusNotifier.HideNotification()
         Me.Dispose()
     End Sub
 

@@ -119,7 +119,7 @@ Public Class FrmUnits22
     End Sub
     'Exit the form
     Private Sub FrmUnits22_FormClosing(ByVal sender As System.Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
-        StatusNotifier.Notify()
+        StatusNotifier.HideNotification()
         Me.Dispose()
     End Sub
 

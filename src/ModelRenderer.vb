@@ -827,7 +827,7 @@ Friend Module ModelRenderer
 
             ' Below 15 px the grid is skipped and a warning shows for 4 s.
             If GridSize2 < 15 Then
-                StatusNotifier.Notify(My.Forms.frmMain.lblStatus, StringTable.GetString(-1870176358), StatusNotifier.NotificationKind.Warning, 4.0F)
+                StatusNotifier.ShowNotification(My.Forms.frmMain.lblStatus, StringTable.GetString(-1870176358), StatusNotifier.NotificationKind.Warning, 4.0F)
                 Return  'Do not draw
             End If
 
@@ -2077,7 +2077,7 @@ Friend Module ModelRenderer
             RenderPicture(pic, view, tool)
         End If
         If clearStatus Then
-            StatusNotifier.Notify()
+            StatusNotifier.HideNotification()
         End If
     End Sub
 
@@ -2140,7 +2140,7 @@ Friend Module ModelRenderer
             Next
         End If
         ' The status message is always cleared, animated or not.
-        StatusNotifier.Notify()
+        StatusNotifier.HideNotification()
     End Sub
 
     ''' <summary>

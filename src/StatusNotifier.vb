@@ -1,22 +1,14 @@
 ''' <summary>
 ''' Shows a short message on a label and hides it again after the given seconds
-''' (Utilities.MessageTimer and HideMessage). A status-strip label keeps its text. Every name the
-''' forms use for this does the same thing.
+''' (Utilities.MessageTimer and HideMessage). A status-strip label keeps its text.
 ''' </summary>
 Public Module StatusNotifier
 
     Public Enum NotificationKind
         Information
-        Info = Information
-        InfoMsg = Information
-        InformationMessage = Information
-        TopLeft = Information
         Success
         Warning
         [Error]
-        ErrorMsg = [Error]
-        Critical = [Error]
-        Failure = [Error]
     End Enum
 
     Public Sub ShowNotification(target As Object, text As String, kind As NotificationKind, seconds As Single)
@@ -43,62 +35,6 @@ Public Module StatusNotifier
 
     Public Sub HideNotification()
         If Utilities.MessageTimer.Enabled Then Utilities.HideMessage(Nothing, EventArgs.Empty)
-    End Sub
-
-    Public Sub Notify(target As Object, text As String, kind As NotificationKind, seconds As Single)
-        ShowNotification(target, text, kind, seconds)
-    End Sub
-
-    Public Sub Notify()
-        HideNotification()
-    End Sub
-
-    Public Sub ShowTextInfo(target As Object, text As String, kind As NotificationKind, seconds As Single)
-        ShowNotification(target, text, kind, seconds)
-    End Sub
-
-    Public Sub ShowToolTipOnTopRightCorner(target As Object, text As String, kind As NotificationKind, seconds As Single)
-        ShowNotification(target, text, kind, seconds)
-    End Sub
-
-    Public Sub ShowProgress(target As Object, text As String, kind As NotificationKind, seconds As Single)
-        ShowNotification(target, text, kind, seconds)
-    End Sub
-
-    Public Sub ShowMessage(target As Object, text As String, kind As NotificationKind, seconds As Single)
-        ShowNotification(target, text, kind, seconds)
-    End Sub
-
-    Public Sub AddToMessageLog(target As Object, text As String, kind As NotificationKind, seconds As Single)
-        ShowNotification(target, text, kind, seconds)
-    End Sub
-
-    Public Sub ShowStatusBarMessage(target As Object, text As String, kind As NotificationKind, seconds As Single)
-        ShowNotification(target, text, kind, seconds)
-    End Sub
-
-    Public Sub WriteToStatusBar(target As Object, text As String, kind As NotificationKind, seconds As Single)
-        ShowNotification(target, text, kind, seconds)
-    End Sub
-
-    Public Sub ShowNotificationMessageTemp(target As Object, text As String, kind As NotificationKind, seconds As Single)
-        ShowNotification(target, text, kind, seconds)
-    End Sub
-
-    Public Sub hg(target As Object, text As String, kind As NotificationKind, seconds As Single)
-        ShowNotification(target, text, kind, seconds)
-    End Sub
-
-    Public Sub ClearMessages()
-        HideNotification()
-    End Sub
-
-    Public Sub efClsMath()
-        HideNotification()
-    End Sub
-
-    Public Sub AppDeactivate()
-        HideNotification()
     End Sub
 
     ''' <summary>

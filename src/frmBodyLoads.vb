@@ -71,9 +71,9 @@ Public Class frmBodyLoads
                 ' Add the selection to the clipboard.
                 Clipboard.SetDataObject(ValuesGrid.GetClipboardContent())
 
-                StatusNotifier.ShowTextInfo(StatusLabel, StatusOfClipboard, StatusNotifier.NotificationKind.Information, 4)
+                StatusNotifier.ShowNotification(StatusLabel, StatusOfClipboard, StatusNotifier.NotificationKind.Information, 4)
             Catch ex As ExternalException
-                StatusNotifier.ShowTextInfo(StatusLabel, StatusOfClipboardFailed & ex.Message, StatusNotifier.NotificationKind.Failure, 4)
+                StatusNotifier.ShowNotification(StatusLabel, StatusOfClipboardFailed & ex.Message, StatusNotifier.NotificationKind.Error, 4)
             End Try
         End If
     End Sub
@@ -96,7 +96,7 @@ Public Class frmBodyLoads
         Me.ActiveControl = Me.AccelXTextBox
     End Sub
     Private Sub frmBodyLoads_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        StatusNotifier.AppDeactivate()
+        StatusNotifier.HideNotification()
 
         fmain.SetToolStripItems()
 
@@ -141,7 +141,7 @@ Public Class frmBodyLoads
                 If Val(myTextBox.Text) <> ModelAndAnalysis.Model.AccelerationX Then
                     ModelAndAnalysis.Model.AccelerationX = Val(myTextBox.Text)
                     ModelAndAnalysis.Model.Analyzed = False
-                    StatusNotifier.ShowTextInfo(StatusLabel, StatusOfValueChanged & ModelAndAnalysis.Model.AccelerationX.ToString, StatusNotifier.NotificationKind.Information, 4)
+                    StatusNotifier.ShowNotification(StatusLabel, StatusOfValueChanged & ModelAndAnalysis.Model.AccelerationX.ToString, StatusNotifier.NotificationKind.Information, 4)
                     UpdateDataGridView() 'Update ValuesGrid TABLE
                     AppState.ExportSettings = AppState.ExportOptions.NO
                     ModelRenderer.RenderPicture(fmain.PictureBoxStructure, AppState.View, AppState.ExportSettings)
@@ -150,7 +150,7 @@ Public Class frmBodyLoads
                 If Val(myTextBox.Text) <> ModelAndAnalysis.Model.AccelerationY Then
                     ModelAndAnalysis.Model.AccelerationY = Val(myTextBox.Text)
                     ModelAndAnalysis.Model.Analyzed = False
-                    StatusNotifier.ShowTextInfo(StatusLabel, "Acceleration y changed to: " & ModelAndAnalysis.Model.AccelerationY.ToString, StatusNotifier.NotificationKind.Information, 4)
+                    StatusNotifier.ShowNotification(StatusLabel, "Acceleration y changed to: " & ModelAndAnalysis.Model.AccelerationY.ToString, StatusNotifier.NotificationKind.Information, 4)
                     UpdateDataGridView() 'Update ValuesGrid TABLE
                     AppState.ExportSettings = AppState.ExportOptions.NO
                     ModelRenderer.RenderPicture(fmain.PictureBoxStructure, AppState.View, AppState.ExportSettings)
@@ -192,7 +192,7 @@ Public Class frmBodyLoads
     End Sub
 
     Private Sub ButtonOK_Click(sender As System.Object, e As System.EventArgs) Handles CloseButton.Click
-        StatusNotifier.AppDeactivate()
+        StatusNotifier.HideNotification()
 
         fmain.SetToolStripItems()
 
@@ -211,7 +211,7 @@ Public Class frmBodyLoads
         ModelAndAnalysis.Model.AccelerationY = 0
         ModelAndAnalysis.Model.Analyzed = False
 
-        StatusNotifier.ShowTextInfo(StatusLabel, StatusOfResetAcceleration, StatusNotifier.NotificationKind.Information, 4)
+        StatusNotifier.ShowNotification(StatusLabel, StatusOfResetAcceleration, StatusNotifier.NotificationKind.Information, 4)
         UpdateDataGridView()  'Update ValuesGrid TABLE
 
         ModelRenderer.RenderPicture(fmain.PictureBoxStructure, AppState.View, AppState.ExportSettings)

@@ -237,8 +237,8 @@ Partial Public Class frmMain
         End If
     End Sub
     Public Sub ShowRegistrationWelcome()
-        StatusNotifier.ShowNotificationMessageTemp(GetLabel1, "Hello " & My.Settings.Registration_RegistrationName, _
-                                    StatusNotifier.NotificationKind.TopLeft, 6)
+        StatusNotifier.ShowNotification(GetLabel1, "Hello " & My.Settings.Registration_RegistrationName, _
+                                    StatusNotifier.NotificationKind.Information, 6)
     End Sub
     Public Sub HideSplashScreen()
         If Not My.Application.SplashScreen Is Nothing Then

@@ -449,7 +449,7 @@ Partial Public Class frmMain
             ' example while another process holds it. The catch below reports that as a warning.
             Clipboard.SetImage(AppState.DrawBitmap)
 
-            StatusNotifier.ShowNotification(GetLabel1(), "Current MainView Drawing Copied to the Clipboard", StatusNotifier.NotificationKind.Info, 4)
+            StatusNotifier.ShowNotification(GetLabel1(), "Current MainView Drawing Copied to the Clipboard", StatusNotifier.NotificationKind.Information, 4)
 
         Catch ExternExcep As Runtime.InteropServices.ExternalException
             StatusNotifier.ShowNotification(GetLabel1(), StringTable.GetString(-1870180667) & ExternExcep.Message, StatusNotifier.NotificationKind.Warning, 4)
@@ -732,7 +732,7 @@ Partial Public Class frmMain
 
             ' Loads the cursor from a resource embedded in the assembly of this form's type.
             GetPictureBox1().Cursor = New Cursor(Me.GetType(), "QuickInputShape.cur")
-            StatusNotifier.ShowNotification(GetLabel1(), StringTable.GetString(-1870144878), StatusNotifier.NotificationKind.Info, 4)
+            StatusNotifier.ShowNotification(GetLabel1(), StringTable.GetString(-1870144878), StatusNotifier.NotificationKind.Information, 4)
         Else
             AppState.DisplaySettings = AppState.DisplayOptions.IdleMode
             GetPictureBox1().Cursor = Cursors.Cross

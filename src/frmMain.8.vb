@@ -220,8 +220,8 @@ Partial Public Class frmMain
             .BackColor = SystemColors.Window
             Select Case .Name
                 ' The status message shows the value as stored after Val, not the raw text typed.
-                Case "GridSizeTextBox_Tab1" : Settings.DrawGeneral_GridSize = Val(GetTextBox1().Text) : Call StatusNotifier.ShowStatusBarMessage(GetLabel1(), msg.ShowStatusBarMessage_Item03_GridSize & Settings.DrawGeneral_GridSize, StatusNotifier.NotificationKind.Info, 4.0F)
-                Case "SnapSizeTextBox_Tab1" : Settings.DrawGeneral_SnapSize = Val(GetTextBox2().Text) : Call StatusNotifier.ShowStatusBarMessage(GetLabel1(), msg.ShowStatusBarMessage_Item04_SnapSize & Settings.DrawGeneral_SnapSize, StatusNotifier.NotificationKind.Info, 4.0F)
+                Case "GridSizeTextBox_Tab1" : Settings.DrawGeneral_GridSize = Val(GetTextBox1().Text) : Call StatusNotifier.ShowNotification(GetLabel1(), msg.ShowStatusBarMessage_Item03_GridSize & Settings.DrawGeneral_GridSize, StatusNotifier.NotificationKind.Information, 4.0F)
+                Case "SnapSizeTextBox_Tab1" : Settings.DrawGeneral_SnapSize = Val(GetTextBox2().Text) : Call StatusNotifier.ShowNotification(GetLabel1(), msg.ShowStatusBarMessage_Item04_SnapSize & Settings.DrawGeneral_SnapSize, StatusNotifier.NotificationKind.Information, 4.0F)
             End Select
         End With
         Call ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)

@@ -227,14 +227,14 @@ Partial Public Class frmMain
         ' The model is replaced before status messages are cleared and the picture is redrawn, so
         ' nothing from the old model is shown.
         ModelAndAnalysis.Model.ClearModel()
-        StatusNotifier.ClearMessages()
+        StatusNotifier.HideNotification()
         ' Export settings return to modelling mode before the redraw, so the new empty model is
         ' drawn as a modelling view and not with earlier result options.
         AppState.ExportSettings = AppState.ExportOptions.asModellingMode
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         ' A message from the string table is written to the status bar as information, with 8
         ' passed as the last argument.
-        StatusNotifier.WriteToStatusBar(GetLabel1(), StringTable.hu(-1870147530), StatusNotifier.NotificationKind.Information, 8)
+        StatusNotifier.ShowNotification(GetLabel1(), StringTable.hu(-1870147530), StatusNotifier.NotificationKind.Information, 8)
     End Sub
 
     Private Sub ShowHiddenWindow(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown

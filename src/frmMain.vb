@@ -423,7 +423,7 @@ Partial Public Class frmMain
         ' This runs after the flag is lowered, so the start-up notice goes out only once the
         ' controls hold the settings values. The application title is joined between two table
         ' strings.
-        StatusNotifier.hg(Application.StartupPath, StringTable.hu(-1870174214) & My.Application.Info.Title & StringTable.hu(-1870174297), StatusNotifier.NotificationKind.InformationMessage, 10)
+        StatusNotifier.ShowNotification(Application.StartupPath, StringTable.hu(-1870174214) & My.Application.Info.Title & StringTable.hu(-1870174297), StatusNotifier.NotificationKind.Information, 10)
         ' Every new frmMain overwrites AppState.Title with the application title plus a table
         ' suffix, so the last form constructed sets it.
         AppState.Title = My.Application.Info.Title & StringTable.hu(-1870174372)

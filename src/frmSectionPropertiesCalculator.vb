@@ -85,9 +85,9 @@ Public Class frmSectionPropertiesCalculator
         If SectionGrid.GetCellCount(DataGridViewElementStates.Selected) > 0 Then
             Try
                 Clipboard.SetDataObject(SectionGrid.GetClipboardContent())
-                Call StatusNotifier.ShowToolTipOnTopRightCorner(StatusLabel, StringTable.hu(-1870180068), StatusNotifier.NotificationKind.Info, 4)
+                Call StatusNotifier.ShowNotification(StatusLabel, StringTable.hu(-1870180068), StatusNotifier.NotificationKind.Information, 4)
             Catch ex As System.Runtime.InteropServices.ExternalException
-                Call StatusNotifier.ShowToolTipOnTopRightCorner(StatusLabel, StringTable.hu(-1870180667) & ex.Message, StatusNotifier.NotificationKind.Warning, 4)
+                Call StatusNotifier.ShowNotification(StatusLabel, StringTable.hu(-1870180667) & ex.Message, StatusNotifier.NotificationKind.Warning, 4)
             End Try
         End If
     End Sub
@@ -351,7 +351,7 @@ Public Class frmSectionPropertiesCalculator
                 Case Keys.C
                     ' The grid's own Ctrl+C handling does the copy; this branch only shows the
                     ' notice.
-                    Call StatusNotifier.ShowToolTipOnTopRightCorner(StatusLabel, "Data Copied", StatusNotifier.NotificationKind.Info, 4)
+                    Call StatusNotifier.ShowNotification(StatusLabel, "Data Copied", StatusNotifier.NotificationKind.Information, 4)
                 Case Keys.A
                     SectionGrid.SelectAll()
             End Select
@@ -377,7 +377,7 @@ Public Class frmSectionPropertiesCalculator
             Form1.txtIyy.Text = CStr(SectionGrid.Rows(3).Cells(2).Value)
             Me.Dispose()
         Else
-            Call StatusNotifier.ShowToolTipOnTopRightCorner(StatusLabel, "Invalid Section Properties Setup.", StatusNotifier.NotificationKind.Warning, 4)
+            Call StatusNotifier.ShowNotification(StatusLabel, "Invalid Section Properties Setup.", StatusNotifier.NotificationKind.Warning, 4)
             Exit Sub
         End If
     End Sub
@@ -389,7 +389,7 @@ Public Class frmSectionPropertiesCalculator
             Form1.txtIyy.Text = CStr(SectionGrid.Rows(3).Cells(2).Value)
             Me.Dispose()
         Else
-            Call StatusNotifier.ShowToolTipOnTopRightCorner(StatusLabel, "Invalid Section Properties Setup.", StatusNotifier.NotificationKind.Warning, 4)
+            Call StatusNotifier.ShowNotification(StatusLabel, "Invalid Section Properties Setup.", StatusNotifier.NotificationKind.Warning, 4)
             Exit Sub
         End If
     End Sub
