@@ -1,5 +1,5 @@
 ''' <summary>
-''' The release-notes window that the update offer opens (frmMain.3.vb): a modeless
+''' The release-notes window that the update offer opens (frmMain.Startup.vb): a modeless
 ''' form with the given title showing the text fetched from the given address.
 ''' </summary>
 Public Class DownloadForm

@@ -10,7 +10,7 @@ Public Class UpdateCheckTests
         Assert.Equal(newer, BeamModelIO.IsVersionNewer(New Version(offered), New Version(installed)))
     End Sub
 
-    ''' <summary>The start-up's steps (frmMain.3.vb): fetch the reply, parse the first version, compare.</summary>
+    ''' <summary>The start-up's steps (frmMain.Startup.vb): fetch the reply, parse the first version, compare.</summary>
     <Fact>
     Public Sub StartUpCheckFindsNewerVersionOnStandIn()
         Dim free As New Sockets.TcpListener(IPAddress.Loopback, 0)
