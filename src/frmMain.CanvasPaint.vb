@@ -91,8 +91,8 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        ' This gates every overlay below on _selectedElementIndex not passing the largest node ID.
-        If _selectedElementIndex <= ModelAndAnalysis.Model.GetNodeCount() Then
+        ' This gates every overlay below on _hoveredNodeIndex not passing the largest node ID.
+        If _hoveredNodeIndex <= ModelAndAnalysis.Model.GetNodeCount() Then
 
             ' Element(_nearestElementIndex - 1) is read later, so an index beyond the element
             ' count ends drawing here.
@@ -100,21 +100,21 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If _isDragging AndAlso AppState.DisplaySettings = AppState.DisplayOptions.ZoomNO AndAlso AppState.ExportSettings = AppState.ExportOptions.Elements Then
+            If _nodeHovered AndAlso AppState.DisplaySettings = AppState.DisplayOptions.ZoomNO AndAlso AppState.ExportSettings = AppState.ExportOptions.Elements Then
                 Dim PenSnapEdit As Pen = New Pen(Settings().ColorsGUI_ActiveNode, 3)
                 Dim SolidBrushSnapEdit As SolidBrush = New SolidBrush(Settings().ColorsGUI_ActiveNode)
                 Dim SolidBrushSnapEditBackground As SolidBrush = New SolidBrush(Color.FromArgb(60, Settings().ColorsGUI_ActiveNode))
                 Dim FontSnapEdit As Font = New Font(StringTable.GetString(-1870176573), CSng(Convert.ToDouble(Settings().FontSize_Nodes) * 1.15), FontStyle.Bold)
                 ' Node numbers are 1-based while Node() is indexed from 0. The 32-pixel circle is
                 ' centred by subtracting 16.
-                e.Graphics.FillEllipse(SolidBrushSnapEditBackground, CInt(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).X, AppState.View.Transform) - 16), CInt(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).Y, AppState.View.Transform, GetPictureBox1().Height) - 16), 32, 32)
-                e.Graphics.DrawEllipse(PenSnapEdit, CInt(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).X, AppState.View.Transform) - 16), CInt(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).Y, AppState.View.Transform, GetPictureBox1().Height) - 16), 32, 32)
-                e.Graphics.DrawString(CStr(_selectedElementIndex), FontSnapEdit, SolidBrushSnapEdit, CInt(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).X, AppState.View.Transform) - 16), CInt(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).Y, AppState.View.Transform, GetPictureBox1().Height) - 16), _centeredStringFormat)
+                e.Graphics.FillEllipse(SolidBrushSnapEditBackground, CInt(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(_hoveredNodeIndex - 1).X, AppState.View.Transform) - 16), CInt(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(_hoveredNodeIndex - 1).Y, AppState.View.Transform, GetPictureBox1().Height) - 16), 32, 32)
+                e.Graphics.DrawEllipse(PenSnapEdit, CInt(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(_hoveredNodeIndex - 1).X, AppState.View.Transform) - 16), CInt(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(_hoveredNodeIndex - 1).Y, AppState.View.Transform, GetPictureBox1().Height) - 16), 32, 32)
+                e.Graphics.DrawString(CStr(_hoveredNodeIndex), FontSnapEdit, SolidBrushSnapEdit, CInt(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(_hoveredNodeIndex - 1).X, AppState.View.Transform) - 16), CInt(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(_hoveredNodeIndex - 1).Y, AppState.View.Transform, GetPictureBox1().Height) - 16), _centeredStringFormat)
             End If
 
             ' The snap marker appears only in Elements mode, without zoom, and while no node is
             ' being dragged.
-            If Settings().DrawGeneral_SnapModeOption AndAlso Not _isDragging AndAlso AppState.ExportSettings = AppState.ExportOptions.Elements AndAlso AppState.DisplaySettings = AppState.DisplayOptions.ZoomNO Then
+            If Settings().DrawGeneral_SnapModeOption AndAlso Not _nodeHovered AndAlso AppState.ExportSettings = AppState.ExportOptions.Elements AndAlso AppState.DisplaySettings = AppState.DisplayOptions.ZoomNO Then
                 _snapPen.Color = Settings().ColorsGUI_SnapRectangle
                 ' The 12-pixel square is centred on the snapped point by subtracting 6.
                 e.Graphics.DrawRectangle(_snapPen, (_gridSnapX - 6), (_gridSnapY - 6), 12, 12)

@@ -741,56 +741,56 @@ Partial Public Class frmMain
     End Sub
 #End Region
 
-    Private Sub EditSelectedElement(sender As Object, e As EventArgs) Handles ExitMenuItem.Click, EditMenuItem.Click, UndoMenuItem.Click
+    Private Sub EditSelectedNode(sender As Object, e As EventArgs) Handles ExitMenuItem.Click, EditMenuItem.Click, UndoMenuItem.Click
         ' Set before ShowDialog, so the value is in place while the modal dialog runs.
-        AppState.StartTicks = _selectedElementIndex
+        AppState.StartTicks = _hoveredNodeIndex
         Call New frmModelTable(frmModelTable.TableKind.Nodes).ShowDialog()
     End Sub
 
-    Private Sub DisableSelectedElement(sender As Object, e As EventArgs)
-        ModelAndAnalysis.Model.RemoveNode(_selectedElementIndex, False)
+    Private Sub RemoveSelectedNode(sender As Object, e As EventArgs)
+        ModelAndAnalysis.Model.RemoveNode(_hoveredNodeIndex, False)
 
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         StatusNotifier.HideNotification()
     End Sub
 
-    Private Sub EditSelectedSection(sender As Object, e As EventArgs) Handles SaveAsMenuItem.Click
-        AppState.StartTicks = _selectedElementIndex
+    Private Sub EditSelectedNodalLoad(sender As Object, e As EventArgs) Handles SaveAsMenuItem.Click
+        AppState.StartTicks = _hoveredNodeIndex
         Call New frmModelTable(frmModelTable.TableKind.NodalLoads).ShowDialog()
     End Sub
 
-    Private Sub RemoveSelectedElement(sender As Object, e As EventArgs)
-        ModelAndAnalysis.Model.ClearNodalLoad(_selectedElementIndex)
+    Private Sub RemoveSelectedNodalLoad(sender As Object, e As EventArgs)
+        ModelAndAnalysis.Model.ClearNodalLoad(_hoveredNodeIndex)
 
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         StatusNotifier.HideNotification()
     End Sub
 
-    Private Sub EditSelectedMaterial(sender As Object, e As EventArgs) Handles ZoomMenuItem.Click, AboutMenuItem.Click
+    Private Sub EditSelectedElement(sender As Object, e As EventArgs) Handles ZoomMenuItem.Click, AboutMenuItem.Click
         AppState.EndTicks = _nearestElementIndex
         Call New frmModelTable(frmModelTable.TableKind.Elements).ShowDialog()
     End Sub
 
-    Private Sub RemoveSelectedMaterial(sender As Object, e As EventArgs) Handles ViewMenuItem.Click
+    Private Sub ReverseSelectedElement(sender As Object, e As EventArgs) Handles ViewMenuItem.Click
         ModelAndAnalysis.Model.ReverseElement(_nearestElementIndex)
 
         StatusNotifier.UpdateDrawing()
         StatusNotifier.HideNotification()
     End Sub
 
-    Private Sub DeleteSelectedItem(sender As Object, e As EventArgs) Handles FitMenuItem.Click
+    Private Sub DeleteSelectedElement(sender As Object, e As EventArgs) Handles FitMenuItem.Click
         ModelAndAnalysis.Model.RemoveElement(_nearestElementIndex)
 
         StatusNotifier.UpdateDrawing()
         StatusNotifier.HideNotification()
     End Sub
 
-    Private Sub EditSelectedLoad(sender As Object, e As EventArgs) Handles GridMenuItem.Click
+    Private Sub EditSelectedElementLoad(sender As Object, e As EventArgs) Handles GridMenuItem.Click
         AppState.EndTicks = _nearestElementIndex
         Call New frmModelTable(frmModelTable.TableKind.ElementLoads).ShowDialog()
     End Sub
 
-    Private Sub RemoveSelectedLoad(sender As Object, e As EventArgs) Handles HelpMenuItem.Click
+    Private Sub RemoveSelectedElementLoad(sender As Object, e As EventArgs) Handles HelpMenuItem.Click
         ModelAndAnalysis.Model.ClearElementalLoad(_nearestElementIndex)
 
         StatusNotifier.UpdateDrawing()

@@ -167,35 +167,35 @@ Partial Public Class frmMain
 
     Private Sub HandleConstraintClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
         ' This does nothing unless a node is under the cursor. Constraint is indexed with
-        ' _selectedElementIndex - 1, so the node number is 1-based and must be at least 1.
-        If Not _isDragging Then
+        ' _hoveredNodeIndex - 1, so the node number is 1-based and must be at least 1.
+        If Not _nodeHovered Then
             Exit Sub
         End If
 
         ' Each click steps the node's support through all eight combinations of DX, DY and RZ:
         ' none, DX, DY, DX+DY, DX+DY+RZ, RZ, DX+RZ, DY+RZ, then back to none. Each branch tests
         ' the full state, so only one branch runs per click.
-        If Not ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon AndAlso Not ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DYCon AndAlso Not ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).RZCon Then
-            ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon = True
-        ElseIf ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon AndAlso Not ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DYCon AndAlso Not ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).RZCon Then
-            ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon = False
-            ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DYCon = True
-        ElseIf Not ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon AndAlso ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DYCon AndAlso Not ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).RZCon Then
-            ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon = True
-            ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).RZCon = False
-        ElseIf ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon AndAlso ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DYCon AndAlso Not ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).RZCon Then
-            ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).RZCon = True
-        ElseIf ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon AndAlso ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DYCon AndAlso ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).RZCon Then
-            ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon = False
-            ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DYCon = False
-        ElseIf Not ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon AndAlso Not ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DYCon AndAlso ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).RZCon Then
-            ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon = True
-        ElseIf ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon AndAlso Not ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DYCon AndAlso ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).RZCon Then
-            ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon = False
-            ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DYCon = True
-        ElseIf Not ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DXCon AndAlso ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DYCon AndAlso ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).RZCon Then
-            ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).DYCon = False
-            ModelAndAnalysis.Model.Constraint(_selectedElementIndex - 1).RZCon = False
+        If Not ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon AndAlso Not ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DYCon AndAlso Not ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).RZCon Then
+            ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon = True
+        ElseIf ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon AndAlso Not ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DYCon AndAlso Not ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).RZCon Then
+            ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon = False
+            ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DYCon = True
+        ElseIf Not ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon AndAlso ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DYCon AndAlso Not ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).RZCon Then
+            ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon = True
+            ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).RZCon = False
+        ElseIf ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon AndAlso ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DYCon AndAlso Not ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).RZCon Then
+            ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).RZCon = True
+        ElseIf ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon AndAlso ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DYCon AndAlso ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).RZCon Then
+            ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon = False
+            ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DYCon = False
+        ElseIf Not ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon AndAlso Not ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DYCon AndAlso ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).RZCon Then
+            ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon = True
+        ElseIf ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon AndAlso Not ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DYCon AndAlso ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).RZCon Then
+            ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon = False
+            ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DYCon = True
+        ElseIf Not ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DXCon AndAlso ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DYCon AndAlso ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).RZCon Then
+            ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).DYCon = False
+            ModelAndAnalysis.Model.Constraint(_hoveredNodeIndex - 1).RZCon = False
         End If
 
         Call StatusNotifier.UpdateDrawing()
@@ -234,27 +234,27 @@ Partial Public Class frmMain
 
         ' Node commands are offered only when a node is under the cursor while drawing geometry.
         ' The spring-delete item appears only if that node already has a spring.
-        If _isDragging AndAlso AppState.DisplaySettings = AppState.DisplayOptions.Draw AndAlso AppState.ExportSettings = AppState.ExportOptions.Geometry Then
+        If _nodeHovered AndAlso AppState.DisplaySettings = AppState.DisplayOptions.Draw AndAlso AppState.ExportSettings = AppState.ExportOptions.Geometry Then
             SaveMenuItem().Visible = True
             SaveAsMenuItem().Visible = True
             ExitMenuItem().Visible = True
             EditMenuItem().Visible = True
             UndoMenuItem().Visible = True
-            If ModelAndAnalysis.Model.IsNodeSprung(_selectedElementIndex) Then
+            If ModelAndAnalysis.Model.IsNodeSprung(_hoveredNodeIndex) Then
                 RedoMenuItem().Visible = True
             Else
                 RedoMenuItem().Visible = False
             End If
 
-            SaveMenuItem().Text = StringTable.GetString(-1870191994) & _selectedElementIndex
-            SaveAsMenuItem().Text = StringTable.GetString(-1870191994) & _selectedElementIndex & "..."
-            ExitMenuItem().Text = "Change position of node#" & _selectedElementIndex
-            EditMenuItem().Text = "Modify spring attached to node# " & _selectedElementIndex
-            If ModelAndAnalysis.Model.IsNodeSprung(_selectedElementIndex) Then
-                UndoMenuItem().Text = "Modify spring attached to node# " & _selectedElementIndex & "..."
-                RedoMenuItem().Text = "Delete spring attached to node# " & _selectedElementIndex
+            SaveMenuItem().Text = StringTable.GetString(-1870191994) & _hoveredNodeIndex
+            SaveAsMenuItem().Text = StringTable.GetString(-1870191994) & _hoveredNodeIndex & "..."
+            ExitMenuItem().Text = "Change position of node#" & _hoveredNodeIndex
+            EditMenuItem().Text = "Modify spring attached to node# " & _hoveredNodeIndex
+            If ModelAndAnalysis.Model.IsNodeSprung(_hoveredNodeIndex) Then
+                UndoMenuItem().Text = "Modify spring attached to node# " & _hoveredNodeIndex & "..."
+                RedoMenuItem().Text = "Delete spring attached to node# " & _hoveredNodeIndex
             Else
-                UndoMenuItem().Text = "Attach a spring to node# " & _selectedElementIndex
+                UndoMenuItem().Text = "Attach a spring to node# " & _hoveredNodeIndex
             End If
         Else
             SaveMenuItem().Visible = False
@@ -303,7 +303,7 @@ Partial Public Class frmMain
         End If
 
         ' The separator is needed only when both the node group and the element group are visible.
-        If _isDragging AndAlso _elementSelected AndAlso AppState.DisplaySettings = AppState.DisplayOptions.Draw AndAlso AppState.ExportSettings = AppState.ExportOptions.Geometry Then
+        If _nodeHovered AndAlso _elementSelected AndAlso AppState.DisplaySettings = AppState.DisplayOptions.Draw AndAlso AppState.ExportSettings = AppState.ExportOptions.Geometry Then
             MenuSeparator().Visible = True
         Else
             MenuSeparator().Visible = False
@@ -311,7 +311,7 @@ Partial Public Class frmMain
 
         ' With neither a node nor an element under the cursor, the first context menu has nothing
         ' to show, so it is disabled.
-        If Not _isDragging AndAlso Not _elementSelected Then
+        If Not _nodeHovered AndAlso Not _elementSelected Then
             GetContextMenu1().Enabled = False
         Else
             GetContextMenu1().Enabled = True
@@ -349,16 +349,16 @@ Partial Public Class frmMain
 
             ' When an existing node is pressed, its current screen and model position become the
             ' drag start, and no node is added.
-            If _isDragging Then
+            If _nodeHovered Then
                 ' Fix truncates toward zero before CInt, so 12.7 gives 12. CInt alone would round
                 ' it to 13.
-                _dragStartX2 = CInt(Fix(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).X, AppState.View.Transform)))
-                _dragStartY2 = CInt(Fix(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).Y, AppState.View.Transform, GetPictureBox1().Height)))
+                _dragStartX2 = CInt(Fix(CanvasDrawing.ToDeviceUnits(ModelAndAnalysis.Model.Node(_hoveredNodeIndex - 1).X, AppState.View.Transform)))
+                _dragStartY2 = CInt(Fix(CanvasDrawing.ToDeviceY(ModelAndAnalysis.Model.Node(_hoveredNodeIndex - 1).Y, AppState.View.Transform, GetPictureBox1().Height)))
 
-                _dragStartModelX = ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).X
-                _dragStartModelY = ModelAndAnalysis.Model.Node(_selectedElementIndex - 1).Y
+                _dragStartModelX = ModelAndAnalysis.Model.Node(_hoveredNodeIndex - 1).X
+                _dragStartModelY = ModelAndAnalysis.Model.Node(_hoveredNodeIndex - 1).Y
 
-                _pressedNodeIndex = _selectedElementIndex
+                _pressedNodeIndex = _hoveredNodeIndex
                 _createdNewNode = False
             Else
                 ' The screen start comes from _gridSnapX/_gridSnapY, which this handler never

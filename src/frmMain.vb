@@ -367,8 +367,8 @@ Partial Public Class frmMain
     Private _panStartY As Integer
     Private _dragStartX As Integer
     Private _dragStartY As Integer
-    Private _isDragging As Boolean
-    Private _selectedElementIndex As Integer
+    Private _nodeHovered As Boolean
+    Private _hoveredNodeIndex As Integer
     Private _dragActive As Boolean = False
     Private _dragging As Boolean = False
     Private _pressedNodeIndex As Integer
