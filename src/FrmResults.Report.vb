@@ -383,7 +383,7 @@ Partial Public Class FrmResults
     ''' The grid is reloaded and then the header arrow is removed. SortedColumn is Nothing when
     ''' no column is sorted, so it is checked first.
     ''' </summary>
-    Private Sub ClearEndForcesSortGlyph(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSelectMat.Click
+    Private Sub ReloadDisplacementsGrid(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSelectMat.Click
         ' Call to sub to reload data forcing a resort to new values.
         ReportNodeDisplacements()
         ' Take off any existing glyphs
@@ -597,7 +597,7 @@ Partial Public Class FrmResults
     Private Sub OnNoopChanged(ByVal sender As Object, ByVal e As EventArgs)
     End Sub
 
-    Private Sub OnCopyRequested(ByVal sender As Object, ByVal e As EventArgs) Handles TabPageInternalForces.Enter
+    Private Sub OnInternalForcesTabEnter(ByVal sender As Object, ByVal e As EventArgs) Handles TabPageInternalForces.Enter
         ShowResultsTables()
     End Sub
 

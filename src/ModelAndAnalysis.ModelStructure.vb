@@ -70,7 +70,7 @@ Partial Module ModelAndAnalysis
         Public RESULTSConstraintSpringReactionsMAT As MathMatrix.Matrix1 ' in local axis system
 
         ''' <summary>
-        ''' Holds the element number for GetAxialLoadAtPassElement, whose callback form takes only
+        ''' Holds the element number for GetMomentAtPassElement, whose callback form takes only
         ''' x. FindDeflectionRoots sets it.
         ''' </summary>
         Public PassElement As Integer
@@ -1332,14 +1332,14 @@ DoAgain:
         ''' The callback takes only x, so the element number comes from PassElement instead of a
         ''' parameter. It returns GetMomentAt for that element.
         ''' </summary>
-        Function GetAxialLoadAtPassElement(x As Double) As Double
+        Function GetMomentAtPassElement(x As Double) As Double
             Return GetMomentAt(PassElement, x)
         End Function
 
         Function FindDeflectionRoots(elementNum As Long) As Double()
             Dim length As Double
             Dim nodeI, nodeJ As Long
-            Dim fn As New NumberFormatter.ScalarFunction(AddressOf GetAxialLoadAtPassElement)
+            Dim fn As New NumberFormatter.ScalarFunction(AddressOf GetMomentAtPassElement)
 
             ' Must be set before NumberFormatter.hz calls the callback; a nested search on another
             ' element would overwrite it.

@@ -191,7 +191,7 @@ Public Class frmBodyLoads
         End If
     End Sub
 
-    Private Sub ButtonOK_Click(sender As System.Object, e As System.EventArgs) Handles CloseButton.Click
+    Private Sub CloseButton_Click(sender As System.Object, e As System.EventArgs) Handles CloseButton.Click
         StatusNotifier.HideNotification()
 
         fmain.SetToolStripItems()
@@ -201,7 +201,7 @@ Public Class frmBodyLoads
     ''' <summary>
     ''' Both accelerations are set to zero directly, without going through the validation handlers.
     ''' </summary>
-    Private Sub ButtonApplyMaterial_Click(sender As System.Object, e As System.EventArgs) Handles ClearButton.Click
+    Private Sub ClearButton_Click(sender As System.Object, e As System.EventArgs) Handles ClearButton.Click
         'change textbox values
         Me.AccelXTextBox.Text = String.Empty
         Me.AccelYTextBox.Text = String.Empty
@@ -216,11 +216,11 @@ Public Class frmBodyLoads
 
         ModelRenderer.RenderPicture(fmain.PictureBoxStructure, AppState.View, AppState.ExportSettings)
     End Sub
-    Private Sub ToolStripMenuItemCopy_Click(sender As System.Object, e As System.EventArgs) Handles CopyMenuItem.Click
+    Private Sub CopyMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CopyMenuItem.Click
         'Copy to clipboard the selected cells
         CopyDgvSelectionToClipboard()
     End Sub
-    Private Sub DataGridViewBodyLoads_CellMouseDown(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles ValuesGrid.CellMouseDown
+    Private Sub ValuesGrid_CellMouseDown(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles ValuesGrid.CellMouseDown
         'Make sure that the row or column index is not -1 and the clicked cell is selected
         If e.RowIndex <> -1 AndAlso e.ColumnIndex <> -1 AndAlso Me.ValuesGrid.SelectedCells.Contains(Me.ValuesGrid.Rows(e.RowIndex).Cells(e.ColumnIndex)) Then
             'highlited cells was selected by user
@@ -229,7 +229,7 @@ Public Class frmBodyLoads
             GridContextMenu.Enabled = False
         End If
     End Sub
-    Private Sub ButtonHelp_Click(sender As Object, e As System.EventArgs) Handles HelpButton.Click
+    Private Sub HelpButton_Click(sender As Object, e As System.EventArgs) Handles HelpButton.Click
         'Help File
         Help.ShowHelp(Me.ParentForm, My.Settings.App_HelpFile, HelpNavigator.Topic, "Dialog_Interfaces.htm#Body_Loads")
     End Sub

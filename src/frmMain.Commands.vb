@@ -183,12 +183,12 @@ Partial Public Class frmMain
         newPen.Dispose()
     End Sub
 
-    Private Sub ShowEditorDialog(sender As Object, e As EventArgs) Handles MenuItem10.Click, ToolButton10.Click
+    Private Sub ShowNodesTable(sender As Object, e As EventArgs) Handles MenuItem10.Click, ToolButton10.Click
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
         Call New frmModelTable(frmModelTable.TableKind.Nodes).ShowDialog()
     End Sub
 
-    Private Sub ShowOptionsDialog(sender As Object, e As EventArgs) Handles OpenMenuItem.Click
+    Private Sub ShowUnitConverter(sender As Object, e As EventArgs) Handles OpenMenuItem.Click
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
         My.Forms.FrmUnits22.ShowDialog()
     End Sub
@@ -199,7 +199,7 @@ Partial Public Class frmMain
     End Sub
 #End Region
 
-    Private Sub ShowMaterialSectionDialog(sender As Object, e As EventArgs) Handles MenuItem12.Click, ToolButton12.Click
+    Private Sub ShowElementsTable(sender As Object, e As EventArgs) Handles MenuItem12.Click, ToolButton12.Click
         ' Checked in this order: both lists empty, no materials, no sections. The dialog opens
         ' only when both counts are at least 1.
         If ModelAndAnalysis.Model.NumMATERIALS = 0 AndAlso ModelAndAnalysis.Model.NumSECTIONS = 0 Then
@@ -289,7 +289,7 @@ Partial Public Class frmMain
                    AppState.Title
     End Sub
 
-    Private Sub ShowSectionsDialog(sender As Object, e As EventArgs) Handles MenuItem13.Click, ToolButton13.Click
+    Private Sub ShowNodalLoadsTable(sender As Object, e As EventArgs) Handles MenuItem13.Click, ToolButton13.Click
         ' This dialog is gated on the node count, not on the number of sections.
         If ModelAndAnalysis.Model.GetNodeCount() = 0 Then
             StatusNotifier.ShowNotification(GetLabel1(), _
@@ -303,7 +303,7 @@ Partial Public Class frmMain
         Call New frmModelTable(frmModelTable.TableKind.NodalLoads).ShowDialog()
     End Sub
 
-    Private Sub ShowElementsDialog(sender As Object, e As EventArgs) Handles MenuItem14.Click, ToolButton14.Click
+    Private Sub ShowElementLoadsTable(sender As Object, e As EventArgs) Handles MenuItem14.Click, ToolButton14.Click
         If ModelAndAnalysis.Model.NumELEMENTS = 0 Then
             StatusNotifier.ShowNotification(GetLabel1(), _
                             "There are no Nodes in the model. " & vbCrLf & _
@@ -480,17 +480,17 @@ Partial Public Class frmMain
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Sub SetViewMode3(sender As Object, e As EventArgs) Handles MenuItem20.Click, ToolButton18.Click
+    Private Sub ShowBendingMoment(sender As Object, e As EventArgs) Handles MenuItem20.Click, ToolButton18.Click
         AppState.ExportSettings = AppState.ExportOptions.BendingMoment
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Sub SetViewMode2(sender As Object, e As EventArgs) Handles MenuItem19.Click, ToolButton17.Click
+    Private Sub ShowShearForce(sender As Object, e As EventArgs) Handles MenuItem19.Click, ToolButton17.Click
         AppState.ExportSettings = AppState.ExportOptions.ShearForce
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Sub SetViewMode1(sender As Object, e As EventArgs) Handles MenuItem18.Click, ToolButton16.Click
+    Private Sub ShowAxialForce(sender As Object, e As EventArgs) Handles MenuItem18.Click, ToolButton16.Click
         AppState.ExportSettings = AppState.ExportOptions.AxialForce
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
@@ -582,7 +582,7 @@ Partial Public Class frmMain
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Sub RedrawModel(sender As Object, e As EventArgs) Handles MenuItem23.Click, ToolButton07.Click, GetMenuItem4.Click
+    Private Sub ZoomToExtents(sender As Object, e As EventArgs) Handles MenuItem23.Click, ToolButton07.Click, GetMenuItem4.Click
         ModelRenderer.AnimateTransition(GetPictureBox1(), AppState.View, True, True, AppState.ExportSettings)
     End Sub
 
@@ -602,7 +602,7 @@ Partial Public Class frmMain
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
 
-    Private Sub ShowProjectSettings(sender As Object, e As EventArgs) Handles MenuItem09.Click, ToolButton09.Click
+    Private Sub ShowMaterialsSections(sender As Object, e As EventArgs) Handles MenuItem09.Click, ToolButton09.Click
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
         My.Forms.frmMaterialsSections.ShowDialog()
     End Sub
@@ -622,7 +622,7 @@ Partial Public Class frmMain
         Return NumberFormatter.RoundToMultiple(Value, CDbl(My.Settings.DrawGeneral_SnapSize))
     End Function
 
-    Private Sub ShowLoadCaseDialog(sender As Object, e As EventArgs) Handles MenuItem11.Click, ToolButton11.Click
+    Private Sub ShowBodyLoads(sender As Object, e As EventArgs) Handles MenuItem11.Click, ToolButton11.Click
         ' Load cases need at least one material and one section; materials are checked first.
         If ModelAndAnalysis.Model.NumMATERIALS < 1 Then
             StatusNotifier.ShowNotification(GetLabel1(), _

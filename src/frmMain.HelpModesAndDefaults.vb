@@ -74,7 +74,7 @@ Partial Public Class frmMain
         ModelRenderer.AnimateTransition(GetPictureBox1, AppState.View, False, True, AppState.ExportSettings)
         ModelRenderer.RenderPicture(GetPictureBox1, AppState.View, AppState.ExportSettings)
     End Sub
-    Private Sub ClearAndResetTitle(ByVal a As Object, ByVal b As EventArgs) Handles MenuItem05.Click
+    Private Sub SaveFileAsClick(ByVal a As Object, ByVal b As EventArgs) Handles MenuItem05.Click
         ' The main window title is refreshed after the export call, so it reflects the state left
         ' by that call.
         BeamModelIO.ExportModelFile(String.Empty)
@@ -89,7 +89,7 @@ Partial Public Class frmMain
         ' Opens the configured help file at its table of contents.
         System.Windows.Forms.Help.ShowHelp(Me, My.Settings.App_HelpFile, System.Windows.Forms.HelpNavigator.TableOfContents, Nothing)
     End Sub
-    Private Sub ShowOptionsDialog2(ByVal a As Object, ByVal b As EventArgs) Handles GetMenuItem3.Click
+    Private Sub ShowImportDxf(ByVal a As Object, ByVal b As EventArgs) Handles GetMenuItem3.Click
         ' Selection mode is set before the options dialog opens. ShowDialog blocks until the
         ' dialog closes, so the canvas is in selection mode throughout.
         AppState.ExportSettings = AppState.ExportOptions.dSelect
@@ -104,7 +104,7 @@ Partial Public Class frmMain
     ''' Clearing the flag on Deactivate keeps the canvas from being treated as hovered after focus
     ''' moves to another window.
     ''' </summary>
-    Private Sub ClearBusyFlag(ByVal a As Object, ByVal b As EventArgs) Handles Me.Deactivate
+    Private Sub HandleFormDeactivate(ByVal a As Object, ByVal b As EventArgs) Handles Me.Deactivate
         ' Needed to reset the _canvasHovered flag
         _canvasHovered = False
     End Sub
@@ -124,8 +124,8 @@ Partial Public Class frmMain
     Private Sub HandleNoOpAction2(ByVal a As Object, ByVal b As EventArgs)
         ' Do nothing
     End Sub
-    Private Sub SetModeFourAndRedraw(ByVal a As Object, ByVal b As EventArgs) Handles MenuItem21.Click, ToolButton19.Click
-        ' Change the user action to drawing mode
+    Private Sub ShowDeformedShape(ByVal a As Object, ByVal b As EventArgs) Handles MenuItem21.Click, ToolButton19.Click
+        ' Show the deformed shape
         AppState.ExportSettings = AppState.ExportOptions.dDrawNetwork
         ' Update the drawing
         ModelRenderer.RenderPicture(GetPictureBox1, AppState.View, AppState.ExportSettings)
@@ -145,7 +145,7 @@ Partial Public Class frmMain
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub SetModeFiveAndRedraw(ByVal a As Object, ByVal b As EventArgs) Handles GetMenuItem12.Click, ToolButton21.Click
+    Private Sub ShowSupportReactions(ByVal a As Object, ByVal b As EventArgs) Handles GetMenuItem12.Click, ToolButton21.Click
         ' Redrawing straight after the mode change makes the canvas reflect the new mode.
         AppState.ExportSettings = AppState.ExportOptions.dModeFive
         ' Execute REDRAW

@@ -83,7 +83,7 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Precision Tab"
-    Private Sub ResetPreferencesAndStatusBar(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton15.Click
+    Private Sub ResetDecimalsDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton15.Click
         RestoreDefaultSettings(5)
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         ' The status bar is refreshed after the restore so it reflects the restored values.
@@ -129,7 +129,7 @@ Partial Public Class frmMain
     End Sub
 #End Region
 
-    Private Sub ResetDecimalsDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton47.Click
+    Private Sub ResetFontSizesDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton47.Click
         RestoreDefaultSettings(6)
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
         ' This follows the same order as the reset above: restore, redraw, then refresh the status
@@ -197,10 +197,10 @@ Partial Public Class frmMain
     End Sub
 #End Region
 
-    Private Sub ResetFontSizesDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton49.Click
+    Private Sub ResetResultsDefaults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetButton49.Click
         RestoreDefaultSettings(7)
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
-        ' The font defaults are restored before the redraw so new text sizes take effect at once.
+        ' The results defaults are restored before the redraw so they take effect at once.
         SetStatusBarItems()
     End Sub
 #End Region
@@ -266,7 +266,7 @@ Partial Public Class frmMain
         Help.ShowHelp(Me, My.Settings.App_HelpFile, HelpNavigator.Topic, StringTable.hu(-1870147212))
     End Sub
 
-    Private Sub ShowModalDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetToolButton4.Click, GetMenuItem10.Click
+    Private Sub ShowResults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetToolButton4.Click, GetMenuItem10.Click
         ' The dialog is modal, so this handler does not return until it is closed.
         My.Forms.FrmResults.ShowDialog()
     End Sub

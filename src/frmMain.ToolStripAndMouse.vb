@@ -116,7 +116,7 @@ Partial Public Class frmMain
         _canvasFocused = False
     End Sub
 
-    Private Sub HandleCanvasMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GetPictureBox1.MouseWheel
+    Private Sub HandleCanvasMouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles GetPictureBox1.MouseWheel
         Dim ScreenX As Integer = e.X
         Dim ScreenY As Integer = e.Y
         Dim DrawingWindowCursor As Cursor
@@ -161,7 +161,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub HandleCanvasMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub HandleFormActivated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         _canvasHovered = True
     End Sub
 

@@ -26,13 +26,13 @@ Public Class frmSectionPropertiesCalculator
     End Sub
 
 
-    Private Sub frmMain_FormClosing(ByVal sender As Object, _
+    Private Sub frmSectionPropertiesCalculator_FormClosing(ByVal sender As Object, _
                                     ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
     End Sub
 
 
-    Private Sub frmScale_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSectionPropertiesCalculator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim imageNames As String()
         ' The combo items are placeholders; DrawItem paints image i for item i. ComboImageList,
         ' PictureImageList and the Select cases must therefore all list the shapes in the same
