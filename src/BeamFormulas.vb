@@ -3,15 +3,14 @@
 ''' linearly varying load. The loads qx, qy are per unit length in global directions at the I and J
 ''' ends; xPart and yPart are the global offsets of the point at distance x from I (x.cos a and
 ''' x.sin a), so the local axial load times x is qx.xPart + qy.yPart and the local transverse load
-''' times x is qy.xPart - qx.yPart. The names are shifted by one quantity: AccumulateShear gives
-''' the axial force, AccumulateMoment the shear and ComputeSegmentDeflection the moment.
+''' times x is qy.xPart - qx.yPart.
 ''' </summary>
 Public Module BeamFormulas
 
     ''' <summary>
     ''' Axial force at x: N_I + p_I.x + (p_J - p_I).x²/(2L), with N_I the axial end force at I.
     ''' </summary>
-    Public Function AccumulateShear(axialI As Double, qxI As Double, qxJ As Double, qyI As Double, qyJ As Double, xPart As Double, yPart As Double, length As Double, x As Double) As Double
+    Public Function AxialForceAt(axialI As Double, qxI As Double, qxJ As Double, qyI As Double, qyJ As Double, xPart As Double, yPart As Double, length As Double, x As Double) As Double
         Dim loadI As Double = qxI * xPart + qyI * yPart
         Dim loadStep As Double = (qxJ - qxI) * xPart + (qyJ - qyI) * yPart
         Return axialI + loadI + loadStep * x / (2 * length)
@@ -20,7 +19,7 @@ Public Module BeamFormulas
     ''' <summary>
     ''' Shear at x: V_I + q_I.x + (q_J - q_I).x²/(2L), with V_I the transverse end force at I.
     ''' </summary>
-    Public Function AccumulateMoment(shearI As Double, qxI As Double, qxJ As Double, qyI As Double, qyJ As Double, xPart As Double, yPart As Double, length As Double, x As Double) As Double
+    Public Function ShearForceAt(shearI As Double, qxI As Double, qxJ As Double, qyI As Double, qyJ As Double, xPart As Double, yPart As Double, length As Double, x As Double) As Double
         Dim loadI As Double = qyI * xPart - qxI * yPart
         Dim loadStep As Double = (qyJ - qyI) * xPart - (qxJ - qxI) * yPart
         Return shearI + loadI + loadStep * x / (2 * length)
@@ -30,7 +29,7 @@ Public Module BeamFormulas
     ''' Moment at x: M_I - V_I.x - q_I.x²/2 - (q_J - q_I).x³/(6L). It gives M_I at 0 and minus the
     ''' end moment at J at L, as GetMomentAt does.
     ''' </summary>
-    Public Function ComputeSegmentDeflection(momentI As Double, shearI As Double, qxI As Double, qxJ As Double, qyI As Double, qyJ As Double, xPart As Double, yPart As Double, length As Double, x As Double) As Double
+    Public Function MomentAt(momentI As Double, shearI As Double, qxI As Double, qxJ As Double, qyI As Double, qyJ As Double, xPart As Double, yPart As Double, length As Double, x As Double) As Double
         Dim loadI As Double = qyI * xPart - qxI * yPart
         Dim loadStep As Double = (qyJ - qyI) * xPart - (qxJ - qxI) * yPart
         Return momentI - shearI * x - loadI * x / 2 - loadStep * x ^ 2 / (6 * length)

@@ -71,7 +71,7 @@ Partial Module ModelAndAnalysis
 
         ''' <summary>
         ''' Holds the element number for GetMomentAtPassElement, whose callback form takes only
-        ''' x. FindDeflectionRoots sets it.
+        ''' x. MomentZeroPositions sets it.
         ''' </summary>
         Public PassElement As Integer
 
@@ -113,7 +113,7 @@ Partial Module ModelAndAnalysis
             Public HingeJ As Boolean
 
             Public Overrides Function ToString() As String
-                Return (Material.ToString & StringTable.hu(-1870176873) & Section.ToString & StringTable.hu(-1870176873) & NodeI.ToString & StringTable.hu(-1870176873) & NodeJ.ToString & StringTable.hu(-1870176873) & NumberFormatter.hz(HingeI).ToString & StringTable.hu(-1870176873) & NumberFormatter.hz(HingeJ).ToString)
+                Return (Material.ToString & StringTable.hu(-1870176873) & Section.ToString & StringTable.hu(-1870176873) & NodeI.ToString & StringTable.hu(-1870176873) & NodeJ.ToString & StringTable.hu(-1870176873) & NumberFormatter.FlagToInt(HingeI).ToString & StringTable.hu(-1870176873) & NumberFormatter.FlagToInt(HingeJ).ToString)
             End Function
         End Structure
 
@@ -124,7 +124,7 @@ Partial Module ModelAndAnalysis
             Public RZCon As Boolean
 
             Public Overrides Function ToString() As String
-                Return (NumberFormatter.hz(DXCon).ToString & StringTable.hu(-1870176873) & NumberFormatter.hz(DYCon).ToString & StringTable.hu(-1870176873) & NumberFormatter.hz(RZCon).ToString)
+                Return (NumberFormatter.FlagToInt(DXCon).ToString & StringTable.hu(-1870176873) & NumberFormatter.FlagToInt(DYCon).ToString & StringTable.hu(-1870176873) & NumberFormatter.FlagToInt(RZCon).ToString)
             End Function
         End Structure
 
@@ -1094,7 +1094,7 @@ DoAgain:
         ''' length 4, the zero is at 2/8*4 = 1. Returns NaN for a constant load (including zero
         ''' load) and for a zero outside 0 to length.
         ''' </summary>
-        Function FindZeroShearLocation(elementNum As Long) As Double
+        Function AxialExtremumPosition(elementNum As Long) As Double
 
             Dim area, density, qiLocal, zeroLocation, result, qjLocal, length As Double
             Dim angle As Single
@@ -1147,7 +1147,7 @@ DoAgain:
         ''' Runs the same search on the second component of the rotated load. Returns NaN
         ''' immediately when every load term is zero.
         ''' </summary>
-        Function FindZeroMomentLocation(elementNum As Long) As Double
+        Function ShearExtremumPosition(elementNum As Long) As Double
 
             Dim area, density, zeroLocation, result, qiLocal, length, qxI, qxJ, qyI, qyJ As Double
             Dim angle As Single
@@ -1202,11 +1202,11 @@ DoAgain:
 
         ''' <summary>
         ''' Returns two positions, with NaN where a position is absent. The arguments passed to
-        ''' NumberFormatter.hz are the coefficients of (qj-qi)/L·x² + 2qi·x + 2Vi, which is twice Vi
+        ''' NumberFormatter.QuadraticRoots are the coefficients of (qj-qi)/L·x² + 2qi·x + 2Vi, which is twice Vi
         ''' + qi·x + (qj-qi)·x²/(2L). Here q is the transverse local load and Vi is the shear at I.
         ''' GetMaxElementForces uses these positions as candidate moment extremes.
         ''' </summary>
-        Function FindAxialZeroPoints(elementNum As Long) As Double()
+        Function ShearZeroPositions(elementNum As Long) As Double()
             Dim kk As Integer
             Dim zeroPoints(1) As Double
             Dim roots(1) As Double
@@ -1256,7 +1256,7 @@ DoAgain:
                 zeroPoints(0) = Double.NaN
                 zeroPoints(1) = Double.NaN
             Else
-                roots = NumberFormatter.hz((localLoadJ.Y - localLoadI.Y) / length, 2 * localLoadI.Y, 2 * shearI)
+                roots = NumberFormatter.QuadraticRoots((localLoadJ.Y - localLoadI.Y) / length, 2 * localLoadI.Y, 2 * shearI)
                 For kk = 0 To 1
                     If Double.IsNaN(roots(kk)) OrElse roots(kk) < 0 OrElse roots(kk) > length Then
                         zeroPoints(kk) = Double.NaN
@@ -1274,7 +1274,7 @@ DoAgain:
         ''' Same pattern for the axial direction. The arguments are (pJ-pI)/(2L), pI and Ni for Ni +
         ''' pI·x + (pJ-pI)·x²/(2L), where p is the local load along the member.
         ''' </summary>
-        Function FindTransverseZeroPoints(elementNum As Long) As Double()
+        Function AxialZeroPositions(elementNum As Long) As Double()
             Dim kk As Integer
             Dim zeroPoints(1) As Double
             Dim cosA, length, qxI, qyI As Double
@@ -1314,7 +1314,7 @@ DoAgain:
                 zeroPoints(0) = Double.NaN
                 zeroPoints(1) = Double.NaN
             Else
-                roots = NumberFormatter.hz(-(cosA * (qxI - qxJ)) / (2 * length) - sinA * (qyI - qyJ) / (2 * length), cosA * qxI + sinA * qyI, axialI)
+                roots = NumberFormatter.QuadraticRoots(-(cosA * (qxI - qxJ)) / (2 * length) - sinA * (qyI - qyJ) / (2 * length), cosA * qxI + sinA * qyI, axialI)
                 For kk = 0 To 1
                     If Double.IsNaN(roots(kk)) OrElse roots(kk) < 0 OrElse roots(kk) > length Then
                         zeroPoints(kk) = Double.NaN
@@ -1336,12 +1336,12 @@ DoAgain:
             Return GetMomentAt(PassElement, x)
         End Function
 
-        Function FindDeflectionRoots(elementNum As Long) As Double()
+        Function MomentZeroPositions(elementNum As Long) As Double()
             Dim length As Double
             Dim nodeI, nodeJ As Long
             Dim fn As New NumberFormatter.ScalarFunction(AddressOf GetMomentAtPassElement)
 
-            ' Must be set before NumberFormatter.hz calls the callback; a nested search on another
+            ' Must be set before NumberFormatter.FindRoots calls the callback; a nested search on another
             ' element would overwrite it.
             PassElement = elementNum
 
@@ -1355,7 +1355,7 @@ DoAgain:
 
             length = MathGeometry.Distance(pointI, pointJ)
 
-            roots = NumberFormatter.hz(fn, 0, length, 10, 1000)
+            roots = NumberFormatter.FindRoots(fn, 0, length, 10, 1000)
             Return roots
 
         End Function
@@ -1388,7 +1388,7 @@ DoAgain:
 
             axialI = RESULTSElementLocalForcesMAT.Item(elementNum - 1, 0)
 
-            Return BeamFormulas.AccumulateShear(axialI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, x)
+            Return BeamFormulas.AxialForceAt(axialI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, x)
 
         End Function
 
@@ -1418,7 +1418,7 @@ DoAgain:
 
             shearI = RESULTSElementLocalForcesMAT.Item(elementNum - 1, 1)
 
-            Return BeamFormulas.AccumulateMoment(shearI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, x)
+            Return BeamFormulas.ShearForceAt(shearI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, x)
 
         End Function
 
@@ -1469,7 +1469,7 @@ DoAgain:
                 Return -momentJ
             End If
 
-            Return BeamFormulas.ComputeSegmentDeflection(momentI, shearI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, x)
+            Return BeamFormulas.MomentAt(momentI, shearI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, x)
 
         End Function
 
@@ -1628,26 +1628,26 @@ DoAgain:
                 axialValues(1) = Math.Abs(axialJ)
                 ' NaN from the search means there is no interior candidate, and the value is left
                 ' as NaN.
-                axialLocations(2) = FindZeroShearLocation(ll)
+                axialLocations(2) = AxialExtremumPosition(ll)
                 If Double.IsNaN(axialLocations(2)) Then
                     axialValues(2) = Double.NaN
                 Else
                     xPart = axialLocations(2) / length * dx
                     yPart = axialLocations(2) / length * dy
-                    axialValues(2) = Math.Abs(BeamFormulas.AccumulateShear(axialI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, axialLocations(2)))
+                    axialValues(2) = Math.Abs(BeamFormulas.AxialForceAt(axialI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, axialLocations(2)))
                 End If
 
                 shearLocations(0) = 0
                 shearValues(0) = Math.Abs(shearI)
                 shearLocations(1) = length
                 shearValues(1) = Math.Abs(shearJ)
-                shearLocations(2) = FindZeroMomentLocation(ll)
+                shearLocations(2) = ShearExtremumPosition(ll)
                 If Double.IsNaN(shearLocations(2)) Then
                     shearValues(2) = Double.NaN
                 Else
                     xPart = shearLocations(2) / length * dx
                     yPart = shearLocations(2) / length * dy
-                    shearValues(2) = Math.Abs(-BeamFormulas.AccumulateMoment(shearI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, shearLocations(2)))
+                    shearValues(2) = Math.Abs(-BeamFormulas.ShearForceAt(shearI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, shearLocations(2)))
                 End If
 
                 momentLocations(0) = 0
@@ -1655,7 +1655,7 @@ DoAgain:
                 momentLocations(1) = length
                 momentValues(1) = Math.Abs(momentJ)
 
-                momentZeroPoints = FindAxialZeroPoints(ll)
+                momentZeroPoints = ShearZeroPositions(ll)
 
                 momentLocations(2) = momentZeroPoints(0)
                 If Double.IsNaN(momentLocations(2)) Then
@@ -1663,7 +1663,7 @@ DoAgain:
                 Else
                     xPart = momentLocations(2) / length * dx
                     yPart = momentLocations(2) / length * dy
-                    momentValues(2) = Math.Abs(BeamFormulas.ComputeSegmentDeflection(momentI, shearI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, momentLocations(2)))
+                    momentValues(2) = Math.Abs(BeamFormulas.MomentAt(momentI, shearI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, momentLocations(2)))
                 End If
 
                 momentLocations(3) = momentZeroPoints(1)
@@ -1672,7 +1672,7 @@ DoAgain:
                 Else
                     xPart = momentLocations(3) / length * dx
                     yPart = momentLocations(3) / length * dy
-                    momentValues(3) = Math.Abs(BeamFormulas.ComputeSegmentDeflection(momentI, shearI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, momentLocations(3)))
+                    momentValues(3) = Math.Abs(BeamFormulas.MomentAt(momentI, shearI, qxI, qxJ, qyI, qyJ, xPart, yPart, length, momentLocations(3)))
                 End If
 
                 ' Enumerable.Max on Double skips NaN unless every value is NaN. Entries 0 and 1

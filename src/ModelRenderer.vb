@@ -1358,7 +1358,7 @@ Friend Module ModelRenderer
                 posX = k / nDiv * dxModel
                 posY = k / nDiv * dyModel
                 Dim ptBase As New PointF(CSng(x1 + k * stepX), CSng(y1 + k * stepY))
-                value = BeamFormulas.AccumulateShear(NI, qxi, qxj, qyi, qyj, posX, posY, L, posL)
+                value = BeamFormulas.AxialForceAt(NI, qxi, qxj, qyi, qyj, posX, posY, L, posL)
                 ' The offset is built in the element's own frame, perpendicular to it, then turned
                 ' by −angleRad because device Y grows downward.
                 ptOff = New PointF(0, CSng(-diagScale * value * signConv * fiberSign))
@@ -1397,7 +1397,7 @@ Friend Module ModelRenderer
                 ' included, acts on the element. AxialZeroPositions takes the 1-based index c.
                 ' Only its first two entries are read, and NaN marks an unused entry.
                 If qxi <> 0 OrElse qxj <> 0 OrElse qyi <> 0 OrElse qyj <> 0 Then
-                    zeros = ModelAndAnalysis.Model.FindTransverseZeroPoints(c)
+                    zeros = ModelAndAnalysis.Model.AxialZeroPositions(c)
                     For j As Integer = 0 To 1
                         If Not Double.IsNaN(zeros(j)) Then
                             ' When both entries are the same position, it is labelled once.
@@ -1415,7 +1415,7 @@ Friend Module ModelRenderer
                                 Dim zy As Double = pos / L * dyModel
                                 stepX = CSng(pos / L * (x2 - x1))
                                 stepY = CSng(pos / L * (y2 - y1))
-                                Dim zValue As Double = BeamFormulas.AccumulateShear(NI, qxi, qxj, qyi, qyj, zx, zy, L, pos)
+                                Dim zValue As Double = BeamFormulas.AxialForceAt(NI, qxi, qxj, qyi, qyj, zx, zy, L, pos)
                                 sf.LineAlignment = StringAlignment.Far
                                 Dim ptZero As New PointF(CSng(x1 + stepX), CSng(y1 + stepY))
                                 If pos <> 0 AndAlso pos <> L Then
@@ -1434,13 +1434,13 @@ Friend Module ModelRenderer
             If My.Settings().DrawNVM_ShowMinMaxValues Then
                 ' A NaN position draws nothing. The marker line and the label appear only strictly
                 ' inside the element.
-                Dim posMax As Double = ModelAndAnalysis.Model.FindZeroShearLocation(c)
+                Dim posMax As Double = ModelAndAnalysis.Model.AxialExtremumPosition(c)
                 If Not Double.IsNaN(posMax) Then
                     Dim mx As Double = posMax / L * dxModel
                     Dim my As Double = posMax / L * dyModel
                     Dim mdx As Double = posMax / L * (x2 - x1)
                     Dim mdy As Double = posMax / L * (y2 - y1)
-                    Dim maxValue As Double = BeamFormulas.AccumulateShear(NI, qxi, qxj, qyi, qyj, mx, my, L, posMax)
+                    Dim maxValue As Double = BeamFormulas.AxialForceAt(NI, qxi, qxj, qyi, qyj, mx, my, L, posMax)
                     If maxValue * signConv * fiberSign >= 0 Then
                         sf.LineAlignment = StringAlignment.Far
                     Else
@@ -1476,7 +1476,7 @@ Friend Module ModelRenderer
 
     ''' <summary>
     ''' Uses the same layout as the axial diagram, starting from the end shear VI (column 1 of the
-    ''' local forces). The ordinate is the negated result of BeamFormulas.AccumulateMoment. Here the
+    ''' local forces). The ordinate is the negated result of BeamFormulas.ShearForceAt. Here the
     ''' zero and extremum labels follow DrawNVM_ShowNodalValues, not the zero or min/max options.
     ''' </summary>
     Public Sub DrawShearForceDiagram(g As Graphics, view As AppState.ViewState)
@@ -1581,7 +1581,7 @@ Friend Module ModelRenderer
                 posY = k / nDiv * dyModel
                 Dim ptBase As New PointF(CSng(x1 + k * stepX), CSng(y1 + k * stepY))
                 ' Negated here and again for the extremum value, so both plot with the same sign.
-                value = -BeamFormulas.AccumulateMoment(VI, qxi, qxj, qyi, qyj, posX, posY, L, posL)
+                value = -BeamFormulas.ShearForceAt(VI, qxi, qxj, qyi, qyj, posX, posY, L, posL)
                 ptOff = New PointF(0, CSng(-diagScale * value * signConv * fiberSign))
                 ptOffRot = CType(RotatePoint(CType(ptOff, TwoDPoint), -angleRad), PointF)
                 strValue = NumberFormatter.FormatValue(-value * signConv, Convert.ToInt32(My.Settings().Decimals_Force))
@@ -1610,7 +1610,7 @@ Friend Module ModelRenderer
             If qxi <> 0 OrElse qxj <> 0 OrElse qyi <> 0 OrElse qyj <> 0 Then
                 ' ShearZeroPositions takes the 1-based index c. Only its first two entries are
                 ' read, and NaN marks an unused entry.
-                zeros = ModelAndAnalysis.Model.FindAxialZeroPoints(c)
+                zeros = ModelAndAnalysis.Model.ShearZeroPositions(c)
                 For j As Integer = 0 To 1
                     If Not Double.IsNaN(zeros(j)) Then
                         If j = 1 And zeros(1) = zeros(0) Then
@@ -1625,7 +1625,7 @@ Friend Module ModelRenderer
                             Dim zy As Double = pos / L * dyModel
                             stepX = CSng(pos / L * (x2 - x1))
                             stepY = CSng(pos / L * (y2 - y1))
-                            Dim zValue As Double = BeamFormulas.AccumulateMoment(VI, qxi, qxj, qyi, qyj, zx, zy, L, pos)
+                            Dim zValue As Double = BeamFormulas.ShearForceAt(VI, qxi, qxj, qyi, qyj, zx, zy, L, pos)
                             sf.LineAlignment = StringAlignment.Far
                             Dim ptZero As New PointF(CSng(x1 + stepX), CSng(y1 + stepY))
                             If My.Settings().DrawNVM_ShowNodalValues AndAlso pos <> 0 AndAlso pos <> L Then
@@ -1640,7 +1640,7 @@ Friend Module ModelRenderer
             End If
 
             'Position of the extreme shear force
-            Dim posMax As Double = ModelAndAnalysis.Model.FindZeroMomentLocation(c)
+            Dim posMax As Double = ModelAndAnalysis.Model.ShearExtremumPosition(c)
             ' The extremum is looked up for every element, loaded or not. A NaN position draws
             ' nothing, and the end positions are not marked.
             If Not Double.IsNaN(posMax) Then
@@ -1648,7 +1648,7 @@ Friend Module ModelRenderer
                 Dim my As Double = posMax / L * dyModel
                 Dim mdx As Double = posMax / L * (x2 - x1)
                 Dim mdy As Double = posMax / L * (y2 - y1)
-                Dim maxValue As Double = -BeamFormulas.AccumulateMoment(VI, qxi, qxj, qyi, qyj, mx, my, L, posMax)
+                Dim maxValue As Double = -BeamFormulas.ShearForceAt(VI, qxi, qxj, qyi, qyj, mx, my, L, posMax)
                 If maxValue * signConv * fiberSign >= 0 Then
                     sf.LineAlignment = StringAlignment.Far
                 Else
@@ -1681,7 +1681,7 @@ Friend Module ModelRenderer
 
     ''' <summary>
     ''' Uses the same layout as the axial diagram. The ordinate comes from
-    ''' BeamFormulas.ComputeSegmentDeflection, fed with end moment MI (column 2) and end shear VI
+    ''' BeamFormulas.MomentAt, fed with end moment MI (column 2) and end shear VI
     ''' (column 1). Values use Decimals_Moment.
     ''' </summary>
     Public Sub DrawBendingMomentDiagram(g As Graphics, view As AppState.ViewState)
@@ -1787,7 +1787,7 @@ Friend Module ModelRenderer
                 posX = k / nDiv * dxModel
                 posY = k / nDiv * dyModel
                 Dim ptBase As New PointF(CSng(x1 + k * stepX), CSng(y1 + k * stepY))
-                value = BeamFormulas.ComputeSegmentDeflection(MI, VI, qxi, qxj, qyi, qyj, posX, posY, L, posL)
+                value = BeamFormulas.MomentAt(MI, VI, qxi, qxj, qyi, qyj, posX, posY, L, posL)
                 ptOff = New PointF(0, CSng(-diagScale * value * signConv * fiberSign))
                 ptOffRot = CType(RotatePoint(CType(ptOff, TwoDPoint), -angleRad), PointF)
                 pts(k + 1).X = ptBase.X + ptOffRot.X
@@ -1820,7 +1820,7 @@ Friend Module ModelRenderer
                 If qxi <> 0 OrElse qxj <> 0 OrElse qyi <> 0 OrElse qyj <> 0 Then
                     ' Positions come from the shear routine with the 1-based index c. Only its
                     ' first two entries are read, and a repeated position is shown once.
-                    extremes = ModelAndAnalysis.Model.FindAxialZeroPoints(c)
+                    extremes = ModelAndAnalysis.Model.ShearZeroPositions(c)
                     For j As Integer = 0 To 1
                         If Not Double.IsNaN(extremes(j)) Then
                             If j = 1 And extremes(1) = extremes(0) Then
@@ -1835,7 +1835,7 @@ Friend Module ModelRenderer
                                 Dim my As Double = pos / L * dyModel
                                 stepX = CSng(pos / L * (x2 - x1))
                                 stepY = CSng(pos / L * (y2 - y1))
-                                Dim maxValue As Double = BeamFormulas.ComputeSegmentDeflection(MI, VI, qxi, qxj, qyi, qyj, mx, my, L, pos)
+                                Dim maxValue As Double = BeamFormulas.MomentAt(MI, VI, qxi, qxj, qyi, qyj, mx, my, L, pos)
                                 If maxValue * signConv * fiberSign >= 0 Then
                                     sf.LineAlignment = StringAlignment.Far
                                 Else
@@ -1863,7 +1863,7 @@ Friend Module ModelRenderer
                 ' are skipped. Unlike the force diagrams, this list is read even with no
                 ' distributed load, because a straight moment line can cross zero inside the
                 ' element.
-                zeros = ModelAndAnalysis.Model.FindDeflectionRoots(c)
+                zeros = ModelAndAnalysis.Model.MomentZeroPositions(c)
                 If zeros IsNot Nothing Then
                     For p As Integer = 0 To zeros.Length - 1
                         If Double.IsNaN(zeros(p)) Then
@@ -1878,7 +1878,7 @@ Friend Module ModelRenderer
                             Dim zy As Double = pos / L * dyModel
                             stepX = CSng(pos / L * (x2 - x1))
                             stepY = CSng(pos / L * (y2 - y1))
-                            Dim zValue As Double = BeamFormulas.ComputeSegmentDeflection(MI, VI, qxi, qxj, qyi, qyj, zx, zy, L, pos)
+                            Dim zValue As Double = BeamFormulas.MomentAt(MI, VI, qxi, qxj, qyi, qyj, zx, zy, L, pos)
                             sf.LineAlignment = StringAlignment.Far
                             Dim ptZero As New PointF(CSng(x1 + stepX), CSng(y1 + stepY))
                             If pos <> 0 AndAlso pos <> L Then

@@ -79,14 +79,14 @@ Public Module NumberFormatter
     ''' <summary>
     ''' 1 for True and 0 for False, as the model file stores flags.
     ''' </summary>
-    Public Function hz(flag As Boolean) As Integer
+    Public Function FlagToInt(flag As Boolean) As Integer
         Return If(flag, 1, 0)
     End Function
 
     ''' <summary>
     ''' Rounds value to the given number of decimals.
     ''' </summary>
-    Public Function hz(value As Double, decimals As Integer) As Double
+    Public Function RoundTo(value As Double, decimals As Integer) As Double
         Return Math.Round(value, decimals)
     End Function
 
@@ -94,7 +94,7 @@ Public Module NumberFormatter
     ''' The two roots of a.x² + b.x + c, NaN where there is none; with a = 0 the one root of the
     ''' line comes first.
     ''' </summary>
-    Public Function hz(a As Double, b As Double, c As Double) As Double()
+    Public Function QuadraticRoots(a As Double, b As Double, c As Double) As Double()
         Dim roots() As Double = {Double.NaN, Double.NaN}
         If a = 0 Then
             If b <> 0 Then roots(0) = -c / b
@@ -111,7 +111,7 @@ Public Module NumberFormatter
     ''' The roots of fn between low and high: the range is cut into divisions parts and every
     ''' part whose ends differ in sign is halved up to iterations times. Nothing when there is none.
     ''' </summary>
-    Public Function hz(fn As ScalarFunction, low As Double, high As Double, divisions As Integer, iterations As Integer) As Double()
+    Public Function FindRoots(fn As ScalarFunction, low As Double, high As Double, divisions As Integer, iterations As Integer) As Double()
         Dim roots As New List(Of Double)
         Dim width As Double = (high - low) / divisions
         For i As Integer = 0 To divisions - 1

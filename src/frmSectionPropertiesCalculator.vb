@@ -217,7 +217,7 @@ Public Class frmSectionPropertiesCalculator
             End Select
 
             For i As Integer = 0 To 8
-                m_FY1(i) = NumberFormatter.HZ(m_FY(i), q).ToString(Globalization.CultureInfo.InvariantCulture)
+                m_FY1(i) = NumberFormatter.RoundTo(m_FY(i), q).ToString(Globalization.CultureInfo.InvariantCulture)
             Next
         End If
 
