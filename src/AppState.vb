@@ -13,11 +13,11 @@ Partial Friend Module AppState
     ''' shared state untouched.
     ''' </summary>
     Public View As ViewState = New ViewState
-    Public ElementCount As Integer
+    Public ViewHistoryIndex As Integer
     ''' <summary>
-    ''' Bounds are inclusive, so Curve holds 101 by 3 values.
+    ''' Bounds are inclusive, so ViewHistory holds 101 by 3 values.
     ''' </summary>
-    Public Curve(100, 2) As Double
+    Public ViewHistory(100, 2) As Double
     Public BaseModel As New ZalroVio.ModelAndAnalysis.ModelStructure
     Public ResultModel As New ZalroVio.ModelAndAnalysis.ModelStructure
     ''' <summary>
@@ -27,11 +27,11 @@ Partial Friend Module AppState
 
     Public FilePath As String
 
-    Public StartTicks As Long
-    Public EndTicks As Long
+    Public TableStartNode As Long
+    Public TableStartElement As Long
     Public DrawBitmap As System.Drawing.Bitmap
     Public DrawSurface As System.Drawing.Graphics
-    Public NodeCount As Integer
+    Public HistoryIndex As Integer
     Public Models As ZalroVio.ModelAndAnalysis.ModelStructure()
     Public PrintSurface As System.Drawing.Graphics
     Public DisplaySettings As DisplayOptions

@@ -174,11 +174,11 @@ Public Class FrmImportDXF
 
                         ' ReDim (100, 2) gives 101 rows of 3 values. Row 0 holds the view's
                         ' Scale, X and Y, in that order (the order UndoView reads).
-                        AppState.ElementCount = 0
-                        ReDim AppState.Curve(100, 2)
-                        AppState.Curve(AppState.ElementCount, 0) = AppState.View.Transform.Scale
-                        AppState.Curve(AppState.ElementCount, 1) = AppState.View.Transform.OriginX
-                        AppState.Curve(AppState.ElementCount, 2) = AppState.View.Transform.OriginY
+                        AppState.ViewHistoryIndex = 0
+                        ReDim AppState.ViewHistory(100, 2)
+                        AppState.ViewHistory(AppState.ViewHistoryIndex, 0) = AppState.View.Transform.Scale
+                        AppState.ViewHistory(AppState.ViewHistoryIndex, 1) = AppState.View.Transform.OriginX
+                        AppState.ViewHistory(AppState.ViewHistoryIndex, 2) = AppState.View.Transform.OriginY
                         ' The dialog closes only after a complete import. On an error it stays
                         ' open after the message. Close (its FormClosing disposes it) rather
                         ' than Dispose, which under Mono leaves the main window disabled.

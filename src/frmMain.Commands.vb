@@ -404,8 +404,8 @@ Partial Public Class frmMain
     Private Sub GoToPreviousState()
         ' Reads the snapshot one below the current position before lowering the position, so the
         ' position must be at least 1 here.
-        ModelAndAnalysis.Model = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(AppState.Models(AppState.NodeCount - 1))
-        AppState.NodeCount = AppState.NodeCount - 1
+        ModelAndAnalysis.Model = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(AppState.Models(AppState.HistoryIndex - 1))
+        AppState.HistoryIndex = AppState.HistoryIndex - 1
 
         'choose to draw the whole model
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
@@ -421,8 +421,8 @@ Partial Public Class frmMain
     Private Sub GoToNextState()
         'no need to test for values above maximum because the GUI control will disable the control
 
-        ModelAndAnalysis.Model = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(AppState.Models(AppState.NodeCount + 1))
-        AppState.NodeCount = AppState.NodeCount + 1
+        ModelAndAnalysis.Model = ModelAndAnalysis.DeepCopy(Of ModelAndAnalysis.ModelStructure)(AppState.Models(AppState.HistoryIndex + 1))
+        AppState.HistoryIndex = AppState.HistoryIndex + 1
 
         'choose to draw the whole model
         AppState.ExportSettings = AppState.ExportOptions.WholeModel
@@ -590,14 +590,14 @@ Partial Public Class frmMain
     ''' Steps back through the stored view history; index 0 is the oldest entry and stays the floor.
     ''' </summary>
     Private Sub UndoView(sender As Object, e As EventArgs) Handles ToolButton08.Click, GetMenuItem5.Click
-        If AppState.ElementCount = 0 Then Exit Sub
+        If AppState.ViewHistoryIndex = 0 Then Exit Sub
 
-        AppState.ElementCount = AppState.ElementCount - 1
+        AppState.ViewHistoryIndex = AppState.ViewHistoryIndex - 1
 
-        ' Curve columns hold the scale, the X offset and the Y offset, in that order.
-        AppState.View.Transform.Scale = AppState.Curve(AppState.ElementCount, 0)
-        AppState.View.Transform.OriginX = CInt(AppState.Curve(AppState.ElementCount, 1))
-        AppState.View.Transform.OriginY = CInt(AppState.Curve(AppState.ElementCount, 2))
+        ' ViewHistory columns hold the scale, the X offset and the Y offset, in that order.
+        AppState.View.Transform.Scale = AppState.ViewHistory(AppState.ViewHistoryIndex, 0)
+        AppState.View.Transform.OriginX = CInt(AppState.ViewHistory(AppState.ViewHistoryIndex, 1))
+        AppState.View.Transform.OriginY = CInt(AppState.ViewHistory(AppState.ViewHistoryIndex, 2))
 
         ModelRenderer.RenderPicture(GetPictureBox1(), AppState.View, AppState.ExportSettings)
     End Sub
@@ -743,7 +743,7 @@ Partial Public Class frmMain
 
     Private Sub EditSelectedNode(sender As Object, e As EventArgs) Handles ExitMenuItem.Click, EditMenuItem.Click, UndoMenuItem.Click
         ' Set before ShowDialog, so the value is in place while the modal dialog runs.
-        AppState.StartTicks = _hoveredNodeIndex
+        AppState.TableStartNode = _hoveredNodeIndex
         Call New frmModelTable(frmModelTable.TableKind.Nodes).ShowDialog()
     End Sub
 
@@ -755,7 +755,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub EditSelectedNodalLoad(sender As Object, e As EventArgs) Handles SaveAsMenuItem.Click
-        AppState.StartTicks = _hoveredNodeIndex
+        AppState.TableStartNode = _hoveredNodeIndex
         Call New frmModelTable(frmModelTable.TableKind.NodalLoads).ShowDialog()
     End Sub
 
@@ -767,7 +767,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub EditSelectedElement(sender As Object, e As EventArgs) Handles ZoomMenuItem.Click, AboutMenuItem.Click
-        AppState.EndTicks = _nearestElementIndex
+        AppState.TableStartElement = _nearestElementIndex
         Call New frmModelTable(frmModelTable.TableKind.Elements).ShowDialog()
     End Sub
 
@@ -786,7 +786,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub EditSelectedElementLoad(sender As Object, e As EventArgs) Handles GridMenuItem.Click
-        AppState.EndTicks = _nearestElementIndex
+        AppState.TableStartElement = _nearestElementIndex
         Call New frmModelTable(frmModelTable.TableKind.ElementLoads).ShowDialog()
     End Sub
 

@@ -81,15 +81,15 @@ Partial Public Class frmMain
         End If
 
         'History Record
-        If AppState.NodeCount >= 1 Then
-            ' Stepping back needs NodeCount to be at least 1.
+        If AppState.HistoryIndex >= 1 Then
+            ' Stepping back needs HistoryIndex to be at least 1.
             GetToolButton1().Enabled = True
         Else
             GetToolButton1().Enabled = False
         End If
-        ' Stepping forward needs NodeCount below the last index of AppState.Models. At that index
+        ' Stepping forward needs HistoryIndex below the last index of AppState.Models. At that index
         ' the button is off.
-        If AppState.NodeCount < UBound(AppState.Models) Then
+        If AppState.HistoryIndex < UBound(AppState.Models) Then
             GetToolButton2().Enabled = True
         Else
             GetToolButton2().Enabled = False

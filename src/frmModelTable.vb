@@ -37,14 +37,14 @@ Public Class frmModelTable
                     AddRow(k, m.Node(k - 1).X, m.Node(k - 1).Y, m.Constraint(k - 1).DXCon, m.Constraint(k - 1).DYCon, m.Constraint(k - 1).RZCon, _
                            m.Spring(k - 1).DXStif, m.Spring(k - 1).DYStif, m.Spring(k - 1).RZStif)
                 Next
-                startRow = AppState.StartTicks
+                startRow = AppState.TableStartNode
             Case TableKind.NodalLoads
                 Me.Text = "Nodal loads"
                 AddColumns(New String() {"FX", "FY", "MZ"}, -1, -1)
                 For k As Long = 1 To m.GetNodeCount()
                     AddRow(k, m.NodalLoad(k - 1).FX, m.NodalLoad(k - 1).FY, m.NodalLoad(k - 1).MZ)
                 Next
-                startRow = AppState.StartTicks
+                startRow = AppState.TableStartNode
             Case TableKind.Elements
                 Me.Text = "Elements"
                 AddColumns(New String() {"Material", "Section", "Node I", "Node J", "Hinge I", "Hinge J"}, 4, 5)
@@ -54,22 +54,22 @@ Public Class frmModelTable
                     AddRow(k, m.Element(k - 1).Material, m.Element(k - 1).Section, m.Element(k - 1).NodeI, m.Element(k - 1).NodeJ, _
                            m.Element(k - 1).HingeI, m.Element(k - 1).HingeJ)
                 Next
-                startRow = AppState.EndTicks
+                startRow = AppState.TableStartElement
             Case TableKind.ElementLoads
                 Me.Text = "Element loads (per unit length, global directions)"
                 AddColumns(New String() {"fXi", "fXj", "fYi", "fYj"}, -1, -1)
                 For k As Long = 1 To m.NumELEMENTS
                     AddRow(k, m.ElementalLoad(k - 1).fXi, m.ElementalLoad(k - 1).fXj, m.ElementalLoad(k - 1).fYi, m.ElementalLoad(k - 1).fYj)
                 Next
-                startRow = AppState.EndTicks
+                startRow = AppState.TableStartElement
         End Select
 
         ' A context item sets the node or element to open on; the menu commands open on the first.
         If startRow >= 1 AndAlso startRow <= ValuesGrid.Rows.Count Then
             ValuesGrid.CurrentCell = ValuesGrid.Rows(CInt(startRow) - 1).Cells(0)
         End If
-        AppState.StartTicks = 0
-        AppState.EndTicks = 0
+        AppState.TableStartNode = 0
+        AppState.TableStartElement = 0
 
         ' Nodes and elements can be added and deleted here; loads belong to existing ones.
         ValuesGrid.AllowUserToAddRows = (_kind = TableKind.Nodes OrElse _kind = TableKind.Elements)

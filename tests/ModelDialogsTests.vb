@@ -37,7 +37,7 @@ Public Class ModelDialogsTests
     Public Sub NodesDialogAddsNodesWithSupportAndSpring()
         Model = New ModelStructure()
         AppState.Models = New ModelStructure() {DeepCopy(Of ModelStructure)(Model)}
-        AppState.NodeCount = 0
+        AppState.HistoryIndex = 0
         Dim form As frmModelTable = New frmModelTable(frmModelTable.TableKind.Nodes)
         WithDialog(form, Sub()
                              form.ValuesGrid.Rows.Add("0", "0", True, True, True, "0", "0", "0")
@@ -49,7 +49,7 @@ Public Class ModelDialogsTests
         Assert.True(Model.Constraint(0).RZCon)
         Assert.False(Model.Constraint(1).DXCon)
         Assert.Equal(250.0, Model.Spring(1).RZStif)
-        Assert.Equal(1, AppState.NodeCount)
+        Assert.Equal(1, AppState.HistoryIndex)
     End Sub
 
     <Fact>
