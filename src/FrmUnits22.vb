@@ -134,123 +134,123 @@ Public Class FrmUnits22
         ' stay within that bound.
         UnitCatalog.UnitTables.FLUnits = New UnitCatalog.UnitEntry(5) {}
         UnitCatalog.UnitTables.FLUnits(0).UnitName = "Meter [m]"
-        UnitCatalog.UnitTables.FLUnits(0).ConversationFactor = 1
+        UnitCatalog.UnitTables.FLUnits(0).ConversionFactor = 1
         UnitCatalog.UnitTables.FLUnits(0).UnitComment = ""
         UnitCatalog.UnitTables.FLUnits(1).UnitName = "Centimeter [cm]"
-        UnitCatalog.UnitTables.FLUnits(1).ConversationFactor = 100
+        UnitCatalog.UnitTables.FLUnits(1).ConversionFactor = 100
         UnitCatalog.UnitTables.FLUnits(2).UnitName = "Millimeter [mm]"
-        UnitCatalog.UnitTables.FLUnits(2).ConversationFactor = 1000
+        UnitCatalog.UnitTables.FLUnits(2).ConversionFactor = 1000
         UnitCatalog.UnitTables.FLUnits(3).UnitName = "Inch [in]"
-        UnitCatalog.UnitTables.FLUnits(3).ConversationFactor = 39.37007874015748
+        UnitCatalog.UnitTables.FLUnits(3).ConversionFactor = 39.37007874015748
         UnitCatalog.UnitTables.FLUnits(4).UnitName = "Foot [ft]"
-        UnitCatalog.UnitTables.FLUnits(4).ConversationFactor = 3.2808398950131235
+        UnitCatalog.UnitTables.FLUnits(4).ConversionFactor = 3.2808398950131235
         UnitCatalog.UnitTables.FLUnits(5).UnitName = "Kilometer [km]"
-        UnitCatalog.UnitTables.FLUnits(5).ConversationFactor = 0.001
+        UnitCatalog.UnitTables.FLUnits(5).ConversionFactor = 0.001
 
-        UnitCatalog.UnitTables.LoadUnits = New UnitCatalog.UnitEntry(5) {}
-        UnitCatalog.UnitTables.LoadUnits(0).UnitName = "m" & ChrW(&HB2)
-        UnitCatalog.UnitTables.LoadUnits(0).ConversationFactor = 1
-        UnitCatalog.UnitTables.LoadUnits(1).UnitName = "cm" & ChrW(&HB2)
-        UnitCatalog.UnitTables.LoadUnits(1).ConversationFactor = 10000
-        UnitCatalog.UnitTables.LoadUnits(2).UnitName = "mm" & ChrW(&HB2)
-        UnitCatalog.UnitTables.LoadUnits(2).ConversationFactor = 1000000
-        UnitCatalog.UnitTables.LoadUnits(3).UnitName = "in" & ChrW(&HB2)
-        UnitCatalog.UnitTables.LoadUnits(3).ConversationFactor = 1550.0031000062002
-        UnitCatalog.UnitTables.LoadUnits(4).UnitName = "ft" & ChrW(&HB2)
-        UnitCatalog.UnitTables.LoadUnits(4).ConversationFactor = 10.763910416709724
-        UnitCatalog.UnitTables.LoadUnits(5).UnitName = "km" & ChrW(&HB2)
-        UnitCatalog.UnitTables.LoadUnits(5).ConversationFactor = 0.000001
+        UnitCatalog.UnitTables.AreaUnits = New UnitCatalog.UnitEntry(5) {}
+        UnitCatalog.UnitTables.AreaUnits(0).UnitName = "m" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AreaUnits(0).ConversionFactor = 1
+        UnitCatalog.UnitTables.AreaUnits(1).UnitName = "cm" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AreaUnits(1).ConversionFactor = 10000
+        UnitCatalog.UnitTables.AreaUnits(2).UnitName = "mm" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AreaUnits(2).ConversionFactor = 1000000
+        UnitCatalog.UnitTables.AreaUnits(3).UnitName = "in" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AreaUnits(3).ConversionFactor = 1550.0031000062002
+        UnitCatalog.UnitTables.AreaUnits(4).UnitName = "ft" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AreaUnits(4).ConversionFactor = 10.763910416709724
+        UnitCatalog.UnitTables.AreaUnits(5).UnitName = "km" & ChrW(&HB2)
+        UnitCatalog.UnitTables.AreaUnits(5).ConversionFactor = 0.000001
 
-        UnitCatalog.UnitTables.PressUnits = New UnitCatalog.UnitEntry(5) {}
-        UnitCatalog.UnitTables.PressUnits(0).UnitName = "m" & ChrW(&HB3)
-        UnitCatalog.UnitTables.PressUnits(0).ConversationFactor = 1
-        UnitCatalog.UnitTables.PressUnits(1).UnitName = "cm" & ChrW(&HB3)
-        UnitCatalog.UnitTables.PressUnits(1).ConversationFactor = 1000000
-        UnitCatalog.UnitTables.PressUnits(2).UnitName = "mm" & ChrW(&HB3)
-        UnitCatalog.UnitTables.PressUnits(2).ConversationFactor = 1000000000
-        UnitCatalog.UnitTables.PressUnits(3).UnitName = "in" & ChrW(&HB3)
-        UnitCatalog.UnitTables.PressUnits(3).ConversationFactor = 61023.74409473229
-        UnitCatalog.UnitTables.PressUnits(4).UnitName = "ft" & ChrW(&HB3)
-        UnitCatalog.UnitTables.PressUnits(4).ConversationFactor = 35.31466672148859
-        UnitCatalog.UnitTables.PressUnits(5).UnitName = "km" & ChrW(&HB3)
-        UnitCatalog.UnitTables.PressUnits(5).ConversationFactor = 0.000000001
+        UnitCatalog.UnitTables.VolumeUnits = New UnitCatalog.UnitEntry(5) {}
+        UnitCatalog.UnitTables.VolumeUnits(0).UnitName = "m" & ChrW(&HB3)
+        UnitCatalog.UnitTables.VolumeUnits(0).ConversionFactor = 1
+        UnitCatalog.UnitTables.VolumeUnits(1).UnitName = "cm" & ChrW(&HB3)
+        UnitCatalog.UnitTables.VolumeUnits(1).ConversionFactor = 1000000
+        UnitCatalog.UnitTables.VolumeUnits(2).UnitName = "mm" & ChrW(&HB3)
+        UnitCatalog.UnitTables.VolumeUnits(2).ConversionFactor = 1000000000
+        UnitCatalog.UnitTables.VolumeUnits(3).UnitName = "in" & ChrW(&HB3)
+        UnitCatalog.UnitTables.VolumeUnits(3).ConversionFactor = 61023.74409473229
+        UnitCatalog.UnitTables.VolumeUnits(4).UnitName = "ft" & ChrW(&HB3)
+        UnitCatalog.UnitTables.VolumeUnits(4).ConversionFactor = 35.31466672148859
+        UnitCatalog.UnitTables.VolumeUnits(5).UnitName = "km" & ChrW(&HB3)
+        UnitCatalog.UnitTables.VolumeUnits(5).ConversionFactor = 0.000000001
 
         ' Names within one table must stay distinct, because Convert matches by text.
-        UnitCatalog.UnitTables.MomentUnits = New UnitCatalog.UnitEntry(18) {}
-        UnitCatalog.UnitTables.MomentUnits(0).UnitName = "kg"
-        UnitCatalog.UnitTables.MomentUnits(0).ConversationFactor = 1
-        UnitCatalog.UnitTables.MomentUnits(0).UnitComment = "Nm"
-        UnitCatalog.UnitTables.MomentUnits(1).UnitName = "g"
-        UnitCatalog.UnitTables.MomentUnits(1).ConversationFactor = 1000
-        UnitCatalog.UnitTables.MomentUnits(2).UnitName = "t"
-        UnitCatalog.UnitTables.MomentUnits(2).ConversationFactor = 0.001
-        UnitCatalog.UnitTables.MomentUnits(3).UnitName = "kp*s" & ChrW(&HB2) & "/m"
-        UnitCatalog.UnitTables.MomentUnits(3).ConversationFactor = 0.10197162129779283
-        UnitCatalog.UnitTables.MomentUnits(4).UnitName = "kp*s" & ChrW(&HB2) & "/cm"
-        UnitCatalog.UnitTables.MomentUnits(4).ConversationFactor = 0.0010197162129779282
-        UnitCatalog.UnitTables.MomentUnits(5).UnitName = "kp*s" & ChrW(&HB2) & "/mm"
-        UnitCatalog.UnitTables.MomentUnits(5).ConversationFactor = 0.00010197162129779283
-        UnitCatalog.UnitTables.MomentUnits(6).UnitName = "slug"
-        UnitCatalog.UnitTables.MomentUnits(6).ConversationFactor = 0.06852176585679175
-        UnitCatalog.UnitTables.MomentUnits(7).UnitName = "lb*s" & ChrW(&HB2) & "/in"
-        UnitCatalog.UnitTables.MomentUnits(7).ConversationFactor = 0.005710147154732646
-        UnitCatalog.UnitTables.MomentUnits(8).UnitName = "lb"
-        UnitCatalog.UnitTables.MomentUnits(8).ConversationFactor = 2.2046226218487757
-        UnitCatalog.UnitTables.MomentUnits(9).UnitName = "mg"
-        UnitCatalog.UnitTables.MomentUnits(9).ConversationFactor = 1000000
-        UnitCatalog.UnitTables.MomentUnits(10).UnitName = ChrW(&HB5) & "g"
-        UnitCatalog.UnitTables.MomentUnits(10).ConversationFactor = 1000000000
-        UnitCatalog.UnitTables.MomentUnits(11).UnitName = "cg"
-        UnitCatalog.UnitTables.MomentUnits(11).ConversationFactor = 100000
-        UnitCatalog.UnitTables.MomentUnits(12).UnitName = "dg"
-        UnitCatalog.UnitTables.MomentUnits(12).ConversationFactor = 10000
-        UnitCatalog.UnitTables.MomentUnits(13).UnitName = "ct"
-        UnitCatalog.UnitTables.MomentUnits(13).ConversationFactor = 5000
-        UnitCatalog.UnitTables.MomentUnits(14).UnitName = "gr"
-        UnitCatalog.UnitTables.MomentUnits(14).ConversationFactor = 15432.35835294143
-        UnitCatalog.UnitTables.MomentUnits(15).UnitName = "oz t"
-        UnitCatalog.UnitTables.MomentUnits(15).ConversationFactor = 32.15074656862798
-        UnitCatalog.UnitTables.MomentUnits(16).UnitName = "short ton"
-        UnitCatalog.UnitTables.MomentUnits(16).ConversationFactor = 0.001102311310924388
-        UnitCatalog.UnitTables.MomentUnits(17).UnitName = "long ton"
-        UnitCatalog.UnitTables.MomentUnits(17).ConversationFactor = 0.0009842065276110606
-        UnitCatalog.UnitTables.MomentUnits(18).UnitName = "oz"
-        UnitCatalog.UnitTables.MomentUnits(18).ConversationFactor = 35.273368606701936
+        UnitCatalog.UnitTables.MassUnits = New UnitCatalog.UnitEntry(18) {}
+        UnitCatalog.UnitTables.MassUnits(0).UnitName = "kg"
+        UnitCatalog.UnitTables.MassUnits(0).ConversionFactor = 1
+        UnitCatalog.UnitTables.MassUnits(0).UnitComment = "Nm"
+        UnitCatalog.UnitTables.MassUnits(1).UnitName = "g"
+        UnitCatalog.UnitTables.MassUnits(1).ConversionFactor = 1000
+        UnitCatalog.UnitTables.MassUnits(2).UnitName = "t"
+        UnitCatalog.UnitTables.MassUnits(2).ConversionFactor = 0.001
+        UnitCatalog.UnitTables.MassUnits(3).UnitName = "kp*s" & ChrW(&HB2) & "/m"
+        UnitCatalog.UnitTables.MassUnits(3).ConversionFactor = 0.10197162129779283
+        UnitCatalog.UnitTables.MassUnits(4).UnitName = "kp*s" & ChrW(&HB2) & "/cm"
+        UnitCatalog.UnitTables.MassUnits(4).ConversionFactor = 0.0010197162129779282
+        UnitCatalog.UnitTables.MassUnits(5).UnitName = "kp*s" & ChrW(&HB2) & "/mm"
+        UnitCatalog.UnitTables.MassUnits(5).ConversionFactor = 0.00010197162129779283
+        UnitCatalog.UnitTables.MassUnits(6).UnitName = "slug"
+        UnitCatalog.UnitTables.MassUnits(6).ConversionFactor = 0.06852176585679175
+        UnitCatalog.UnitTables.MassUnits(7).UnitName = "lb*s" & ChrW(&HB2) & "/in"
+        UnitCatalog.UnitTables.MassUnits(7).ConversionFactor = 0.005710147154732646
+        UnitCatalog.UnitTables.MassUnits(8).UnitName = "lb"
+        UnitCatalog.UnitTables.MassUnits(8).ConversionFactor = 2.2046226218487757
+        UnitCatalog.UnitTables.MassUnits(9).UnitName = "mg"
+        UnitCatalog.UnitTables.MassUnits(9).ConversionFactor = 1000000
+        UnitCatalog.UnitTables.MassUnits(10).UnitName = ChrW(&HB5) & "g"
+        UnitCatalog.UnitTables.MassUnits(10).ConversionFactor = 1000000000
+        UnitCatalog.UnitTables.MassUnits(11).UnitName = "cg"
+        UnitCatalog.UnitTables.MassUnits(11).ConversionFactor = 100000
+        UnitCatalog.UnitTables.MassUnits(12).UnitName = "dg"
+        UnitCatalog.UnitTables.MassUnits(12).ConversionFactor = 10000
+        UnitCatalog.UnitTables.MassUnits(13).UnitName = "ct"
+        UnitCatalog.UnitTables.MassUnits(13).ConversionFactor = 5000
+        UnitCatalog.UnitTables.MassUnits(14).UnitName = "gr"
+        UnitCatalog.UnitTables.MassUnits(14).ConversionFactor = 15432.35835294143
+        UnitCatalog.UnitTables.MassUnits(15).UnitName = "oz t"
+        UnitCatalog.UnitTables.MassUnits(15).ConversionFactor = 32.15074656862798
+        UnitCatalog.UnitTables.MassUnits(16).UnitName = "short ton"
+        UnitCatalog.UnitTables.MassUnits(16).ConversionFactor = 0.001102311310924388
+        UnitCatalog.UnitTables.MassUnits(17).UnitName = "long ton"
+        UnitCatalog.UnitTables.MassUnits(17).ConversionFactor = 0.0009842065276110606
+        UnitCatalog.UnitTables.MassUnits(18).UnitName = "oz"
+        UnitCatalog.UnitTables.MassUnits(18).ConversionFactor = 35.273368606701936
 
 
         UnitCatalog.UnitTables.AccUnits = New UnitCatalog.UnitEntry(5) {}
         UnitCatalog.UnitTables.AccUnits(0).UnitName = "g"
-        UnitCatalog.UnitTables.AccUnits(0).ConversationFactor = 1
+        UnitCatalog.UnitTables.AccUnits(0).ConversionFactor = 1
         UnitCatalog.UnitTables.AccUnits(1).UnitName = "m/s" & ChrW(&HB2)
-        UnitCatalog.UnitTables.AccUnits(1).ConversationFactor = 9.80665
+        UnitCatalog.UnitTables.AccUnits(1).ConversionFactor = 9.80665
         UnitCatalog.UnitTables.AccUnits(2).UnitName = "cm/s" & ChrW(&HB2)
-        UnitCatalog.UnitTables.AccUnits(2).ConversationFactor = 980.665
+        UnitCatalog.UnitTables.AccUnits(2).ConversionFactor = 980.665
         UnitCatalog.UnitTables.AccUnits(3).UnitName = "mm/s" & ChrW(&HB2)
-        UnitCatalog.UnitTables.AccUnits(3).ConversationFactor = 9806.65
+        UnitCatalog.UnitTables.AccUnits(3).ConversionFactor = 9806.65
         UnitCatalog.UnitTables.AccUnits(4).UnitName = "ft/s" & ChrW(&HB2)
-        UnitCatalog.UnitTables.AccUnits(4).ConversationFactor = 32.17404855643044
+        UnitCatalog.UnitTables.AccUnits(4).ConversionFactor = 32.17404855643044
         UnitCatalog.UnitTables.AccUnits(5).UnitName = "in/s" & ChrW(&HB2)
-        UnitCatalog.UnitTables.AccUnits(5).ConversationFactor = 386.08858267716533
+        UnitCatalog.UnitTables.AccUnits(5).ConversionFactor = 386.08858267716533
 
-        UnitCatalog.UnitTables.AngleUnits = New UnitCatalog.UnitEntry(8) {}
-        UnitCatalog.UnitTables.AngleUnits(0).UnitName = "s"
-        UnitCatalog.UnitTables.AngleUnits(0).ConversationFactor = 1
-        UnitCatalog.UnitTables.AngleUnits(1).UnitName = "min"
-        UnitCatalog.UnitTables.AngleUnits(1).ConversationFactor = 0.016666666666666666
-        UnitCatalog.UnitTables.AngleUnits(2).UnitName = "h"
-        UnitCatalog.UnitTables.AngleUnits(2).ConversationFactor = 0.0002777777777777778
-        UnitCatalog.UnitTables.AngleUnits(3).UnitName = "d"
-        UnitCatalog.UnitTables.AngleUnits(3).ConversationFactor = 0.000011574074074074073
-        UnitCatalog.UnitTables.AngleUnits(4).UnitName = "week"
-        UnitCatalog.UnitTables.AngleUnits(4).ConversationFactor = 0.0000016534391534391533
-        UnitCatalog.UnitTables.AngleUnits(5).UnitName = "year"
-        UnitCatalog.UnitTables.AngleUnits(5).ConversationFactor = 0.00000003168808781402895
-        UnitCatalog.UnitTables.AngleUnits(6).UnitName = "ms"
-        UnitCatalog.UnitTables.AngleUnits(6).ConversationFactor = 1000
-        UnitCatalog.UnitTables.AngleUnits(7).UnitName = ChrW(&HB5) & "s"
-        UnitCatalog.UnitTables.AngleUnits(7).ConversationFactor = 1000000
-        UnitCatalog.UnitTables.AngleUnits(8).UnitName = "ns"
-        UnitCatalog.UnitTables.AngleUnits(8).ConversationFactor = 1000000000
+        UnitCatalog.UnitTables.TimeUnits = New UnitCatalog.UnitEntry(8) {}
+        UnitCatalog.UnitTables.TimeUnits(0).UnitName = "s"
+        UnitCatalog.UnitTables.TimeUnits(0).ConversionFactor = 1
+        UnitCatalog.UnitTables.TimeUnits(1).UnitName = "min"
+        UnitCatalog.UnitTables.TimeUnits(1).ConversionFactor = 0.016666666666666666
+        UnitCatalog.UnitTables.TimeUnits(2).UnitName = "h"
+        UnitCatalog.UnitTables.TimeUnits(2).ConversionFactor = 0.0002777777777777778
+        UnitCatalog.UnitTables.TimeUnits(3).UnitName = "d"
+        UnitCatalog.UnitTables.TimeUnits(3).ConversionFactor = 0.000011574074074074073
+        UnitCatalog.UnitTables.TimeUnits(4).UnitName = "week"
+        UnitCatalog.UnitTables.TimeUnits(4).ConversionFactor = 0.0000016534391534391533
+        UnitCatalog.UnitTables.TimeUnits(5).UnitName = "year"
+        UnitCatalog.UnitTables.TimeUnits(5).ConversionFactor = 0.00000003168808781402895
+        UnitCatalog.UnitTables.TimeUnits(6).UnitName = "ms"
+        UnitCatalog.UnitTables.TimeUnits(6).ConversionFactor = 1000
+        UnitCatalog.UnitTables.TimeUnits(7).UnitName = ChrW(&HB5) & "s"
+        UnitCatalog.UnitTables.TimeUnits(7).ConversionFactor = 1000000
+        UnitCatalog.UnitTables.TimeUnits(8).UnitName = "ns"
+        UnitCatalog.UnitTables.TimeUnits(8).ConversionFactor = 1000000000
 
     End Sub
 
@@ -280,50 +280,50 @@ Public Class FrmUnits22
         ' list is being refilled, falls back to entry 0, whose factor is 1.
         Dim I, J, K As Integer
         If MassRadio.Checked Then
-            For I = 0 To UnitCatalog.UnitTables.MomentUnits.Length - 1
+            For I = 0 To UnitCatalog.UnitTables.MassUnits.Length - 1
                 ' Both combos are DropDownList, so their Text is either empty or one of the names
                 ' added by the radio handlers. If two names in a table were equal, the last one
                 ' would win.
-                If SourceUnitCombo.Text = UnitCatalog.UnitTables.MomentUnits(I).UnitName Then J = I
-                If TargetUnitCombo.Text = UnitCatalog.UnitTables.MomentUnits(I).UnitName Then K = I
+                If SourceUnitCombo.Text = UnitCatalog.UnitTables.MassUnits(I).UnitName Then J = I
+                If TargetUnitCombo.Text = UnitCatalog.UnitTables.MassUnits(I).UnitName Then K = I
             Next
             ' Val reads only leading numeric characters, always with "." as the decimal separator
             ' whatever the culture. Text that does not start with a number gives 0 rather than an
             ' error. The Double result is turned into text with the current culture.
-            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.MomentUnits(K).ConversationFactor / UnitCatalog.UnitTables.MomentUnits(J).ConversationFactor
+            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.MassUnits(K).ConversionFactor / UnitCatalog.UnitTables.MassUnits(J).ConversionFactor
         ElseIf LengthRadio.Checked Then
             For I = 0 To UnitCatalog.UnitTables.FLUnits.Length - 1
                 If SourceUnitCombo.Text = UnitCatalog.UnitTables.FLUnits(I).UnitName Then J = I
                 If TargetUnitCombo.Text = UnitCatalog.UnitTables.FLUnits(I).UnitName Then K = I
             Next
-            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.FLUnits(K).ConversationFactor / UnitCatalog.UnitTables.FLUnits(J).ConversationFactor
+            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.FLUnits(K).ConversionFactor / UnitCatalog.UnitTables.FLUnits(J).ConversionFactor
             ' Only this branch writes SourceNotesBox; in the other categories it keeps whatever
             ' text it had before.
             SourceNotesBox.Text = UnitCatalog.UnitTables.FLUnits(J).UnitComment
         ElseIf AreaRadio.Checked Then
-            For I = 0 To UnitCatalog.UnitTables.LoadUnits.Length - 1
-                If SourceUnitCombo.Text = UnitCatalog.UnitTables.LoadUnits(I).UnitName Then J = I
-                If TargetUnitCombo.Text = UnitCatalog.UnitTables.LoadUnits(I).UnitName Then K = I
+            For I = 0 To UnitCatalog.UnitTables.AreaUnits.Length - 1
+                If SourceUnitCombo.Text = UnitCatalog.UnitTables.AreaUnits(I).UnitName Then J = I
+                If TargetUnitCombo.Text = UnitCatalog.UnitTables.AreaUnits(I).UnitName Then K = I
             Next
-            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.LoadUnits(K).ConversationFactor / UnitCatalog.UnitTables.LoadUnits(J).ConversationFactor
+            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.AreaUnits(K).ConversionFactor / UnitCatalog.UnitTables.AreaUnits(J).ConversionFactor
         ElseIf VolumeRadio.Checked Then
-            For I = 0 To UnitCatalog.UnitTables.PressUnits.Length - 1
-                If SourceUnitCombo.Text = UnitCatalog.UnitTables.PressUnits(I).UnitName Then J = I
-                If TargetUnitCombo.Text = UnitCatalog.UnitTables.PressUnits(I).UnitName Then K = I
+            For I = 0 To UnitCatalog.UnitTables.VolumeUnits.Length - 1
+                If SourceUnitCombo.Text = UnitCatalog.UnitTables.VolumeUnits(I).UnitName Then J = I
+                If TargetUnitCombo.Text = UnitCatalog.UnitTables.VolumeUnits(I).UnitName Then K = I
             Next
-            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.PressUnits(K).ConversationFactor / UnitCatalog.UnitTables.PressUnits(J).ConversationFactor
+            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.VolumeUnits(K).ConversionFactor / UnitCatalog.UnitTables.VolumeUnits(J).ConversionFactor
         ElseIf AccelerationRadio.Checked Then
             For I = 0 To UnitCatalog.UnitTables.AccUnits.Length - 1
                 If SourceUnitCombo.Text = UnitCatalog.UnitTables.AccUnits(I).UnitName Then J = I
                 If TargetUnitCombo.Text = UnitCatalog.UnitTables.AccUnits(I).UnitName Then K = I
             Next
-            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.AccUnits(K).ConversationFactor / UnitCatalog.UnitTables.AccUnits(J).ConversationFactor
+            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.AccUnits(K).ConversionFactor / UnitCatalog.UnitTables.AccUnits(J).ConversionFactor
         ElseIf TimeRadio.Checked Then
-            For I = 0 To UnitCatalog.UnitTables.AngleUnits.Length - 1
-                If SourceUnitCombo.Text = UnitCatalog.UnitTables.AngleUnits(I).UnitName Then J = I
-                If TargetUnitCombo.Text = UnitCatalog.UnitTables.AngleUnits(I).UnitName Then K = I
+            For I = 0 To UnitCatalog.UnitTables.TimeUnits.Length - 1
+                If SourceUnitCombo.Text = UnitCatalog.UnitTables.TimeUnits(I).UnitName Then J = I
+                If TargetUnitCombo.Text = UnitCatalog.UnitTables.TimeUnits(I).UnitName Then K = I
             Next
-            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.AngleUnits(K).ConversationFactor / UnitCatalog.UnitTables.AngleUnits(J).ConversationFactor
+            ResultBox.Text = Val(ValueBox.Text) * UnitCatalog.UnitTables.TimeUnits(K).ConversionFactor / UnitCatalog.UnitTables.TimeUnits(J).ConversionFactor
         End If
     End Sub
 
@@ -359,29 +359,29 @@ Public Class FrmUnits22
     End Sub
 
     ''' <summary>
-    ''' Same pattern as LengthRadio_CheckedChanged, filled from MomentUnits; it runs on both check
+    ''' Same pattern as LengthRadio_CheckedChanged, filled from MassUnits; it runs on both check
     ''' and uncheck.
     ''' </summary>
     Private Sub MassRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MassRadio.CheckedChanged
         SourceUnitCombo.Items.Clear()
         TargetUnitCombo.Items.Clear()
-        For I = 0 To UnitCatalog.UnitTables.MomentUnits.Length - 1
-            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.MomentUnits(I).UnitName)
-            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.MomentUnits(I).UnitName)
+        For I = 0 To UnitCatalog.UnitTables.MassUnits.Length - 1
+            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.MassUnits(I).UnitName)
+            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.MassUnits(I).UnitName)
         Next
         SourceUnitCombo.SelectedIndex = 0
         TargetUnitCombo.SelectedIndex = 0
     End Sub
 
     ''' <summary>
-    ''' Same pattern, filled from LoadUnits.
+    ''' Same pattern, filled from AreaUnits.
     ''' </summary>
     Private Sub AreaRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AreaRadio.CheckedChanged
         SourceUnitCombo.Items.Clear()
         TargetUnitCombo.Items.Clear()
-        For I = 0 To UnitCatalog.UnitTables.LoadUnits.Length - 1
-            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.LoadUnits(I).UnitName)
-            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.LoadUnits(I).UnitName)
+        For I = 0 To UnitCatalog.UnitTables.AreaUnits.Length - 1
+            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.AreaUnits(I).UnitName)
+            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.AreaUnits(I).UnitName)
         Next
         SourceUnitCombo.SelectedIndex = 0
         TargetUnitCombo.SelectedIndex = 0
@@ -390,9 +390,9 @@ Public Class FrmUnits22
     Private Sub VolumeRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VolumeRadio.CheckedChanged
         SourceUnitCombo.Items.Clear()
         TargetUnitCombo.Items.Clear()
-        For I = 0 To UnitCatalog.UnitTables.PressUnits.Length - 1
-            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.PressUnits(I).UnitName)
-            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.PressUnits(I).UnitName)
+        For I = 0 To UnitCatalog.UnitTables.VolumeUnits.Length - 1
+            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.VolumeUnits(I).UnitName)
+            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.VolumeUnits(I).UnitName)
         Next
         SourceUnitCombo.SelectedIndex = 0
         TargetUnitCombo.SelectedIndex = 0
@@ -413,14 +413,14 @@ Public Class FrmUnits22
     End Sub
 
     ''' <summary>
-    ''' Same pattern, filled from AngleUnits.
+    ''' Same pattern, filled from TimeUnits.
     ''' </summary>
     Private Sub TimeRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimeRadio.CheckedChanged
         SourceUnitCombo.Items.Clear()
         TargetUnitCombo.Items.Clear()
-        For I = 0 To UnitCatalog.UnitTables.AngleUnits.Length - 1
-            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.AngleUnits(I).UnitName)
-            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.AngleUnits(I).UnitName)
+        For I = 0 To UnitCatalog.UnitTables.TimeUnits.Length - 1
+            SourceUnitCombo.Items.Add(UnitCatalog.UnitTables.TimeUnits(I).UnitName)
+            TargetUnitCombo.Items.Add(UnitCatalog.UnitTables.TimeUnits(I).UnitName)
         Next
         SourceUnitCombo.SelectedIndex = 0
         TargetUnitCombo.SelectedIndex = 0

@@ -8,7 +8,7 @@ Namespace Global.UnitCatalog
     ''' <summary>One unit of a FrmUnits22 table: its name, its count per one base unit, a note.</summary>
     Public Structure UnitEntry
         Public UnitName As String
-        Public ConversationFactor As Double
+        Public ConversionFactor As Double
         Public UnitComment As String
     End Structure
 
@@ -34,11 +34,11 @@ Namespace Global.UnitCatalog
         Public dbUnitConvertorData6() As UnitConvertorEntry
 
         Public FLUnits() As UnitEntry
-        Public LoadUnits() As UnitEntry
-        Public PressUnits() As UnitEntry
-        Public MomentUnits() As UnitEntry
+        Public AreaUnits() As UnitEntry
+        Public VolumeUnits() As UnitEntry
+        Public MassUnits() As UnitEntry
         Public AccUnits() As UnitEntry
-        Public AngleUnits() As UnitEntry
+        Public TimeUnits() As UnitEntry
 
         Public LengthUnits() As UnitSymbolFactor
         Public ForceUnits() As UnitSymbolFactor
