@@ -604,33 +604,33 @@ EOF:
         End If
     End Function
 
-    Public Function IsVersionNewer(ByVal InstalledVersion As Version, ByVal OnlineVersion As Version) As Boolean
-        Dim OnlineVersionArray As Integer() = {OnlineVersion.Major, OnlineVersion.Minor, OnlineVersion.Build, OnlineVersion.Revision}
+    Public Function IsVersionNewer(ByVal OfferedVersion As Version, ByVal InstalledVersion As Version) As Boolean
+        Dim InstalledParts As Integer() = {InstalledVersion.Major, InstalledVersion.Minor, InstalledVersion.Build, InstalledVersion.Revision}
         ' The four parts (major, minor, build, revision) are compared in turn; True when the
         ' first argument is the higher version.
-        Dim InstalledVersionArray As Integer() = {InstalledVersion.Major, InstalledVersion.Minor, InstalledVersion.Build, InstalledVersion.Revision}
-        Dim IsOnline As Boolean = False
+        Dim OfferedParts As Integer() = {OfferedVersion.Major, OfferedVersion.Minor, OfferedVersion.Build, OfferedVersion.Revision}
+        Dim isNewer As Boolean = False
 
-        If Val(InstalledVersionArray(0)) > Val(OnlineVersionArray(0)) Then
-            IsOnline = True
-        ElseIf Val(InstalledVersionArray(0)) < Val(OnlineVersionArray(0)) Then
-            IsOnline = False
-        ElseIf Val(InstalledVersionArray(1)) > Val(OnlineVersionArray(1)) Then
-            IsOnline = True
-        ElseIf Val(InstalledVersionArray(1)) < Val(OnlineVersionArray(1)) Then
-            IsOnline = False
-        ElseIf Val(InstalledVersionArray(2)) > Val(OnlineVersionArray(2)) Then
-            IsOnline = True
-        ElseIf Val(InstalledVersionArray(2)) < Val(OnlineVersionArray(2)) Then
-            IsOnline = False
-        ElseIf Val(InstalledVersionArray(3)) > Val(OnlineVersionArray(3)) Then
-            IsOnline = True
-        ElseIf Val(InstalledVersionArray(3)) < Val(OnlineVersionArray(3)) Then
-            IsOnline = False
+        If Val(OfferedParts(0)) > Val(InstalledParts(0)) Then
+            isNewer = True
+        ElseIf Val(OfferedParts(0)) < Val(InstalledParts(0)) Then
+            isNewer = False
+        ElseIf Val(OfferedParts(1)) > Val(InstalledParts(1)) Then
+            isNewer = True
+        ElseIf Val(OfferedParts(1)) < Val(InstalledParts(1)) Then
+            isNewer = False
+        ElseIf Val(OfferedParts(2)) > Val(InstalledParts(2)) Then
+            isNewer = True
+        ElseIf Val(OfferedParts(2)) < Val(InstalledParts(2)) Then
+            isNewer = False
+        ElseIf Val(OfferedParts(3)) > Val(InstalledParts(3)) Then
+            isNewer = True
+        ElseIf Val(OfferedParts(3)) < Val(InstalledParts(3)) Then
+            isNewer = False
         Else
-            IsOnline = False
+            isNewer = False
         End If
-        Return IsOnline
+        Return isNewer
     End Function
     ''' <summary>
     ''' Any failure, whether building the address, the request or reading the response, returns

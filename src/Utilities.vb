@@ -29,10 +29,10 @@ Public Module Utilities
 
 
     ''' <summary>
-    ''' The Rijndael key comes from the MD5 hash of message, and the ASCII bytes of key are what get
-    ''' encrypted. Any failure returns Nothing.
+    ''' The Rijndael key comes from the MD5 hash of passphrase, and the ASCII bytes of plainText are
+    ''' what get encrypted. Any failure returns Nothing.
     ''' </summary>
-    Function EncryptText(ByVal key As String, ByVal message As String) As String
+    Function EncryptText(ByVal plainText As String, ByVal passphrase As String) As String
         Dim md5 As New MD5CryptoServiceProvider()
         Dim des As New RijndaelManaged()
 
@@ -42,7 +42,7 @@ Public Module Utilities
             Dim tmp() As Byte
             ReDim tmp(31)
             Dim tmp2() As Byte
-            tmp2 = md5.ComputeHash(System.Text.Encoding.ASCII.GetBytes(message))
+            tmp2 = md5.ComputeHash(System.Text.Encoding.ASCII.GetBytes(passphrase))
             Array.Copy(tmp2, 0, tmp, 0, 16)
             Array.Copy(tmp2, 0, tmp, 15, 16)
             des.Key = tmp
@@ -55,8 +55,8 @@ Public Module Utilities
                 ' Buffer used to store encrypted data
                 Dim encrypted() As Byte
 
-                buf = System.Text.Encoding.ASCII.GetBytes(key)
-                ' Does the following line of code encrypt the data in key.
+                buf = System.Text.Encoding.ASCII.GetBytes(plainText)
+                ' Does the following line of code encrypt the data in plainText.
                 ' Convert to base 64 string to avoid data loss with null characters.
                 encrypted = desEncrypt.TransformFinalBlock(buf, 0, buf.Length)
                 [out] = Convert.ToBase64String(encrypted)
@@ -73,10 +73,10 @@ Public Module Utilities
 
 
     ''' <summary>
-    ''' The same message must be passed as to EncryptText to rebuild the key. Nothing is returned
-    ''' when key is not Base64 or fails to decrypt.
+    ''' The same passphrase must be passed as to EncryptText to rebuild the key. Nothing is returned
+    ''' when cipherText is not Base64 or fails to decrypt.
     ''' </summary>
-    Function DecryptText(ByVal key As String, ByVal message As String) As String
+    Function DecryptText(ByVal cipherText As String, ByVal passphrase As String) As String
         Dim md5 As New MD5CryptoServiceProvider()
         Dim des As New RijndaelManaged()
         Dim [out] As [String] = String.Empty
@@ -85,7 +85,7 @@ Public Module Utilities
             Dim tmp() As Byte
             ReDim tmp(31)
             Dim tmp2() As Byte
-            tmp2 = md5.ComputeHash(System.Text.Encoding.ASCII.GetBytes(message))
+            tmp2 = md5.ComputeHash(System.Text.Encoding.ASCII.GetBytes(passphrase))
             Array.Copy(tmp2, 0, tmp, 0, 16)
             Array.Copy(tmp2, 0, tmp, 15, 16)
             des.Key = tmp
@@ -96,9 +96,9 @@ Public Module Utilities
 
                 ' This is used to store the encrypted data
                 Dim encrypted() As Byte
-                encrypted = Convert.FromBase64String(key)
+                encrypted = Convert.FromBase64String(cipherText)
 
-                ' Does the following line of code decrypt the data in key.
+                ' Does the following line of code decrypt the data in cipherText.
                 [out] = System.Text.Encoding.ASCII.GetString(desdencrypt.TransformFinalBlock(encrypted, 0, encrypted.Length))
                 Return [out]
             End Using
