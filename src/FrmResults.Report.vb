@@ -25,7 +25,7 @@ Partial Public Class FrmResults
 
         Dim maxCharLen As Integer = 0
         ' This first pass only measures the strings, because the header must be written with
-        ' the final width before any row. GetDecForces is called again for each element in the
+        ' the final width before any row. ReportElementLocalForces is called again for each element in the
         ' second loop.
         For i As Integer = 1 To ModelAndAnalysis.Model.NumELEMENTS
             Dim EachNod(5) As String
@@ -52,7 +52,7 @@ Partial Public Class FrmResults
 
         ' Each element takes two lines with the same label. The first holds EachNodelast(0) to
         ' (2) in plain text and the second holds (3) to (5) underlined, which closes off the
-        ' element. GetDecForces takes the 1-based element number, while Model.Element is
+        ' element. ReportElementLocalForces takes the 1-based element number, while Model.Element is
         ' indexed from zero.
         For IndElement As Integer = 1 To ModelAndAnalysis.Model.NumELEMENTS
 

@@ -125,9 +125,9 @@ Partial Module ModelAndAnalysis
             Next ll
 
             For ll = 1 To GetNodeCount()
-                StiffnessMAT.Item(3 * (ll - 1), 3 * (ll - 1)) += Spring(ll - 1).DXStif
-                StiffnessMAT.Item(3 * (ll - 1) + 1, 3 * (ll - 1) + 1) += Spring(ll - 1).DYStif
-                StiffnessMAT.Item(3 * (ll - 1) + 2, 3 * (ll - 1) + 2) += Spring(ll - 1).RZStif
+                StiffnessMAT.Item(DOFsPerNode * (ll - 1), DOFsPerNode * (ll - 1)) += Spring(ll - 1).DXStif
+                StiffnessMAT.Item(DOFsPerNode * (ll - 1) + 1, DOFsPerNode * (ll - 1) + 1) += Spring(ll - 1).DYStif
+                StiffnessMAT.Item(DOFsPerNode * (ll - 1) + 2, DOFsPerNode * (ll - 1) + 2) += Spring(ll - 1).RZStif
             Next ll
 
             RearrangeDofs()
@@ -150,16 +150,16 @@ Partial Module ModelAndAnalysis
             Next ll
 
             Dim reactions As MathMatrix.Matrix1 = KsfMAT * UnknownDisplacementsVEC - ConstrainedDisplacementsVEC
-            RESULTSNodesDisplacementsMAT = New MathMatrix.Matrix1(GetNodeCount(), 3)
-            RESULTSConstraintSpringReactionsMAT = New MathMatrix.Matrix1(GetNodeCount(), 3)
+            RESULTSNodesDisplacementsMAT = New MathMatrix.Matrix1(GetNodeCount(), DOFsPerNode)
+            RESULTSConstraintSpringReactionsMAT = New MathMatrix.Matrix1(GetNodeCount(), DOFsPerNode)
             For ll = 1 To NumDOFs - UnknownDisplacementsNUM
                 Dim dof As Long = DOFsRearrangedOrderVEC.Item(UnknownDisplacementsNUM + ll - 1, 0)
                 RESULTSConstraintSpringReactionsMAT.Item(GetNodeOfDof(dof) - 1, GetDofComponent(dof) - 1) = reactions.Item(ll - 1, 0)
             Next ll
             For ll = 1 To GetNodeCount()
                 Dim stiffness() As Double = {Spring(ll - 1).DXStif, Spring(ll - 1).DYStif, Spring(ll - 1).RZStif}
-                For i As Integer = 0 To 2
-                    RESULTSNodesDisplacementsMAT.Item(ll - 1, i) = ReorderedDisplacementsVEC.Item(3 * (ll - 1) + i, 0)
+                For i As Integer = 0 To DOFsPerNode - 1
+                    RESULTSNodesDisplacementsMAT.Item(ll - 1, i) = ReorderedDisplacementsVEC.Item(DOFsPerNode * (ll - 1) + i, 0)
                     RESULTSConstraintSpringReactionsMAT.Item(ll - 1, i) -= stiffness(i) * RESULTSNodesDisplacementsMAT.Item(ll - 1, i)
                 Next i
             Next ll
@@ -167,9 +167,9 @@ Partial Module ModelAndAnalysis
             RESULTSElementLocalForcesMAT = New MathMatrix.Matrix1(NumELEMENTS, 6)
             For ll = 1 To NumELEMENTS
                 Dim ends As New MathMatrix.Matrix1(6, 1)
-                For i As Integer = 0 To 2
-                    ends.Item(i, 0) = ReorderedDisplacementsVEC.Item(3 * (Element(ll - 1).NodeI - 1) + i, 0)
-                    ends.Item(3 + i, 0) = ReorderedDisplacementsVEC.Item(3 * (Element(ll - 1).NodeJ - 1) + i, 0)
+                For i As Integer = 0 To DOFsPerNode - 1
+                    ends.Item(i, 0) = ReorderedDisplacementsVEC.Item(DOFsPerNode * (Element(ll - 1).NodeI - 1) + i, 0)
+                    ends.Item(DOFsPerNode + i, 0) = ReorderedDisplacementsVEC.Item(DOFsPerNode * (Element(ll - 1).NodeJ - 1) + i, 0)
                 Next i
                 Dim forces As MathMatrix.Matrix1 = kT(ll) * ends + fixedEnd(ll)
                 For i As Integer = 0 To 5

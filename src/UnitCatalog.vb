@@ -1,5 +1,5 @@
 ''' <summary>
-''' The unit tables that no file defined: the arrays that the two unit converters
+''' The unit tables: the arrays that the two unit converters
 ''' (FrmUnits, FrmUnits22) and Utilities.LoadUnitTables fill and read. The forms fill them in their
 ''' own BuildUnitConvertor; this file only declares them.
 ''' </summary>

@@ -1,5 +1,4 @@
-' Designer part of the materials and sections dialog frmMaterialsSections (not in
-' the first commit).
+' Designer part of the materials and sections dialog frmMaterialsSections.
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMaterialsSections
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,5 @@
 ''' <summary>
-''' The materials and sections dialog behind GetProjectSettingsForm, which the
-''' first commit opens but does not hold. Add, Modify and Remove act on the model at once; a
+''' The materials and sections dialog (Model, Materials and sections). Add, Modify and Remove act on the model at once; a
 ''' material or section that an element uses is not removed. txtA and txtIyy are the boxes that
 ''' frmSectionPropertiesCalculator fills through its Form1. On closing after a change the main
 ''' window records the history and redraws.
@@ -10,7 +9,7 @@ Public Class frmMaterialsSections
     Private _changed As Boolean
 
     ''' <summary>
-    ''' The form is kept between openings (ProjectSettingsFormInstance), so the lists are read
+    ''' The form is kept between openings (the My.Forms default instance), so the lists are read
     ''' from the model each time it is shown.
     ''' </summary>
     Private Sub frmMaterialsSections_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged

@@ -1,4 +1,4 @@
-' Designer part of the grid dialog frmModelTable (not in the first commit).
+' Designer part of the grid dialog frmModelTable.
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmModelTable
     Inherits System.Windows.Forms.Form

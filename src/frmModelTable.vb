@@ -1,7 +1,6 @@
 ''' <summary>
-''' The grid dialog behind GetEditorForm (nodes), GetSectionsForm (nodal loads),
-''' GetMaterialSectionForm (elements) and GetElementsForm (element loads), which the first commit
-''' opens but does not hold. One row per node or element, row k-1 holding number k. OK checks every
+''' The grid dialog of the model's nodes, nodal loads, elements or element loads (TableKind). One
+''' row per node or element, row k-1 holding number k. OK checks every
 ''' cell first and changes nothing if one is refused; then it writes the table into the model
 ''' through ModelStructure and, if the model changed, records the history and redraws.
 ''' </summary>
