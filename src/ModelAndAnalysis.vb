@@ -17,8 +17,8 @@ Partial Module ModelAndAnalysis
         Dim numRestrained As Long = 0
         Dim ll As Long
 
-        Dim jjj As Long = 0
-        Dim lll As Long = 0
+        Dim freeCount As Long = 0
+        Dim restrainedCount As Long = 0
 
         Dim restrained As Boolean
 
@@ -65,11 +65,11 @@ Partial Module ModelAndAnalysis
             ' Free DOFs fill rows from the top and restrained ones fill from row
             ' UnknownDisplacementsNUM onward, so the two groups never overlap.
             If restrained = False Then
-                jjj += 1
-                Model.DOFsRearrangedOrderVEC.Item(jjj - 1, 0) = ll
+                freeCount += 1
+                Model.DOFsRearrangedOrderVEC.Item(freeCount - 1, 0) = ll
             Else
-                lll += 1
-                Model.DOFsRearrangedOrderVEC.Item(Model.UnknownDisplacementsNUM + lll - 1, 0) = ll
+                restrainedCount += 1
+                Model.DOFsRearrangedOrderVEC.Item(Model.UnknownDisplacementsNUM + restrainedCount - 1, 0) = ll
             End If
 
         Next ll
@@ -77,22 +77,22 @@ Partial Module ModelAndAnalysis
     End Sub
 
     ''' <summary>
-    ''' Adds a 6-entry element vector into the global vector: entries 0 to 2 go to node jjjj and
-    ''' entries 3 to 5 go to node lll. The values are added, so the global vector has to be cleared
+    ''' Adds a 6-entry element vector into the global vector: entries 0 to 2 go to nodeI and
+    ''' entries 3 to 5 go to nodeJ. The values are added, so the global vector has to be cleared
     ''' before a new assembly.
     ''' </summary>
-    Sub AddToEquivalentForces(elementForces As MathMatrix.Matrix1, jjjj As Long, lll As Long)
+    Sub AddToEquivalentForces(elementForces As MathMatrix.Matrix1, nodeI As Long, nodeJ As Long)
         Dim int As Integer
-        Dim jjjjk As Long
-        Dim lllk As Long
+        Dim firstRowI As Long
+        Dim firstRowJ As Long
 
-        jjjjk = 3 * (jjjj - 1) + 1
-        lllk = 3 * (lll - 1) + 1
+        firstRowI = 3 * (nodeI - 1) + 1
+        firstRowJ = 3 * (nodeJ - 1) + 1
 
         For int = 0 To 2
 
-            Model.EquivalentForcesVEC.Item(jjjjk + int - 1, 0) += elementForces.Item(int, 0)
-            Model.EquivalentForcesVEC.Item(lllk + int - 1, 0) += elementForces.Item(3 + int, 0)
+            Model.EquivalentForcesVEC.Item(firstRowI + int - 1, 0) += elementForces.Item(int, 0)
+            Model.EquivalentForcesVEC.Item(firstRowJ + int - 1, 0) += elementForces.Item(3 + int, 0)
 
         Next int
 
@@ -127,23 +127,23 @@ Partial Module ModelAndAnalysis
     ''' <summary>
     ''' Gives the 1-based global DOF number: node 2, component 3 gives 3*1+3 = 6.
     ''' </summary>
-    Function GetDofIndex(lll As Long, jjj As Single) As Long
-        Return 3 * (lll - 1) + jjj
+    Function GetDofIndex(node As Long, component As Single) As Long
+        Return 3 * (node - 1) + component
     End Function
 
     ''' <summary>
     ''' Gives the node of a DOF: DOF 6 gives Int(5/3)+1 = 2, and DOF 4 also gives 2.
     ''' </summary>
-    Function GetNodeOfDof(lll As Long) As Long
-        Return Int((lll - 1) / 3) + 1
+    Function GetNodeOfDof(dof As Long) As Long
+        Return Int((dof - 1) / 3) + 1
     End Function
 
-    Function GetDofComponent(lll As Long) As Long
+    Function GetDofComponent(dof As Long) As Long
         Dim ans As Long
 
         ' Gives component 1, 2 or 3 for DX, DY or RZ. A remainder of 0 means the third component,
         ' so DOF 6 gives 3 and DOF 4 gives 1.
-        ans = (lll - 3 * Int((lll) / 3))
+        ans = (dof - 3 * Int((dof) / 3))
 
         If ans = 0 Then
             Return 3
@@ -337,10 +337,10 @@ Partial Module ModelAndAnalysis
     ''' column 3*(node-1), so node 2 starts at index 3. The values are added, so StiffnessMAT must
     ''' start at zero.
     ''' </summary>
-    Sub AddToGlobalStiffness(elementStiffness As MathMatrix.Matrix1, lll As Long, jjj As Long)
+    Sub AddToGlobalStiffness(elementStiffness As MathMatrix.Matrix1, nodeI As Long, nodeJ As Long)
         'get row/col of StiffnessMAT to fill
-        Dim zlll = 3 * (lll - 1)
-        Dim zjjj = 3 * (jjj - 1)
+        Dim offsetI = 3 * (nodeI - 1)
+        Dim offsetJ = 3 * (nodeJ - 1)
 
         Dim int As Integer
         Dim intt As Integer
@@ -348,25 +348,25 @@ Partial Module ModelAndAnalysis
         'Now add contributions to StiffnessMAT
         For int = 0 To 2
             For intt = 0 To 2
-                Model.StiffnessMAT.Item(zlll + int, zlll + intt) += elementStiffness.Item(int, intt)
+                Model.StiffnessMAT.Item(offsetI + int, offsetI + intt) += elementStiffness.Item(int, intt)
             Next intt
         Next int
 
         For int = 0 To 2
             For intt = 0 To 2
-                Model.StiffnessMAT.Item(zlll + int, zjjj + intt) += elementStiffness.Item(int, intt + 3)
+                Model.StiffnessMAT.Item(offsetI + int, offsetJ + intt) += elementStiffness.Item(int, intt + 3)
             Next intt
         Next int
 
         For int = 0 To 2
             For intt = 0 To 2
-                Model.StiffnessMAT.Item(zjjj + int, zlll + intt) += elementStiffness.Item(int + 3, intt)
+                Model.StiffnessMAT.Item(offsetJ + int, offsetI + intt) += elementStiffness.Item(int + 3, intt)
             Next intt
         Next int
 
         For int = 0 To 2
             For intt = 0 To 2
-                Model.StiffnessMAT.Item(zjjj + int, zjjj + intt) += elementStiffness.Item(int + 3, intt + 3)
+                Model.StiffnessMAT.Item(offsetJ + int, offsetJ + intt) += elementStiffness.Item(int + 3, intt + 3)
             Next intt
         Next int
 
