@@ -17,9 +17,9 @@ Partial Public Class FrmResults
         Dim fbcolor As Color = Color.Transparent
 
         Dim padding As Integer
-        Dim NN, Nibase, Vi, Mi As String
-        Dim NN2, Mj As String
-        Dim colortoshowhingeatjtext As Color
+        Dim axialI, momentI, axialJ, shearJ As String
+        Dim shearI, momentJ As String
+        Dim hingeBackColor As Color
 
         ColorText.AppendFormattedText(MyRichTextBox, "Element End Forces", fntBoldit, fgcolor, fbcolor, HorizontalAlignment.Left, True)
 
@@ -30,17 +30,17 @@ Partial Public Class FrmResults
         For i As Integer = 1 To ModelAndAnalysis.Model.NumELEMENTS
             Dim EachNod(5) As String
             EachNod = ReportElementLocalForces(i)
-            NN = EachNod(0)
-            NN2 = EachNod(1)
-            Nibase = EachNod(2)
-            Vi = EachNod(3)
-            Mi = EachNod(4)
-            Mj = EachNod(5)
-            maxCharLen = Math.Max(Math.Max(NN.Length, NN2.Length), maxCharLen)
-            maxCharLen = Math.Max(Nibase.Length, maxCharLen)
-            maxCharLen = Math.Max(Vi.Length, maxCharLen)
-            maxCharLen = Math.Max(Mi.Length, maxCharLen)
-            maxCharLen = Math.Max(Mj.Length, maxCharLen)
+            axialI = EachNod(0)
+            shearI = EachNod(1)
+            momentI = EachNod(2)
+            axialJ = EachNod(3)
+            shearJ = EachNod(4)
+            momentJ = EachNod(5)
+            maxCharLen = Math.Max(Math.Max(axialI.Length, shearI.Length), maxCharLen)
+            maxCharLen = Math.Max(momentI.Length, maxCharLen)
+            maxCharLen = Math.Max(axialJ.Length, maxCharLen)
+            maxCharLen = Math.Max(shearJ.Length, maxCharLen)
+            maxCharLen = Math.Max(momentJ.Length, maxCharLen)
         Next i
 
         ' Every column uses one width so the Courier New rows line up under the header. The
@@ -61,37 +61,37 @@ Partial Public Class FrmResults
 
             linestrja = IndElement.ToString + ")"
             EachNodelast = ReportElementLocalForces(IndElement)
-            NN = EachNodelast(0)
-            NN2 = EachNodelast(1)
-            Nibase = EachNodelast(2)
-            Vi = EachNodelast(3)
-            Mi = EachNodelast(4)
-            Mj = EachNodelast(5)
+            axialI = EachNodelast(0)
+            shearI = EachNodelast(1)
+            momentI = EachNodelast(2)
+            axialJ = EachNodelast(3)
+            shearJ = EachNodelast(4)
+            momentJ = EachNodelast(5)
 
             ColorText.AppendFormattedText(MyRichTextBox, linestrja.PadLeft(padding), fntCourNew10, fgcolor, fbcolor, HorizontalAlignment.Left, True)
-            ColorText.AppendFormattedText(MyRichTextBox, NN.PadLeft(padding), fntCourNew10, fgcolor, fbcolor, HorizontalAlignment.Left, False)
-            ColorText.AppendFormattedText(MyRichTextBox, NN2.PadLeft(padding), fntCourNew10, fgcolor, fbcolor, HorizontalAlignment.Left, False)
+            ColorText.AppendFormattedText(MyRichTextBox, axialI.PadLeft(padding), fntCourNew10, fgcolor, fbcolor, HorizontalAlignment.Left, False)
+            ColorText.AppendFormattedText(MyRichTextBox, shearI.PadLeft(padding), fntCourNew10, fgcolor, fbcolor, HorizontalAlignment.Left, False)
             If ModelAndAnalysis.Model.Element(IndElement - 1).HingeI = False Then
-                colortoshowhingeatjtext = fbcolor
+                hingeBackColor = fbcolor
             Else
-                colortoshowhingeatjtext = My.Settings.App_ColorHingeDOF
+                hingeBackColor = My.Settings.App_ColorHingeDOF
             End If
-            If My.Settings.Results_AnalysisReportUseColors = False Then colortoshowhingeatjtext = fbcolor
-            ColorText.AppendFormattedText(MyRichTextBox, Nibase.PadLeft(padding), fntCourNew10, fgcolor, colortoshowhingeatjtext, HorizontalAlignment.Left, False)
+            If My.Settings.Results_AnalysisReportUseColors = False Then hingeBackColor = fbcolor
+            ColorText.AppendFormattedText(MyRichTextBox, momentI.PadLeft(padding), fntCourNew10, fgcolor, hingeBackColor, HorizontalAlignment.Left, False)
 
             linestrja = IndElement.ToString + ")"
             ColorText.AppendFormattedText(MyRichTextBox, linestrja.PadLeft(padding), fntCourNewUL10, fgcolor, fbcolor, HorizontalAlignment.Left, True)
-            ColorText.AppendFormattedText(MyRichTextBox, Vi.PadLeft(padding), fntCourNewUL10, fgcolor, fbcolor, HorizontalAlignment.Left, False)
-            ColorText.AppendFormattedText(MyRichTextBox, Mi.PadLeft(padding), fntCourNewUL10, fgcolor, fbcolor, HorizontalAlignment.Left, False)
+            ColorText.AppendFormattedText(MyRichTextBox, axialJ.PadLeft(padding), fntCourNewUL10, fgcolor, fbcolor, HorizontalAlignment.Left, False)
+            ColorText.AppendFormattedText(MyRichTextBox, shearJ.PadLeft(padding), fntCourNewUL10, fgcolor, fbcolor, HorizontalAlignment.Left, False)
             ' The same variable is reused for the J end, so both branches assign it again. The
             ' colors-off check again runs last so that turning colors off wins.
             If ModelAndAnalysis.Model.Element(IndElement - 1).HingeJ = False Then
-                colortoshowhingeatjtext = fbcolor
+                hingeBackColor = fbcolor
             Else
-                colortoshowhingeatjtext = My.Settings.App_ColorHingeDOF
+                hingeBackColor = My.Settings.App_ColorHingeDOF
             End If
-            If My.Settings.Results_AnalysisReportUseColors = False Then colortoshowhingeatjtext = fbcolor
-            ColorText.AppendFormattedText(MyRichTextBox, Mj.PadLeft(padding), fntCourNewUL10, fgcolor, colortoshowhingeatjtext, HorizontalAlignment.Left, False)
+            If My.Settings.Results_AnalysisReportUseColors = False Then hingeBackColor = fbcolor
+            ColorText.AppendFormattedText(MyRichTextBox, momentJ.PadLeft(padding), fntCourNewUL10, fgcolor, hingeBackColor, HorizontalAlignment.Left, False)
 
         Next IndElement
 
@@ -132,8 +132,8 @@ Partial Public Class FrmResults
             ' The legend shows the word hinge on the hinge color, the same background used on
             ' hinged element ends.
             ColorText.AppendFormattedText(MyRichTextBox, "Element hinge", fntItali, fgcolor, fbcolor, HorizontalAlignment.Left, False)
-            colortoshowhingeatjtext = My.Settings.App_ColorHingeDOF
-            ColorText.AppendFormattedText(MyRichTextBox, "(hinge)", fntItali, fgcolor, colortoshowhingeatjtext, HorizontalAlignment.Left, False)
+            hingeBackColor = My.Settings.App_ColorHingeDOF
+            ColorText.AppendFormattedText(MyRichTextBox, "(hinge)", fntItali, fgcolor, hingeBackColor, HorizontalAlignment.Left, False)
         End If
 
         ' To force an extra blank line at the end.

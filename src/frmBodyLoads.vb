@@ -9,7 +9,7 @@ Public Class frmBodyLoads
     Private Const StatusOfValueChanged As String = "Acceleration x changed to: "
     Private Const StatusOfResetAcceleration As String = "Accelerations reset to zero."
     Private Const StrReplaceCheckNumber As String = "Please enter a number."
-    Private Const SearchForDotInNumber As String = ","
+    Private Const CommaSeparator As String = ","
     Private Const TaskKeyTabMsg As String = "{TAB}"
 
     ''' <summary>The main window, which opens this dialog.</summary>
@@ -114,7 +114,7 @@ Public Class frmBodyLoads
 
             InputErrors.SetError(myTextBox, StrReplaceCheckNumber)
             myTextBox.BackColor = Drawing.Color.LightCoral
-        ElseIf InStr(1, myTextBox.Text, SearchForDotInNumber) <> 0 Then
+        ElseIf InStr(1, myTextBox.Text, CommaSeparator) <> 0 Then
             'Cancel the event and select the text to be corrected by the user.
             e.Cancel = True
             myTextBox.Select(0, myTextBox.Text.Length)
@@ -181,7 +181,7 @@ Public Class frmBodyLoads
         Dim textbox As Windows.Forms.TextBox
         textbox = CType(sender, Windows.Forms.TextBox)
 
-        If textbox.Text.Contains(SearchForDotInNumber) Then
+        If textbox.Text.Contains(CommaSeparator) Then
             ' Setting Text moves the caret to the start. The replacement keeps the length, so the
             ' saved position is still valid.
             Dim selectionIndex As Integer = textbox.SelectionStart

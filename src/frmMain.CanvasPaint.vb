@@ -370,9 +370,9 @@ Partial Public Class frmMain
 
                     ' The largest axial force scales all four linear force symbols below, so their
                     ' lengths can be compared within one element.
-                    dblNormalForceLocalConstantMax = GetMAXNormalForceINELEMENTSCONSTANTINLOCALCOORDSYS(True)
+                    dblNormalForceLocalConstantMax = GetMaxAxialEndForce(True)
 
-                    dblShearForceLocalConstantMax = GetMAXFYfromELEMENTSCONSTANTINLOCALCOORDSYS(True)
+                    dblShearForceLocalConstantMax = GetMaxShearEndForce(True)
                     ElementEndForceText = String.Empty
 
                     Dim ElementDirection As ComplexNumbers.ComplexNumber

@@ -186,8 +186,8 @@ Partial Public Class frmMain
                         HideSplashScreen()
                     End If
                     Me.Activate() 'Bring app to front
-                    Dim CurrentRevisionDate As String
-                    CurrentRevisionDate = String.Empty
+                    Dim releaseNotesAddress As String
+                    releaseNotesAddress = String.Empty
                     Dim LatestReleaseVersionNoteTitle As String
                     Dim LatestReleaseVersionNoteBody As String
                     LatestReleaseVersionNoteTitle = "Latest release version: " & Major.ToString & " info."
@@ -201,7 +201,7 @@ Partial Public Class frmMain
                                                             "Update available", _
                                                             "YesNo", "Nothing for now...", _
                                                             True)
-                    CurrentRevisionDate = LatestVersionBodyAddress
+                    releaseNotesAddress = LatestVersionBodyAddress
                     Dim UpdateNotificationResultVariable As DialogResult
                     UpdateNotificationResultVariable = UpdateNotification.ShowDialog
                     '6--Get data if yes
@@ -209,7 +209,7 @@ Partial Public Class frmMain
                         ' Pending messages are processed so the closed dialog is repainted away
                         ' before the download form opens.
                         Application.DoEvents()
-                        Dim Updates As New DownloadForm(CurrentRevisionDate, LatestReleaseVersionNoteTitle)
+                        Dim Updates As New DownloadForm(releaseNotesAddress, LatestReleaseVersionNoteTitle)
                         Try
                             ' Show is not modal, so loading carries on while the download form
                             ' stays open.

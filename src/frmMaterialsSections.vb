@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The materials and sections dialog (Model, Materials and sections). Add, Modify and Remove act on the model at once; a
 ''' material or section that an element uses is not removed. txtA and txtIyy are the boxes that
-''' frmSectionPropertiesCalculator fills through its Form1. On closing after a change the main
+''' frmSectionPropertiesCalculator fills through its MaterialsSectionsForm. On closing after a change the main
 ''' window records the history and redraws.
 ''' </summary>
 Public Class frmMaterialsSections
@@ -131,7 +131,7 @@ Public Class frmMaterialsSections
     ''' </summary>
     Private Sub CalculatorButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalculatorButton.Click
         Dim calculator As New frmSectionPropertiesCalculator
-        calculator.Form1 = Me
+        calculator.MaterialsSectionsForm = Me
         calculator.ShowDialog()
         ' The calculator disposes itself while shown modally; under Mono that leaves this dialog
         ' disabled.

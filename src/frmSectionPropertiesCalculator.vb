@@ -13,7 +13,7 @@ Public Class frmSectionPropertiesCalculator
     ''' The materials and sections dialog that opens the calculator sets this to itself; Apply and
     ''' OK write A and I into its txtA and txtIyy.
     ''' </summary>
-    Friend Form1 As frmMaterialsSections
+    Friend MaterialsSectionsForm As frmMaterialsSections
 
 #Region "Forms Properties"
 
@@ -373,8 +373,8 @@ Public Class frmSectionPropertiesCalculator
             PopulateDgvSectionProperties()
             ' Cells(2) is the Value column, and its text is already rounded to the chosen number
             ' of decimal places.
-            Form1.txtA.Text = CStr(SectionGrid.Rows(2).Cells(2).Value)
-            Form1.txtIyy.Text = CStr(SectionGrid.Rows(3).Cells(2).Value)
+            MaterialsSectionsForm.txtA.Text = CStr(SectionGrid.Rows(2).Cells(2).Value)
+            MaterialsSectionsForm.txtIyy.Text = CStr(SectionGrid.Rows(3).Cells(2).Value)
             Me.Dispose()
         Else
             Call StatusNotifier.ShowNotification(StatusLabel, "Invalid Section Properties Setup.", StatusNotifier.NotificationKind.Warning, 4)
@@ -385,8 +385,8 @@ Public Class frmSectionPropertiesCalculator
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
         If Not ProblemWithTextboxes() Then
             PopulateDgvSectionProperties()
-            Form1.txtA.Text = CStr(SectionGrid.Rows(2).Cells(2).Value)
-            Form1.txtIyy.Text = CStr(SectionGrid.Rows(3).Cells(2).Value)
+            MaterialsSectionsForm.txtA.Text = CStr(SectionGrid.Rows(2).Cells(2).Value)
+            MaterialsSectionsForm.txtIyy.Text = CStr(SectionGrid.Rows(3).Cells(2).Value)
             Me.Dispose()
         Else
             Call StatusNotifier.ShowNotification(StatusLabel, "Invalid Section Properties Setup.", StatusNotifier.NotificationKind.Warning, 4)
