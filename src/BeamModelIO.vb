@@ -57,7 +57,7 @@ Module BeamModelIO
                 ' The file is read into InputModel, so results of the model it held are stale.
                 InputModel.Analyzed = False
                 ' VerXuc is a string compared against numbers. A value that matches neither case
-                ' reads no model data, yet the method still sets FilePath and returns True.
+                ' is refused like an unknown header.
                 Select Case VerXuc
                     Case 1
                         ' Version 1 files carry no accelerations, so they are zeroed rather than
@@ -391,6 +391,10 @@ FitView:
                         InputCalculationSetting.Results.MomentScale = Val(key)
                         key = txtStream.ReadLine
                         InputCalculationSetting.Results.SymbolSize = Val(key)
+                    Case Else
+                        MsgBox(ProjectVersionHistory(66), MsgBoxStyle.Critical, Nothing)
+                        Call StatusNotifier.ShowNotification(My.Forms.frmMain.StatusLabel, ProjectVersionHistory(66), StatusNotifier.NotificationKind.Error, 4)
+                        Return False
                 End Select
 EOF:
                 txtStream.Close()

@@ -10,18 +10,22 @@ Friend Module ModelRenderer
         CreateFrameBuffer(pic, view, tool)
         ' The control does not keep anything drawn through CreateGraphics, so the next repaint of
         ' pic can paint over it.
-        pic.CreateGraphics().DrawImage(AppState.DrawBitmap, 0, 0)
+        Using screen As Graphics = pic.CreateGraphics()
+            screen.DrawImage(AppState.DrawBitmap, 0, 0)
+        End Using
         AppState.DrawSurface.Dispose()
     End Sub
 
     ''' <summary>
-    ''' When pic has no client area, nothing is drawn and AppState.DrawBitmap keeps its previous
+    ''' When pic has no client area, nothing is drawn and AppState.DrawBitmap becomes a blank 1 × 1
     ''' image.
     ''' </summary>
     Public Sub CreateFrameBuffer(pic As PictureBox, view As AppState.ViewState, tool As AppState.ExportOptions)
         'This routine initializes the drawing bitmap and its Graphics object according to the size of pic
         Dim w As Integer = pic.ClientSize.Width
         Dim h As Integer = pic.ClientSize.Height
+        ' The previous frame is released before it is replaced.
+        If AppState.DrawBitmap IsNot Nothing Then AppState.DrawBitmap.Dispose()
         If w < 1 OrElse h < 1 Then
             AppState.DrawBitmap = New Bitmap(1, 1)
             AppState.DrawSurface = Graphics.FromImage(AppState.DrawBitmap)
@@ -29,7 +33,9 @@ Friend Module ModelRenderer
         End If
 
         ' The Graphics argument gives the new bitmap the resolution of the screen.
-        AppState.DrawBitmap = New Bitmap(pic.Size.Width, pic.Size.Height, pic.CreateGraphics)
+        Using screen As Graphics = pic.CreateGraphics
+            AppState.DrawBitmap = New Bitmap(pic.Size.Width, pic.Size.Height, screen)
+        End Using
         AppState.DrawSurface = Graphics.FromImage(AppState.DrawBitmap)
         With AppState.DrawSurface
             ' Shapes are antialiased and text uses ClearType, while compositing and pixel offset
@@ -2156,8 +2162,8 @@ Friend Module ModelRenderer
         Dim margin As Double = diagonal / 10
         Dim count As Long = ModelAndAnalysis.Model.GetNodeCount()
         ' Only the case with two or more nodes goes through FitViewToPoints. The other cases set
-        ' only the Transform fields of result.
-        Dim result As AppState.ViewState
+        ' only the Transform fields of result and keep the result scales of view.
+        Dim result As AppState.ViewState = view
         If count = 0 Then
             result.Transform.Scale = view.Transform.Scale
             result.Transform.OriginX = -100
@@ -2187,7 +2193,7 @@ Friend Module ModelRenderer
     Public Function FitViewToPoints(pic As PictureBox, p1 As TwoDPoint, p2 As TwoDPoint, margin As Integer, view As AppState.ViewState, scaleResults As Boolean, tool As AppState.ExportOptions) As AppState.ViewState
         'Computes the view state that fits the rectangle defined by p1 and p2 into the picture box
         Dim scaleX, scaleY, maxDisplacement, maxMoment, maxAxial, maxShear As Double
-        Dim result, empty As AppState.ViewState
+        Dim result As AppState.ViewState
         result.Transform.Scale = view.Transform.Scale
         result.Transform.OriginX = view.Transform.OriginX
         result.Transform.OriginY = view.Transform.OriginY
@@ -2205,10 +2211,9 @@ Friend Module ModelRenderer
         pMin.Y = Math.Min(p1.Y, p2.Y)
         pMax.X = Math.Max(p1.X, p2.X)
         pMax.Y = Math.Max(p1.Y, p2.Y)
-        ' A single point has no extent to fit. The unassigned empty value is returned, and none of
-        ' the copied view values go back to the caller.
+        ' A single point has no extent to fit, so the copied view values are returned unchanged.
         If pMin.X = pMax.X AndAlso pMin.Y = pMax.Y Then
-            Return empty
+            Return result
         End If
         If pMax.X - pMin.X <> 0 Then
             ' When two margins would leave no room, the full width is used with no margin.

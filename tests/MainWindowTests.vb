@@ -97,6 +97,27 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ZoomToExtentsKeepsAUsableViewForOneNodeOrNodesAtOnePoint()
+        Dim form As frmMain = NewModelWithMaterialAndSection()
+        Try
+            AppState.View.Results.SymbolSize = 2
+            Model.AddNode(1, 1)
+            form.ToolButton07.PerformClick()
+            Assert.Equal(2.0, AppState.View.Results.SymbolSize)
+
+            Model.AddNode(1, 1)
+            Dim scale As Double = AppState.View.Transform.Scale
+            ' Each render releases the frame before it.
+            Dim frame As Bitmap = AppState.DrawBitmap
+            form.ToolButton07.PerformClick()
+            Assert.Equal(scale, AppState.View.Transform.Scale)
+            Assert.Throws(Of ArgumentException)(Function() frame.Width)
+        Finally
+            Model.ClearModel()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GridCheckBoxOnGeneralTabChangesTheSetting()
         Dim form As frmMain = ZalroVio.My.Forms.frmMain
         Dim before As Boolean = ZalroVio.My.MySettings.Default.DrawGeneral_ShowGrid

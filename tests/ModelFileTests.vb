@@ -112,6 +112,18 @@ Public Class ModelFileTests
         Assert.False(result)
         Assert.True(model = SampleModel())
         Assert.Equal("before", AppState.FilePath)
+
+        ' This program's own header with a format number that no reader takes.
+        ModelAndAnalysis.Model = SampleModel()
+        Assert.True(BeamModelIO.ExportModelFile(fileName))
+        Dim lines As String() = File.ReadAllLines(fileName)
+        lines(4) = "3" & lines(4).Substring(1)
+        File.WriteAllLines(fileName, lines)
+        AppState.FilePath = "before"
+        DismissingMessageBoxes(Sub() result = BeamModelIO.ImportModelFile(model, AppState.View, True, fileName))
+        Assert.False(result)
+        Assert.Equal("before", AppState.FilePath)
+        ModelAndAnalysis.Model.ClearModel()
         File.Delete(fileName)
     End Sub
 
