@@ -42,7 +42,7 @@ Public Class MainWindowTests
     Public Sub DrawingAnElementAddsItAndUndoStepsBack()
         Dim form As frmMain = NewModelWithMaterialAndSection()
         Try
-            DrawLine(form, New Point(100, 100), New Point(220, 160))
+            DrawLine(form, New Point(100, 100), New Point(220, 100))
             Assert.Equal(2, CInt(Model.GetNodeCount()))
             Assert.Equal(1, CInt(Model.NumELEMENTS))
 
@@ -57,6 +57,11 @@ Public Class MainWindowTests
             Mouse(form, "Move", MouseButtons.None, New Point((3 * i.X + j.X) \ 4, (3 * i.Y + j.Y) \ 4))
             Dim readOut As String = CStr(GetType(frmMain).GetField("_cursorValueText", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form))
             Assert.True(CDbl(readOut) > 0, readOut)
+            ' The equilibrium view draws the hovered element's end forces, here with no axial force.
+            AppState.ExportSettings = AppState.ExportOptions.EquilibriumCalculations
+            Using canvas As New Bitmap(400, 300), g As Graphics = Graphics.FromImage(canvas)
+                GetType(Control).GetMethod("OnPaint", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form.GetPictureBox1, {New PaintEventArgs(g, New Rectangle(0, 0, 400, 300))})
+            End Using
             AppState.ExportSettings = AppState.ExportOptions.WholeModel
 
             form.GetToolButton1.PerformClick()

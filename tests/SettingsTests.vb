@@ -13,15 +13,20 @@ Public Class SettingsTests
     End Function
 
     <Fact>
-    Public Sub ShowGridCheckBoxChangesTheSetting()
+    Public Sub CheckBoxesChangeTheirOwnSettings()
         Dim before As Boolean = ZalroVio.My.MySettings.Default.DrawGeneral_ShowGrid
+        Dim snapToNode As Boolean = ZalroVio.My.MySettings.Default.DrawGeneral_SnapToNodeOption
+        Dim snapMode As Boolean = ZalroVio.My.MySettings.Default.DrawGeneral_SnapModeOption
         Dim form As FrmSettings = OpenSettingsForm()
         Try
             form.drawShowGrid.Checked = Not before
             Assert.Equal(Not before, ZalroVio.My.MySettings.Default.DrawGeneral_ShowGrid)
+            form.drawSnapToPoint.Checked = Not snapToNode
+            Assert.Equal({Not snapToNode, snapMode}, {ZalroVio.My.MySettings.Default.DrawGeneral_SnapToNodeOption, ZalroVio.My.MySettings.Default.DrawGeneral_SnapModeOption})
         Finally
             form.Dispose()
             ZalroVio.My.MySettings.Default.DrawGeneral_ShowGrid = before
+            ZalroVio.My.MySettings.Default.DrawGeneral_SnapToNodeOption = snapToNode
         End Try
     End Sub
 

@@ -129,9 +129,11 @@ Public Class ToolFormsTests
     <Fact>
     Public Sub DxfLinesBecomeElementsWithSharedNodes()
         CantileverModel()
+        ' A lightweight polyline adds its first vertex as a node.
         ImportDxf("  0|SECTION|  2|HEADER|  9|$ACADVER|  1|AC1009|  0|ENDSEC|  0|SECTION|  2|ENTITIES|" &
-                  ThreeLines & "  0|ENDSEC|  0|EOF", True)
-        Assert.Equal(3, Model.GetNodeCount())
+                  ThreeLines & "  0|LWPOLYLINE|  8|0| 90|2| 10|9.0| 20|8.0| 10|10.0| 20|8.0|  0|ENDSEC|  0|EOF", True)
+        Assert.Equal(4, Model.GetNodeCount())
+        Assert.Equal({9.0, 8.0}, {Model.Node(3).X, Model.Node(3).Y})
         Assert.Equal(3, Model.NumELEMENTS)
         Assert.Equal({1L, 2L, 2L, 3L, 3L, 1L}, Model.Element.SelectMany(Function(e) {e.NodeI, e.NodeJ}).ToArray())
         Assert.Equal(3.0, Model.Node(2).Y)
